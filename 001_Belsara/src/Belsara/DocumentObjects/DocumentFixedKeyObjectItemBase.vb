@@ -1,0 +1,34 @@
+Option Explicit On
+Option Strict On
+
+Imports Belsara.BaseCollections
+Namespace Belsara.DocumentObjects
+    <System.Serializable()> _
+    Public MustInherit Class DocumentFixedKeyObjectItemBase(Of TCollection As DocumentFixedKeyCollectionBase(Of TCollection, TKey, TItem), TKey As Structure, TItem As DocumentFixedKeyObjectItemBase(Of TCollection, TKey, TItem))
+        Inherits FixedKeyObjectItemBase(Of TCollection, TKey, TItem)
+
+        ''' <summary>
+        ''' The fixed key is handed to the base unchanged.
+        ''' </summary>
+        Public Sub New(ByVal ownerCollection As TCollection, ByVal key As TKey)
+            MyBase.New(ownerCollection, key)
+        End Sub
+
+#Region "関連付けデータ"
+        Public ReadOnly Property Document() As Document
+            Get
+                ' Read from the owning collection, so every item shares its collection's document.
+                ' It becomes Nothing once that collection is disposed.
+                Return (Me.OwnerCollection).Document
+            End Get
+        End Property
+
+        Public ReadOnly Property Root() As ZALLALOR.Root
+            Get
+                Return (Me.OwnerCollection).Root
+            End Get
+        End Property
+#End Region
+
+    End Class
+End Namespace

@@ -1,0 +1,39 @@
+Namespace Belsara.DocumentObjects
+    ''' <summary>
+    ''' Primary energy values. Each accessor forwards to the base store, and the enum type keeps
+    ''' callers to this item's own keys.
+    ''' </summary>
+    Public Class DocumentUnitThermalPrimaryEnergy
+        Inherits GroupDocumentBase
+
+        Sub New(ByVal document As Document)
+            MyBase.New(document)
+            DisplayItemKey = ZALLALOR.WorkPageKeys.住戸_温熱環境_一次エネ
+        End Sub
+
+        Public Function GetValue(ByVal key As DocumentUnitThermalPrimaryEnergyKeys) As String
+            Return BaseGetValue(key)
+        End Function
+
+        Public Function GetIntValue(ByVal key As DocumentUnitThermalPrimaryEnergyKeys) As Integer
+            Return BaseGetIntValue(key)
+        End Function
+
+        Public Function GetBoolValue(ByVal key As DocumentUnitThermalPrimaryEnergyKeys) As Boolean
+            Return BaseGetBoolValue(key)
+        End Function
+
+        Public Function TryGetValue(ByVal key As DocumentUnitThermalPrimaryEnergyKeys, ByRef value As String) As Boolean
+            Return BaseTryGetValue(key, value)
+        End Function
+
+        Public Sub SetValue(ByVal key As DocumentUnitThermalPrimaryEnergyKeys, ByVal value As String)
+            BaseSetValue(key, value)
+        End Sub
+
+        Public Sub RemoveValue(ByVal key As DocumentUnitThermalPrimaryEnergyKeys)
+            BaseRemoveValue(key)
+        End Sub
+
+    End Class
+End Namespace

@@ -1,0 +1,59 @@
+Imports Belsara.DocumentObjects
+
+Namespace Belsara.PrintDocumentObjects
+
+#Region " 評価一覧表  "
+
+    ''' <summary>
+    ''' Derives from PrintDocumentBase, not the export base, and prints on A3. Text reads 自己評価一覧表,
+    ''' but the template file is 評価一覧表.xls.
+    ''' </summary>
+    <Serializable()>
+    Public Class PrintDocumentOfEvaluation
+        Inherits PrintDocumentBase
+
+        Public Sub New(ByVal ownerCollection As PrintDocumentCollection)
+            MyBase.New(ownerCollection)
+            Me.Text = "自己評価一覧表"
+        End Sub
+
+#Region ""
+
+        Public Overrides ReadOnly Property TemplateFileName() As String
+            Get
+                Return "評価一覧表.xls"
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property PaperSizeName() As String
+            Get
+                Return "A3"
+            End Get
+        End Property
+
+        Public Overrides Property SelectedSheets() As List(Of PrintSheetBase)
+            Get
+                Return _selectedSheets
+            End Get
+            Set(ByVal value As List(Of PrintSheetBase))
+                _selectedSheets = value
+            End Set
+        End Property
+
+#End Region
+
+#Region ""
+
+        Protected Overrides Sub AppendSheetUpdaters(ByVal sheetUpdaters As PrintDocumentBase.SheetUpdaterCollection)
+            For Each sheet As PrintSheetBase In _selectedSheets
+                sheetUpdaters.Add(sheet.SheetName, sheet)
+            Next
+        End Sub
+
+#End Region
+
+    End Class
+
+#End Region
+
+End Namespace

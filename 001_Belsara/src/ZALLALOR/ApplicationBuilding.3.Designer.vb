@@ -1,0 +1,6 @@
+Namespace ZALLALOR
+Partial Class ApplicationBuilding
+    Inherits ZALLALOR.WorkPageFormBase
+
+End Class
+End Namespace

@@ -1,0 +1,6 @@
+Namespace ZALLALOR
+Partial Public Class BuildingDeteriorationWooden
+    Inherits BuildingWorkPageFormBase
+
+End Class
+End Namespace

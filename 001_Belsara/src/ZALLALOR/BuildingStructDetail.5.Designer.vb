@@ -1,0 +1,90 @@
+Option Strict On
+
+Namespace ZALLALOR
+Partial Public Class BuildingStructDetail
+    Inherits BuildingWorkPageFormBase
+
+    Friend WithEvents _workAreaPanel As System.Windows.Forms.Panel
+    Friend WithEvents _mainTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents _structureTabpage As System.Windows.Forms.TabPage
+    Friend WithEvents _containerStructurePanel As System.Windows.Forms.Panel
+    Friend WithEvents _blockOtherCalcMethodWoodenPanel As System.Windows.Forms.Panel
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents _otherWoodenCalcMethodMinisterCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherWoodenCalcMethodCheckBox5 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherWoodenCalcMethodCheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherWoodenCalcMethodCheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherWoodenCalcMethodCheckBox2Sub As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherWoodenCalcMethodCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents _otherWoodenCalcMethodCheckBox1SubB2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents _otherWoodenCalcMethodCheckBox1SubB1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherWoodenCalcMethodCheckBox1SubA2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherWoodenCalcMethodCheckBox1SubA1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherWoodenCalcMethodCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _headerLabel7 As System.Windows.Forms.Label
+    Friend WithEvents _blockOtherCalcMethodPanel As System.Windows.Forms.Panel
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents _otherCalcMethodMinisterCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCalcMethodCheckBox5 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCalcMethodCheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCalcMethodCheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCalcMethodCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCalcMethodCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _headerLabel6 As System.Windows.Forms.Label
+    Friend WithEvents _blockIsolationRankPanel As System.Windows.Forms.Panel
+    Friend WithEvents _isolationCredentialSnowGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents _isolationCredentialSnowCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _isolationCredentialSnowLabel As System.Windows.Forms.Label
+    Friend WithEvents _isolationCredentialSnowTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents _isolationCredentialWindGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents _isolationCredentialWindCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _isolationCredentialWindLabel As System.Windows.Forms.Label
+    Friend WithEvents _isolationCredentialWindTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents _headerLabel3 As System.Windows.Forms.Label
+    Friend WithEvents _isolationRankSnowGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents _isolationRankSnowNotApplicableCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _isolationRankSnowCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _isolationRankSnowCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _isolationRankWindGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents _isolationRankWindCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _isolationRankWindCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _headerLabel2 As System.Windows.Forms.Label
+    Friend WithEvents _blockIsolationTopPanel As System.Windows.Forms.Panel
+    Friend WithEvents _displayItemHeaderLabel2 As System.Windows.Forms.Label
+    Friend WithEvents _isolationH12SubCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _headerLabel1 As System.Windows.Forms.Label
+    Friend WithEvents _isolationDocumentCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _isolationH12CheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _isolationH12SubCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _blockOtherCredentialPanel As System.Windows.Forms.Panel
+    Friend WithEvents _headerLabel5 As System.Windows.Forms.Label
+    Friend WithEvents _otherCredentialSnowGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents _otherCredentialSnowCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialSnowSubCheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialSnowSubCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialSnowSubCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialSnowLabel As System.Windows.Forms.Label
+    Friend WithEvents _otherCredentialSnowTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents _otherCredentialWindGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents _otherCredentialWindCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialWindSubCheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialWindSubCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialWindSubCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialWindLabel As System.Windows.Forms.Label
+    Friend WithEvents _otherCredentialWindTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents _otherCredentialDamageGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents _otherCredentialDamageCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialDamageSubCheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialDamageSubCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialDamageSubCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents _otherCredentialDamageLabel As System.Windows.Forms.Label
+    Friend WithEvents _otherCredentialDamageTextBox As System.Windows.Forms.TextBox
+End Class
+End Namespace

@@ -1,0 +1,6 @@
+Namespace ZALLALOR
+Partial Class LongTermEarthquake
+    Inherits ZALLALOR.LongTermWorkPageFormBase
+
+End Class
+End Namespace

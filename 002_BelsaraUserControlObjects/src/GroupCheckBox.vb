@@ -997,6 +997,9 @@ Partial Public Class GroupCheckBox
     Public Enum GroupCheckBoxRowColumnPriorityKeys
         Columns = 1
         Rows = 2
+        None = 0 : Cross = 3
+        Column = Columns : ColumnPriority = Columns : ByColumn = Columns
+        Row = Rows : RowPriority = Rows : PriorityRow = Rows
     End Enum
 
 End Class

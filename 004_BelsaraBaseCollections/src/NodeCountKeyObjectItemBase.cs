@@ -1,8 +1,6 @@
 using System;
 using System.Xml;
 using Belsara.Utilitys;
-using Belsara.Win;
-using Belsara.Win.Serialization;
 
 namespace Belsara.BaseCollections
 {
@@ -89,7 +87,7 @@ namespace Belsara.BaseCollections
 
             // The attribute name must match the one written by AppendXml and WriteXmlAttribute, or
             // the parent key is not restored.
-            _parentItemKey = ConvertStringToTKey(parent.GetAttributeValueString("ParentItemKey"));
+            _parentItemKey = ConvertStringToTKey(XmlTools.GetAttributeValueString(parent, "ParentItemKey"));
         }
 
         public override void AppendXml(XmlElement parent, XmlIOArgs args)
@@ -97,13 +95,13 @@ namespace Belsara.BaseCollections
             base.AppendXml(parent, args);
 
             // Same attribute name that LoadXml reads back.
-            parent.AppendAttribute("ParentItemKey", ConvertTKeyToString(_parentItemKey));
+            XmlTools.AppendAttribute(parent, "ParentItemKey", ConvertTKeyToString(_parentItemKey));
         }
 
         public override void WriteXmlAttribute(XmlWriter writer, XmlIOArgs args)
         {
             base.WriteXmlAttribute(writer, args);
-            writer.WriteAttribute("ParentItemKey", this.ConvertTKeyToString(_parentItemKey));
+            XmlTools.WriteAttribute(writer, "ParentItemKey", this.ConvertTKeyToString(_parentItemKey));
         }
 
         #endregion

@@ -272,7 +272,8 @@ namespace Belsara.Utilitys
     public enum AppClipboardWorkTypes
     {
         Copy,
-        Cut
+        Cut,
+        CutCopy = Cut
     }
     /// <summary>
     /// AppClipboardでのデータの種別
@@ -281,6 +282,9 @@ namespace Belsara.Utilitys
     {
         Text,
         Row,
-        Col
+        Col,
+        Cell = Text,
+        String = Row,
+        Column = Col
     }
 }

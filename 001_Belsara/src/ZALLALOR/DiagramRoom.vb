@@ -697,7 +697,7 @@ Public Class DiagramRoom
       Return False
     End If
 
-    If enableSelfEvaluation AndAlso Me.Root.ActiveDocument.Properties.TimingOfApplication >= TimingOfApplications.維持 Then
+    If enableSelfEvaluation AndAlso Me.Root.ActiveDocument.Properties.TimingOfApplication >= TimingOfApplicationKeys.After221001 Then
       If Not EvaluationItemSelectedStates.Contains(EvaluationItemTypeKeys.維持4_4) OrElse _
          EvaluationItemSelectedStates(EvaluationItemTypeKeys.維持4_4).Selected Then
         Return False

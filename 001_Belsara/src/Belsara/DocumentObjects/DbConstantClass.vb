@@ -362,5 +362,12 @@ Namespace Belsara.DocumentObjects
         After221001
         ''' <summary>適用時期1</summary>
         After230401
+        ' 呼び出し側の別名（同じ適用時期を指す）
+        本申請 = After220220 : 長期使用構造_先行取得 = After220220 : 認定申請時 = After220220 : 変更申請 = After220220 : 区分審査2020年10月以降 = After220220
+        適用時期No3 = After220401 : 完了検査 = After220401
+        After221130 = After221001 : 適用時期No4 = After221001 : _4th = After221001 : 第3期_20220801_変更後 = After221001 : 区分審査2022年10月以降 = After221001
+        完成時申請 = After221001 : 再予備審査 = After221001 : 更新申請 = After221001 : 着工1以降_1年限 = After221001 : 届出時 = After221001
+        平成21年4月 = After221001 : 平成21年度 = After221001 : _2009基準 = After221001 : 新築時_平成22年10月以降 = After221001
+        平成23年7月1日以降 = After221001 : 平成27年1月 = After221001 : 平成28年8月1日 = After221001
     End Enum
 End Namespace

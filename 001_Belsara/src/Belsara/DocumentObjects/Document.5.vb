@@ -16,8 +16,8 @@ Namespace Belsara.DocumentObjects
 
     ''' <summary>
     ''' True only when floors above ground, evaluated unit count and structure are all above zero.
-    ''' From application timing on, if the summary requires long-term structure confirmation, the
-    ''' building must also hold the long-term grade entry.
+    ''' From After221001 on, if the summary requires long-term structure confirmation, the
+    ''' building must also hold the 区分所有住宅の該当 entry.
     ''' </summary>
     Public ReadOnly Property IsApplicationInputted() As Boolean
       Get
@@ -27,10 +27,10 @@ Namespace Belsara.DocumentObjects
            _applicationBuilding.GetIntValue(構造) > 0 Then
           blnFlg = True
           ' The confirmation requirement counts only when its key exists and is true.
-          If _properties.TimingOfApplication >= DisplayForm.申請時 AndAlso _
+          If _properties.TimingOfApplication >= TimingOfApplicationKeys.After221001 AndAlso _
              _applicationSummary.DataDictionary.ContainsKey(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否) AndAlso _
              _applicationSummary.GetBoolValue(長期使用構造等であることの確認の要否) AndAlso _
-             Not _applicationBuilding.DataDictionary.ContainsKey(DocumentApplicationBuildingKeys.長期使用構造等の等級) Then
+             Not _applicationBuilding.DataDictionary.ContainsKey(DocumentApplicationBuildingKeys.区分所有住宅の該当) Then
             blnFlg = False
           End If
         End If

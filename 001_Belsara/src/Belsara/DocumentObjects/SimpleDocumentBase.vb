@@ -40,7 +40,7 @@ Namespace Belsara.DocumentObjects
         Protected _displayItemName As String = ""
 
         ''' <summary>表示項目キー</summary>
-        Protected _displayItemKey As Belsara.ZALLALOR.WorkPageKeys = Belsara.ZALLALOR.WorkPageKeys.None
+        Protected _displayItemKey As ZALLALOR.WorkPageKeys = ZALLALOR.WorkPageKeys.None
 
 
         Public Sub New(ByVal document As Document)
@@ -78,7 +78,7 @@ Namespace Belsara.DocumentObjects
             For Each pair In _dataDictionary
                 ' Empty values are skipped, and the loop stops at the first value where
                 ' InstrExternalStr returns a non-negative index.
-                If (pair.Value.Length > 0) AndAlso (Belsara.ZALLALOR.ZALLALORConstants.InstrExternalStr(pair.Value) >= 0) Then
+                If (pair.Value.Length > 0) AndAlso (ZALLALOR.ZALLALORConstants.InstrExternalStr(pair.Value) >= 0) Then
                     res = True
                     Exit For
                 End If
@@ -326,7 +326,7 @@ Namespace Belsara.DocumentObjects
         ''' <remarks>XML要素として保存する際のエレメント名</remarks>
         Public Overridable ReadOnly Property XmlElementName() As String
             Get
-                Return Belsara.ZALLALOR.ZALLALORConstants.CheckXmlElementNameText(DisplayItemName)
+                Return ZALLALOR.ZALLALORConstants.CheckXmlElementNameText(DisplayItemName)
             End Get
         End Property
 
@@ -336,11 +336,11 @@ Namespace Belsara.DocumentObjects
         ''' <value>表示項目キー</value>
         ''' <returns>現在の表示項目キー</returns>
         ''' <remarks>このコレクション項目の表示項目キー</remarks>
-        Public Property DisplayItemKey() As Belsara.ZALLALOR.WorkPageKeys
+        Public Property DisplayItemKey() As ZALLALOR.WorkPageKeys
             Get
                 Return Me._displayItemKey
             End Get
-            Set(ByVal value As Belsara.ZALLALOR.WorkPageKeys)
+            Set(ByVal value As ZALLALOR.WorkPageKeys)
                 _displayItemKey = value
             End Set
         End Property

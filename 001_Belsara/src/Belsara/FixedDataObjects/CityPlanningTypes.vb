@@ -1,4 +1,5 @@
 Namespace Belsara.FixedDataObjects
+#If False Then
 ''' <summary>
 ''' Values run from 0 in declaration order, so inserting or reordering members shifts every later
 ''' value. An unset field reads as 0, which is 市街化区域.
@@ -17,6 +18,7 @@ Namespace Belsara.FixedDataObjects
     ''' <summary>その他</summary>
     その他
 End Enum
+#End If
 <Serializable()> Public Class CityPlanningTypes
     Inherits Belsara.BaseCollections.DataFixedKeyCollection(Of CityPlanningTypes, CityPlanningTypeKeys)
     Public Sub New()

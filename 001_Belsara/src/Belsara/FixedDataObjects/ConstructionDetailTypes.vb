@@ -1,4 +1,5 @@
 Namespace Belsara.FixedDataObjects
+#If False Then
 ''' <summary>
 ''' Parentheses in display names become underscores in keys, since parentheses cannot appear in
 ''' identifiers.
@@ -26,6 +27,7 @@ Namespace Belsara.FixedDataObjects
     ''' <summary>ＳＲＣ造</summary>
     ＳＲＣ造
 End Enum
+#End If
 <Serializable()> Public Class ConstructionDetailTypes
     Inherits Belsara.BaseCollections.DataFixedKeyCollection(Of ConstructionDetailTypes, ConstructionDetailTypeKeys)
     Public Sub New()

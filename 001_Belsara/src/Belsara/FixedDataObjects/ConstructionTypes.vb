@@ -1,4 +1,5 @@
 Namespace Belsara.FixedDataObjects
+#If False Then
 ''' <summary>
 ''' There is no None member, so 0 is 鉄筋 and an unset field reads as reinforced concrete.
 ''' </summary>
@@ -10,6 +11,7 @@ Namespace Belsara.FixedDataObjects
     ''' <summary>木造軸組・枠組壁工法</summary>
     木造
 End Enum
+#End If
 <Serializable()> Public Class ConstructionTypes
     Inherits Belsara.BaseCollections.DataFixedKeyCollection(Of ConstructionTypes, ConstructionTypeKeys)
     Public Sub New()

@@ -1,4 +1,5 @@
 Namespace Belsara.FixedDataObjects
+#If False Then
 ''' <summary>
 ''' Each combination is its own sequential value, not a bit flag, so keys cannot be ORed together. A
 ''' site spanning several districts takes the matching combined key. The default, 0, is 防火地域.
@@ -19,6 +20,7 @@ Namespace Belsara.FixedDataObjects
     ''' <summary>防火地域と準防火地域と指定なし</summary>
     防火地域と準防火地域と指定なし
 End Enum
+#End If
 <Serializable()> Public Class DisasterAreaTypes
     Inherits Belsara.BaseCollections.DataFixedKeyCollection(Of DisasterAreaTypes, DisasterAreaTypeKeys)
     Public Sub New()

@@ -1,12 +1,14 @@
 Imports Belsara.BaseCollections
 Namespace Belsara.FixedDataObjects
 #Region "長期優良住宅 Keys"
+#If False Then
     Public Enum LongTermForGovernmentTypeKeys
         None
         規模
         維持保全
         資金計画
     End Enum
+#End If
 #End Region
 #Region "長期優良住宅 本体"
     ''' <summary>

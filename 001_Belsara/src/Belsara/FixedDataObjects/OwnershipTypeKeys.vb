@@ -2,6 +2,7 @@ Imports Belsara.BaseCollections
 Namespace Belsara.FixedDataObjects
 
 #Region "所有類型 Keys"
+#If False Then
     Public Enum OwnershipTypeKeys
         None
 
@@ -11,6 +12,7 @@ Namespace Belsara.FixedDataObjects
         分譲住宅
 
     End Enum
+#End If
 #End Region
 #Region "所有類型"
     ''' <summary>

@@ -1,6 +1,7 @@
 Imports Belsara.BaseCollections
 Namespace Belsara.FixedDataObjects
 #Region "性能表示用 Keys"
+#If False Then
     Public Enum PerformanceIndicationTypeKeys
         None
 
@@ -9,6 +10,7 @@ Namespace Belsara.FixedDataObjects
         界壁
         外壁開口部
     End Enum
+#End If
 #End Region
 #Region "性能表示用 本体"
     ''' <summary>

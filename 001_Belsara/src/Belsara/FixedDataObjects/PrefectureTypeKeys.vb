@@ -1,6 +1,7 @@
 Imports Belsara.BaseCollections
 Namespace Belsara.FixedDataObjects
 #Region "都道府県 Keys"
+#If False Then
     ''' <summary>
     ''' Members follow the national prefecture code order, so each value equals its code: 北海道 = 1,
     ''' 東京都 = 13, 沖縄県 = 47. Inserting or reordering a member changes every value after it.
@@ -55,6 +56,7 @@ Namespace Belsara.FixedDataObjects
         鹿児島県
         沖縄県
     End Enum
+#End If
 #End Region
 #Region "都道府県 本体"
     ''' <summary>

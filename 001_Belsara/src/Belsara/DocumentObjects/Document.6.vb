@@ -432,8 +432,8 @@ Namespace Belsara.DocumentObjects
                 Case CType(105, SelfEvaluationBuildingItemKeys) To CType(108, SelfEvaluationBuildingItemKeys), _
                      SelfEvaluationBuildingItemKeys.構造_地盤_杭状改良地盤_許容支持力度, SelfEvaluationBuildingItemKeys.構造_地盤_杭状改良地盤_許容支持力
                     itemKey = EvaluationItemTypeKeys.構造1_6
-                Case SelfEvaluationBuildingItemKeys.構造_地盤_直接基礎_即時沈下量, SelfEvaluationBuildingItemKeys.構造_地盤_直接基礎_杭状改良地盤_沈下量, _
-                     SelfEvaluationBuildingItemKeys.構造_地盤_直接基礎_液状化時沈下量, SelfEvaluationBuildingItemKeys.構造_地盤_直接基礎_傾斜角度, SelfEvaluationBuildingItemKeys.構造_地盤_直接基礎_液状化時傾斜角度
+                Case SelfEvaluationBuildingItemKeys.構造_基礎_直接基礎_構造方法, SelfEvaluationBuildingItemKeys.構造_基礎_直接基礎_形式, _
+                     SelfEvaluationBuildingItemKeys.構造_基礎_杭基礎_杭種, SelfEvaluationBuildingItemKeys.構造_基礎_杭基礎_杭径, SelfEvaluationBuildingItemKeys.構造_基礎_杭基礎_杭長
                     itemKey = EvaluationItemTypeKeys.構造1_7
                 Case SelfEvaluationBuildingItemKeys.火災_耐火等級_開口部
                     itemKey = EvaluationItemTypeKeys.火災2_5
@@ -464,9 +464,9 @@ Namespace Belsara.DocumentObjects
                     itemKey = EvaluationItemTypeKeys.火災2_1
                 Case SelfEvaluationItemKeys.火災_感知警報_他住戸
                     itemKey = EvaluationItemTypeKeys.火災2_2
-                Case SelfEvaluationItemKeys.火災_排煙形式, SelfEvaluationItemKeys.火災_避難経路_平面形状, SelfEvaluationItemKeys.火災_避難経路_寸法
+                Case SelfEvaluationItemKeys.火災_避難_排煙形式, SelfEvaluationItemKeys.火災_避難_平面形状, SelfEvaluationItemKeys.火災_避難_耐火等級
                     itemKey = EvaluationItemTypeKeys.火災2_3
-                Case SelfEvaluationItemKeys.火災_脱出対策_避難器具, SelfEvaluationItemKeys.火災_脱出対策_避難時自動成錠装置, SelfEvaluationItemKeys.火災_脱出対策_誘導灯, SelfEvaluationItemKeys.火災_脱出対策_避難設備
+                Case SelfEvaluationItemKeys.火災_脱出_直通階段バルコニー, SelfEvaluationItemKeys.火災_脱出_隣戸バルコニー, SelfEvaluationItemKeys.火災_脱出_避難器具, SelfEvaluationItemKeys.火災_脱出_その他
                     itemKey = EvaluationItemTypeKeys.火災2_4
                 Case SelfEvaluationItemKeys.火災_耐火等級
                     itemKey = EvaluationItemTypeKeys.火災2_7
@@ -476,8 +476,8 @@ Namespace Belsara.DocumentObjects
                 ' valued 20 to 364 maps to 維持4_4 unless an earlier Case already matched it.
                 Case CType(20, SelfEvaluationItemKeys) To CType(364, SelfEvaluationItemKeys)
                     itemKey = EvaluationItemTypeKeys.維持4_4
-                Case SelfEvaluationItemKeys.温熱_外皮等の面積の合計, SelfEvaluationItemKeys.温熱_断熱性能_基準省令準拠の基礎断熱工法とする等の場合, _
-                     SelfEvaluationItemKeys.温熱_外皮の数値_基準省令に示す仕様, SelfEvaluationItemKeys.温熱_断熱性能等級_Ｕ値, SelfEvaluationItemKeys.温熱_断熱性能等級_μ値, SelfEvaluationItemKeys.温熱_断熱性能等級_ηAH値
+                Case SelfEvaluationItemKeys.温熱_区分, SelfEvaluationItemKeys.温熱_等級, _
+                     SelfEvaluationItemKeys.温熱_UA_選択, SelfEvaluationItemKeys.温熱_UA, SelfEvaluationItemKeys.温熱_ηA_選択, SelfEvaluationItemKeys.温熱_ηA
                     itemKey = EvaluationItemTypeKeys.温熱5_1
                 Case CType(410, SelfEvaluationItemKeys) To CType(411, SelfEvaluationItemKeys)
                     itemKey = EvaluationItemTypeKeys.温熱5_2
@@ -502,7 +502,7 @@ Namespace Belsara.DocumentObjects
                     itemKey = EvaluationItemTypeKeys.音8_2
                 Case SelfEvaluationItemKeys.音_透過損失等級_界壁
                     itemKey = EvaluationItemTypeKeys.音8_3
-                Case SelfEvaluationItemKeys.音_適用除外_開口部の面積の合計, SelfEvaluationItemKeys.音_透過損失等級_開口部等級_単位遮音性能試験結果を踏まえて等級, SelfEvaluationItemKeys.音_適用除外_開口部等級及びＲA, SelfEvaluationItemKeys.音_透過損失等級_開口部等級_ＴＬ値
+                Case SelfEvaluationItemKeys.音_透過損失等級_北, SelfEvaluationItemKeys.音_透過損失等級_東, SelfEvaluationItemKeys.音_透過損失等級_南, SelfEvaluationItemKeys.音_透過損失等級_西
                     itemKey = EvaluationItemTypeKeys.音8_4
                 ' The adequacy key maps to 長期不適, not 長期要否.
                 Case SelfEvaluationItemKeys.長期_適否

@@ -88,7 +88,7 @@ Namespace Belsara.DocumentObjects
         ''' example, values "A" and "B" give "A" &amp; vbTab &amp; "B". An empty dictionary gives
         ''' "".
         ''' </summary>
-        Public ReadOnly Property CombinedValue(Optional ByVal separator As String = vbTab) As String
+        Default Public ReadOnly Property CombinedValue(ByVal separator As String) As String
             Get
                 Dim result As String = ""
                 Dim isFirst As Boolean = True
@@ -129,10 +129,10 @@ Namespace Belsara.DocumentObjects
                     Return WorkPageKeys.住戸_火災_排煙形式
                 Case SelfEvaluationItemKeys.火災_避難_平面形状, SelfEvaluationItemKeys.火災_避難_耐火等級
                     Return WorkPageKeys.住戸_火災_平面形状
-                Case SelfEvaluationItemKeys.火災_外壁等_仕上構法, _
-                     SelfEvaluationItemKeys.火災_共用_排煙対策_等級, _
-                     SelfEvaluationItemKeys.火災_共用_排煙対策_方式, _
-                     SelfEvaluationItemKeys.火災_住戸_開口部対策
+                Case SelfEvaluationItemKeys.火災_脱出_直通階段バルコニー, _
+                     SelfEvaluationItemKeys.火災_脱出_隣戸バルコニー, _
+                     SelfEvaluationItemKeys.火災_脱出_避難器具, _
+                     SelfEvaluationItemKeys.火災_脱出_その他
                     Return WorkPageKeys.住戸_火災_脱出対策
                 Case SelfEvaluationItemKeys.火災_耐火等級
                     Return WorkPageKeys.住戸_火災_耐火等級
@@ -140,7 +140,7 @@ Namespace Belsara.DocumentObjects
                     Return WorkPageKeys.住戸_維持管理
                 Case CType(300, SelfEvaluationItemKeys) To CType(364, SelfEvaluationItemKeys)
                     Return WorkPageKeys.住戸_更新対策
-                Case SelfEvaluationItemKeys.温熱_断熱_外壁, SelfEvaluationItemKeys.温熱_断熱_窓, SelfEvaluationItemKeys.温熱_断熱_天井, SelfEvaluationItemKeys.温熱_断熱_床, SelfEvaluationItemKeys.温熱_ｱﾉｰﾏﾘｰ_室名, SelfEvaluationItemKeys.温熱_充足率
+                Case SelfEvaluationItemKeys.温熱_区分, SelfEvaluationItemKeys.温熱_等級, SelfEvaluationItemKeys.温熱_UA_選択, SelfEvaluationItemKeys.温熱_UA, SelfEvaluationItemKeys.温熱_ηA_選択, SelfEvaluationItemKeys.温熱_ηA
                     Return WorkPageKeys.住戸_温熱環境_断熱性能
                 Case SelfEvaluationItemKeys.温熱_一次エネ_等級, SelfEvaluationItemKeys.温熱_一次エネ_消費量
                     Return WorkPageKeys.住戸_温熱環境_一次エネ

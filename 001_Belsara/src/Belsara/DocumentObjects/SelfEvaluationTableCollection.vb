@@ -478,11 +478,11 @@ Public Class SelfEvaluationTableCollection
 		' Floor columns sit keyStep apart: floor s uses the base key + keyStep × s. All floors of
 		' the room are reset here, before any design entry is matched.
 		For s As Integer = 0 To st.Room.Floors.Count - 1
-			st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_階数 + (SelfEvaluationItemKey.keyStep * s)), SelfEvaluationItemKeys), _unCheckedValue)
-			st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高 + (SelfEvaluationItemKey.keyStep * s)), SelfEvaluationItemKeys), _unCheckedValue)
-			st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高_部位 + (SelfEvaluationItemKey.keyStep * s)), SelfEvaluationItemKeys), _unCheckedValue)
-			st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高_内法高さ + (SelfEvaluationItemKey.keyStep * s)), SelfEvaluationItemKeys), _unCheckedValue)
-			st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_可動の有無 + (SelfEvaluationItemKey.keyStep * s)), SelfEvaluationItemKeys), _unCheckedValue)
+			st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_階 + (SelfEvaluationItemKeys.更新_フロアオフセット * s)), SelfEvaluationItemKeys), _unCheckedValue)
+			st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_躯体天井高 + (SelfEvaluationItemKeys.更新_フロアオフセット * s)), SelfEvaluationItemKeys), _unCheckedValue)
+			st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_最低部位 + (SelfEvaluationItemKeys.更新_フロアオフセット * s)), SelfEvaluationItemKeys), _unCheckedValue)
+			st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_内法高さ + (SelfEvaluationItemKeys.更新_フロアオフセット * s)), SelfEvaluationItemKeys), _unCheckedValue)
+			st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_壁柱有無 + (SelfEvaluationItemKeys.更新_フロアオフセット * s)), SelfEvaluationItemKeys), _unCheckedValue)
 		Next
 
 		Dim cnt As Integer = RenObj.GetIntValue(DocumentUnitRenewalKeys.設計内容数)
@@ -520,10 +520,10 @@ Public Class SelfEvaluationTableCollection
 				'------------------------------------------------
 				'対象が決定
 				For n As Integer = 0 To floorCnt - 1
-					st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高 + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), _unCheckedValue)
-					st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高_部位 + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), _unCheckedValue)
-					st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高_内法高さ + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), _unCheckedValue)
-					st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_可動の有無 + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), _unCheckedValue)
+					st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_躯体天井高 + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), _unCheckedValue)
+					st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_最低部位 + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), _unCheckedValue)
+					st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_内法高さ + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), _unCheckedValue)
+					st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_壁柱有無 + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), _unCheckedValue)
 
 					'階数
 					Dim flStr As String = ""
@@ -535,14 +535,14 @@ Public Class SelfEvaluationTableCollection
 						' shows "－" instead of a floor name.
 						flStr = Document.DiagramRoot.Floors.ItemAt(_maxKey - n).Text
 					End If
-					st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_階数 + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), flStr)
+					st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_階 + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), flStr)
 
 					'対象階の天井高（躯体高さ）
 					Dim height As Integer = RenObj.GetIntValue(RenObj.GetDataKey(idx, DocumentUnitRenewalKeys.躯体天井高_表示値, n))
 
 					If height > 0 Then
 						' Shown with thousands grouping, e.g. 2500 becomes "2,500".
-						st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高 + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), height.ToString("#,###"))
+						st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_躯体天井高 + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), height.ToString("#,###"))
 					End If
 
 					Dim frameHeight As Integer = RenObj.GetIntValue(RenObj.GetDataKey(idx, DocumentUnitRenewalKeys.躯体天井高_表示値, n))
@@ -564,14 +564,14 @@ Public Class SelfEvaluationTableCollection
 						End If
 
 						If partStr.Length > 0 Then
-							st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高_部位 + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), partStr)
+							st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_最低部位 + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), partStr)
 						End If
 
 						'内法高さ（最低部室_内法高さ）
 						Dim iHeight As Integer = RenObj.GetIntValue(RenObj.GetDataKey(idx, DocumentUnitRenewalKeys.最低部室_内法高さ_表示値, n))
 
 						If iHeight > 0 Then
-							st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_天井高_内法高さ + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), iHeight.ToString)
+							st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_内法高さ + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), iHeight.ToString)
 						End If
 					End If
 
@@ -588,7 +588,7 @@ Public Class SelfEvaluationTableCollection
 					End If
 
 					If move.Length > 0 Then
-						st.SetValue(CType((SelfEvaluationItemKeys.更新_設計_可動の有無 + (SelfEvaluationItemKey.keyStep * n)), SelfEvaluationItemKeys), move)
+						st.SetValue(CType((SelfEvaluationItemKeys.更新_1階_壁柱有無 + (SelfEvaluationItemKeys.更新_フロアオフセット * n)), SelfEvaluationItemKeys), move)
 
 					End If
 				Next

@@ -86,6 +86,8 @@ Namespace Belsara.FixedDataObjects
         短辺内法1400mm以上内法面積2_5m2以上 = 1
         ''' <summary>短辺内法1200mm以上かつ内法面積1.8m2以上</summary>
         短辺内法1200mm以上内法面積1_8m2以上 = 2
+        ' 呼び出し側の別名
+        引き戸の場合 = 短辺内法1400mm以上内法面積2_5m2以上 : 引き戸以外の場合 = 短辺内法1200mm以上内法面積1_8m2以上
     End Enum
     ''' <summary>
     ''' 高齢者等配慮対策等級(専用部分)
@@ -124,6 +126,8 @@ Namespace Belsara.FixedDataObjects
         手摺の設置_等級5_等級4 = 1
         ''' <summary>等級3・2</summary>
         手摺の設置_等級3_等級2 = 2
+        ' 呼び出し側の別名
+        等級4_等級5 = 手摺の設置_等級5_等級4 : 等級2_等級3 = 手摺の設置_等級3_等級2
     End Enum
     ''' <summary>
     ''' 高齢者等配慮対策等級(専用部分)
@@ -137,6 +141,8 @@ Namespace Belsara.FixedDataObjects
         適用除外の段差有り_等級5 = 1
         ''' <summary>等級4・2</summary>
         適用除外の段差有り_等級4_等級2 = 2
+        ' 呼び出し側の別名
+        ホームエレベーター設置と段差のない構造 = 適用除外の段差有り_等級5 : 緩和勾配 = 適用除外の段差有り_等級4_等級2
     End Enum
     ''' <summary>
     ''' 高齢者等配慮対策等級(専用部分)
@@ -174,6 +180,8 @@ Namespace Belsara.FixedDataObjects
         特定寝室の内法面積12m2以上 = 1
         ''' <summary>9m2以上</summary>
         特定寝室の内法面積9m2以上 = 2
+        ' 呼び出し側の別名
+        収納面積を除いて13平米以上 = 特定寝室の内法面積12m2以上 : n平米以上_n1名分の面積 = 特定寝室の内法面積9m2以上
     End Enum
     ''' <summary>
     ''' 高齢者等配慮対策等級(専用部分)
@@ -676,5 +684,14 @@ Namespace Belsara.FixedDataObjects
         避難器具_避難橋
         避難器具_救助袋
         避難器具_その他
+    End Enum
+    ''' <summary>
+    ''' 高齢者等配慮対策等級(専用部分)の等級（等級チェックボックスのTag）
+    ''' </summary>
+    Public Enum UnitOPERankTypeKeys
+        等級2_共用Room1の場合 = 2
+        等級3_共用Room1の場合 = 3
+        等級4_共用Room1の場合 = 4
+        等級5_共用Room2の場合 = 5
     End Enum
 End Namespace

@@ -204,7 +204,7 @@ Public Class AppConfig
                 special = Environment.SpecialFolder.ApplicationData
             End If
             tmp = Environment.GetFolderPath(special)
-            tmp = Path.Combine(tmp, Constants.ProductShortName)
+            tmp = Path.Combine(tmp, Root.Constants.ProductShortName)
 
             Return _configFile.GetValue(GeneralOptionNames.Key, _
                                         GeneralOptionNames.CommonFilePathValue, _
@@ -962,7 +962,13 @@ Public Class AppConfig
         ' GetWindowPlacement expects length to be set first. Marshal.SizeOf gives 44 bytes: three
         ' UInt32 fields, two POINTs of 8 bytes and one RECT of 16 bytes.
         winPlacement.length = System.Runtime.InteropServices.Marshal.SizeOf(winPlacement)
-        GetWindowPlacement(form.Handle, winPlacement)
+        Try
+            GetWindowPlacement(form.Handle, winPlacement)
+        Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException
+            ' user32 の無い環境（Mono）では、フォームの通常時の位置とサイズを使う
+            Dim bounds As Rectangle = If(form.WindowState = FormWindowState.Normal, form.Bounds, form.RestoreBounds)
+            winPlacement.rcNormalPosition = New RECT With {.left = bounds.Left, .top = bounds.Top, .right = bounds.Right, .bottom = bounds.Bottom}
+        End Try
 
         _configFile.SetAttr(form.Name, FormBoundNames.Key, FormBoundNames.XValue, winPlacement.rcNormalPosition.left)
         _configFile.SetAttr(form.Name, FormBoundNames.Key, FormBoundNames.YValue, winPlacement.rcNormalPosition.top)
@@ -1150,6 +1156,11 @@ Public Class AppConfig
         Public ptMaxPosition As POINT
         Public rcNormalPosition As RECT
     End Structure
+
+    ''' <summary>Windows XP（NT 5.x）で動いているかどうか</summary>
+    Protected Shared Function IsWindowsXP() As Boolean
+        Return Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso Environment.OSVersion.Version.Major = 5
+    End Function
 
     <System.Runtime.InteropServices.DllImport("user32.dll")> _
     Protected Shared Function GetWindowPlacement(ByVal hWnd As IntPtr, ByRef lpwndpl As WINDOWPLACEMENT) As Boolean

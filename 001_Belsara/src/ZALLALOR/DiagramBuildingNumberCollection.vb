@@ -14,7 +14,7 @@ Public Class DiagramBuildingNumberCollection
     Public Sub SetOrder(ByVal orderItems As IEnumerable(Of DiagramBuildingNumber))
 
         Me.Clear()
-        For Each item In orderItems
+        For Each item As DiagramBuildingNumber In orderItems
             Me.Add(item)
         Next
 

@@ -280,6 +280,19 @@ Namespace ZALLALOR
         Protected Sub DrawResizeLine(ByVal x As Integer)
             DrawResizeLine(x, False)
         End Sub
+        ''' <summary>
+        ''' サイズ変更中の縦線を x の位置に描く。isFirst でなければ前回の線の部分を再描画して消す。
+        ''' </summary>
+        Protected Sub DrawResizeLine(ByVal x As Integer, ByVal isFirst As Boolean)
+            If _graphics Is Nothing Then _graphics = _grid.CreateGraphics()
+            If Not isFirst Then
+                _grid.Invalidate(New Rectangle(_activeLinePoint1.X - 1, 0, 3, _grid.ClientSize.Height))
+                _grid.Update()
+            End If
+            _activeLinePoint1 = New Point(x, 0)
+            _activeLinePoint2 = New Point(x, _grid.ClientSize.Height)
+            _graphics.DrawLine(Pens.Black, _activeLinePoint1, _activeLinePoint2)
+        End Sub
         Public Function EndResizing() As Boolean
             Dim isReflect As Boolean = False
             If IsResizing Then

@@ -652,7 +652,7 @@ Namespace ZALLALOR
             ' The Texts element is written even when empty, so the loader takes the child form and
             ' the item reloads with no lines.
             Dim xmlChild = SXU.AppendElement(parent, ExpTools.GetPropName(Function() Texts))
-            For Each text In Texts
+            For Each text As String In Texts
                 Dim xmlItem = SXU.AppendElement(xmlChild, "Item")
                 SXU.AppendAttribute(xmlItem, "Text", text)
             Next

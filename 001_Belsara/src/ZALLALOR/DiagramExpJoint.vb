@@ -46,11 +46,11 @@ Public Class DiagramExpJoint
 
 
 	Public Sub LoadXml(ByVal parent As System.Xml.XmlElement)
-		_itemIndex = XmlTools.GetAttributeValueInteger(parent, GetPropName(Function() ItemIndex))
+		_itemIndex = XmlTools.GetAttributeValueInteger(parent, ExpTools.GetPropName(Function() ItemIndex))
 	End Sub
 
 	Public Sub AppendXml(ByVal parent As System.Xml.XmlElement)
-		XmlTools.AppendAttribute(parent, GetPropName(Function() ItemIndex), ItemIndex)
+		XmlTools.AppendAttribute(parent, ExpTools.GetPropName(Function() ItemIndex), ItemIndex)
 	End Sub
 
 

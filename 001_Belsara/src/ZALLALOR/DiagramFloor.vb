@@ -454,16 +454,16 @@ Public Class DiagramFloor
         MyBase.LoadXml(parent)
         ' Cleared first so a negative index leaves no row from an earlier state.
         Me._drawingRowItem = Nothing
-        Dim rowitemindex As Integer = XmlTools.GetAttributeValueInteger(parent, GetPropName(Of DiagramDrawingRowItem)(Function() Me.DrawingRowItem))
+        Dim rowitemindex As Integer = XmlTools.GetAttributeValueInteger(parent, ExpTools.GetPropName(Of DiagramDrawingRowItem)(Function() Me.DrawingRowItem))
         If rowitemindex >= 0 Then
             Me._drawingRowItem = Me.DrawingPage.RowItems(rowitemindex)
         End If
-        Me._rowIndex = XmlTools.GetAttributeValueInteger(parent, GetPropName(Of Integer)(Function() RowIndex))
+        Me._rowIndex = XmlTools.GetAttributeValueInteger(parent, ExpTools.GetPropName(Of Integer)(Function() RowIndex))
 
 		' No SubText attribute means the right-hand name follows Text.
 		Me._subText = Nothing
-		If XmlTools.ContainsAttribute(parent, GetPropName(Of String)(Function() SubText)) Then
-			Me._subText = XmlTools.GetAttributeValueString(parent, GetPropName(Of String)(Function() SubText))
+		If XmlTools.ContainsAttribute(parent, ExpTools.GetPropName(Of String)(Function() SubText)) Then
+			Me._subText = XmlTools.GetAttributeValueString(parent, ExpTools.GetPropName(Of String)(Function() SubText))
 		End If
 
 		' Appends "F" to Text and to a stored SubText. A SubText of Nothing already picks the "F"
@@ -481,11 +481,11 @@ Public Class DiagramFloor
         If Me.DrawingRowItem IsNot Nothing Then
             ' Saved as an index that LoadXml resolves against DrawingPage.RowItems, so the rows
             ' must be loaded before the floors.
-            XmlTools.AppendAttribute(parent, GetPropName(Of DiagramDrawingRowItem)(Function() Me.DrawingRowItem), Me.DrawingRowItem.IndexOf)
+            XmlTools.AppendAttribute(parent, ExpTools.GetPropName(Of DiagramDrawingRowItem)(Function() Me.DrawingRowItem), Me.DrawingRowItem.IndexOf)
         End If
-        XmlTools.AppendAttribute(parent, GetPropName(Of Integer)(Function() RowIndex), Me.RowIndex)
+        XmlTools.AppendAttribute(parent, ExpTools.GetPropName(Of Integer)(Function() RowIndex), Me.RowIndex)
         If Me._subText IsNot Nothing Then
-            XmlTools.AppendAttribute(parent, GetPropName(Of String)(Function() SubText), Me._subText)
+            XmlTools.AppendAttribute(parent, ExpTools.GetPropName(Of String)(Function() SubText), Me._subText)
         End If
     End Sub
 

@@ -80,7 +80,7 @@ Namespace ZALLALOR
 
 
         Public Sub RefreshEnvironmentColors()
-            For Each item In Me
+            For Each item As WorkPageContainer In Me
                 item.RefreshEnvironmentColors()
             Next
         End Sub

@@ -15,6 +15,7 @@ Public Module ZALLALORConstants
         S = 3   '南
         W = 4   '西
         H = 5   '真上
+        F = 6   '合計
     End Enum
 
     Public Enum ThermalAreaTypeKeys

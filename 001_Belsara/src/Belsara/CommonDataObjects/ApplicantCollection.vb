@@ -25,7 +25,7 @@ Namespace Belsara.CommonDataObjects
 #Region "Constructor"
 
         Public Sub New(ByVal document As CommonData)
-            MyBase.New(document)
+            MyBase.New()
         End Sub
 
 #End Region

@@ -33,8 +33,8 @@ Namespace Belsara.CommonDataObjects
 
         Public Overrides Sub LoadXml(ByVal parent As System.Xml.XmlElement)
             MyBase.LoadXml(parent)
-            If System.String.IsNullOrEmpty(_value) Then
-                Me.Delete()
+            If System.String.IsNullOrEmpty(_text) Then
+                OwnerCollection.Remove(Me)
             End If
         End Sub
 

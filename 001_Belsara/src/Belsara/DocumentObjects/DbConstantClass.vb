@@ -11,6 +11,7 @@ Namespace Belsara.DocumentObjects
         住戸番号 = 1
         ''' <summary>タイプ名順</summary>
         タイプ名 = 2
+        タイプ = タイプ名 ' 呼び出し側の別名
     End Enum
     ''' <summary>更新履歴対象の処理</summary>
     Public Enum RevisionHistoryTypeKeys
@@ -369,5 +370,6 @@ Namespace Belsara.DocumentObjects
         完成時申請 = After221001 : 再予備審査 = After221001 : 更新申請 = After221001 : 着工1以降_1年限 = After221001 : 届出時 = After221001
         平成21年4月 = After221001 : 平成21年度 = After221001 : _2009基準 = After221001 : 新築時_平成22年10月以降 = After221001
         平成23年7月1日以降 = After221001 : 平成27年1月 = After221001 : 平成28年8月1日 = After221001
+        交付申請後 = After220220 : 工事中 = After220220 : 完了検査申請後 = After221001 : 設計住宅性能評価後_交付まで = After221001
     End Enum
 End Namespace

@@ -701,9 +701,9 @@ L_FILE_VALIDATE_SUCCESS:
                 For Each grp As Group In FSUnit.Groups
                     grp.Activate()
                     Dim fillEx As Boolean = False
-                    ' Groups whose data holds the 項目 key keep their units. The first such group
+                    ' Groups whose data holds the 該当なし key keep their units. The first such group
                     ' becomes the target for all collected units.
-                    If grp.DataDictionary.ContainsKey(CInt(DocumentUnitFireSensorAlarmOtherKeys.項目)) = True Then
+                    If grp.DataDictionary.ContainsKey(CInt(DocumentUnitFireAlarmOtherKeys.該当なし)) = True Then
                         fillEx = True
                         If firstGroup Is Nothing Then firstGroup = grp
                     End If
@@ -719,7 +719,7 @@ L_FILE_VALIDATE_SUCCESS:
                     End If
                 Next
 
-                ' When no group holds the 項目 key, a fixed 該当なし group is created to receive the
+                ' When no group holds the 該当なし key, a fixed 該当なし group is created to receive the
                 ' units.
                 If firstGroup Is Nothing Then
                     firstGroup = FSUnit.Groups.Add

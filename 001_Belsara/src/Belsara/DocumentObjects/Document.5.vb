@@ -437,7 +437,7 @@ Namespace Belsara.DocumentObjects
                 Select Case workPageKey
                   ' Pages at or beyond this key are compared only when sound is checked in the
                   ' application summary.
-                  Case Is >= WorkPageKeys.音環境に関する長期使用構造等における特定事項の設計
+                  Case Is >= WorkPageKeys.住戸_音_重量床
                     isCheckedTarget = flgSound
                   Case Else
                     isCheckedTarget = True

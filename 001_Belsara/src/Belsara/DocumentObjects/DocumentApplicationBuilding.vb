@@ -35,7 +35,7 @@ Namespace Belsara.DocumentObjects
             ' lists.
             GetConstructionType = ConstructionTypeKeys.None
 
-            Dim type As Integer = GetIntValue(If(aPart, DocumentApplicationBuildingKeys._８０_構造の種別_一部, DocumentApplicationBuildingKeys._８０_構造の種別_全体))
+            Dim type As Integer = GetIntValue(If(aPart, DocumentApplicationBuildingKeys.一部, DocumentApplicationBuildingKeys.構造))
 
             For Each item As DataFixedKeyObjectItem(Of ConstructionDetailTypes, ConstructionDetailTypeKeys) In FixedDatas.ConstructionDetailTypes
                 If item.Key = type Then

@@ -24,6 +24,7 @@ Namespace Belsara.DocumentObjects
         確認の特例 = 1200
         ''' <summary>キー:法律の適用</summary>
         法律の適用 = 1201
+        適用除外 = 法律の適用 : 確認の特例済 = 確認の特例 ' 呼び出し側の別名
         ''' <summary>キー:マンションの管理の適正化</summary>
         マンションの管理の適正化 = 1202
         ''' <summary>キー:建築後の維持保全1</summary>

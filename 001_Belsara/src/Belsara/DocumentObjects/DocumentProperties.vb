@@ -704,7 +704,7 @@ Public Class DocumentProperties
         ' field keeps its current value.
         If versionNumber < 1.3 Then
             Dim intValue = XmlTools.GetAttributeValueInteger(parent, "ThermalStandardMode")
-            _thermalStandardMode = If(intValue = 2, ThermalStandardModeKeys.JIS_A_1521_2019, ThermalStandardModeKeys.JIS_A_1521_2015)
+            _thermalStandardMode = If(intValue = 2, ThermalStandardModeKeys.新基準, ThermalStandardModeKeys.旧基準)
         End If
         Dim tmpUseOpenSectionListMode As Integer = XmlTools.GetAttributeValueInteger(parent, "UseOpenSectionListMode")
         ' A stored 0 is turned into -1 before the cast. As a result, a key whose value is 0 never

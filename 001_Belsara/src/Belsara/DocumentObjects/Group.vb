@@ -258,7 +258,7 @@ Namespace Belsara.DocumentObjects
                 result = False
             Else
                 Dim masterKeys As New List(Of Integer)
-                For Each data In DataDictionary
+                For Each data As KeyValuePair(Of Integer, String) In DataDictionary
                     masterKeys.Add(data.Key)
                     If cancelKeys Is Nothing OrElse cancelKeys.Contains(data.Key) = False Then
                         If target.DataDictionary.ContainsKey(data.Key) Then
@@ -272,7 +272,7 @@ Namespace Belsara.DocumentObjects
                         End If
                     End If
                 Next
-                For Each data In target.DataDictionary
+                For Each data As KeyValuePair(Of Integer, String) In target.DataDictionary
                     If masterKeys.Contains(data.Key) = False Then
                         result = False
                         Exit For

@@ -14,6 +14,9 @@ Namespace Belsara.DocumentObjects
         Private _content As String
 
 #End Region
+        Public Sub New(ByVal ownerCollection As ModifiedContentsItemCollection, ByVal key As Integer)
+            MyBase.New(ownerCollection, key)
+        End Sub
 #Region "プロパティ"
         Public Property Type As ModifiedContentsItemTypeKeys
             Get

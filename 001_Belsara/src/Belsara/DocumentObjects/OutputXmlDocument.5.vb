@@ -238,9 +238,9 @@ Partial Public Class OutputXmlDocument
                            doc.GetIntValue(DocumentUnitThermalPrimaryEnergyKeys.地域区分) > 0 Then
                         '設計一次エネルギー消費量等級
                         bits = bits_a
-                    ElseIf _root.ActiveDocument.Properties.TimingOfApplication >= DateKeys._200904 AndAlso doc.GetIntValue(DocumentUnitThermalPrimaryEnergyKeys.等級) > 0 Then
+                    ElseIf _root.ActiveDocument.Properties.TimingOfApplication >= TimingOfApplicationKeys.After221001 AndAlso doc.GetIntValue(DocumentUnitThermalPrimaryEnergyKeys.等級) > 0 Then
                         ' This is reached only when 等級 or 地域区分 is not positive. For applications
-                        ' timed at or after DateKeys._200904, a positive 等級 alone is enough for
+                        ' timed at or after TimingOfApplicationKeys.After221001, a positive 等級 alone is enough for
                         ' bits_a.
                         bits = bits_a
                     Else
@@ -489,18 +489,18 @@ Partial Public Class OutputXmlDocument
                                 Dim dk2 As DocumentUnitSoundLightFloorKeys
                                 For j = 1 To 5 Step 1
                                     'And / 該当なし
-                                    If .GetBoolValue(.GetDataKey(block, DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造 + (j - 1) * 10)) Then
+                                    If .GetBoolValue(.GetDataKey(block, CType(DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1 + (j - 1) * 10, DocumentUnitSoundLightFloorKeys))) Then
                                         ' Slot 5 does not follow the stride: its flag and number
                                         ' come from the dedicated 構造区分5 keys instead of the offset
                                         ' formula.
                                         If j < 5 Then
                                             'And / 取得
                                             dk1 = DocumentUnitSoundLightFloorKeys.[None]
-                                            dk1 = DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_取得 + (j - 1) * 10
+                                            dk1 = DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_特認 + (j - 1) * 10
                                             If .GetBoolValue(.GetDataKey(block, dk1)) Then
                                                 'and/ or
                                                 bits1 = bitsAnd(bits1, bits_b)  ' and/or  [認定番号]
-                                                buf1 = textCnn2(buf1, .GetValue(.GetDataKey(block, DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_認定番号 + (j - 1) * 10)))
+                                                buf1 = textCnn2(buf1, .GetValue(.GetDataKey(block, CType(DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_認定番号 + (j - 1) * 10, DocumentUnitSoundLightFloorKeys))))
                                             End If
                                         ElseIf j = 5 Then
                                             'And / 取得
@@ -553,11 +553,11 @@ Partial Public Class OutputXmlDocument
                                 ' Only slots 1 to 4 are read in this branch, so the 構造区分5 keys are
                                 ' not consulted here.
                                 For j = 1 To 5 - 1 Step 1
-                                    If .GetBoolValue(.GetDataKey(block, DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造 + (j - 1) * 10)) _
-                                      AndAlso .GetBoolValue(.GetDataKey(block, DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_取得 + (j - 1) * 10)) Then
+                                    If .GetBoolValue(.GetDataKey(block, CType(DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1 + (j - 1) * 10, DocumentUnitSoundLightFloorKeys))) _
+                                      AndAlso .GetBoolValue(.GetDataKey(block, CType(DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_特認 + (j - 1) * 10, DocumentUnitSoundLightFloorKeys))) Then
                                         'or
                                         bits2 = bitsAnd(bits2, bits_b)  '  or  [認定番号]
-                                        buf2 = textCnn2(buf2, .GetValue(.GetDataKey(block, DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_認定番号 + (j - 1) * 10)))
+                                        buf2 = textCnn2(buf2, .GetValue(.GetDataKey(block, CType(DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_認定番号 + (j - 1) * 10, DocumentUnitSoundLightFloorKeys))))
                                     End If
                                 Next
 

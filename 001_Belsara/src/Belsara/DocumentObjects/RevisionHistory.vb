@@ -17,6 +17,10 @@ Namespace Belsara.DocumentObjects
         Private _printCompareID As String
         Private _modifiedItems As New List(Of String)
 
+        Public Sub New(ByVal ownerCollection As RevisionHistoryCollection, ByVal key As Integer)
+            MyBase.New(ownerCollection, key)
+        End Sub
+
         ''' <summary> 履歴の種類を取得または設定します </summary>
         Public Property Type() As RevisionHistoryTypeKeys
             Get

@@ -137,6 +137,28 @@ Namespace Belsara.DocumentObjects
                 Return _descriptions.Item(key)
             End Get
         End Property
+        ' DescriptionGroups の呼び出し側の別名
+        Public Function Item(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function Items(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function DescriptionItems(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function DescriptionGroup(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function Description(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function DescriptionGroupsList(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function DescriptionDictionary(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
         ''' <summary>
         ''' 記載者の情報辞書を返します。
         ''' </summary>
@@ -278,7 +300,7 @@ Namespace Belsara.DocumentObjects
                     ' with CInt.
                     Belsara.Utilitys.XmlTools.AppendAttribute(descriptionEle, _keyHeader, CInt(grp.Key).ToString())
                     '記載者の要素に内容を追加
-                    For Each item In grp.Value
+                    For Each item As KeyValuePair(Of DescriptionItemKeys, String) In grp.Value
                         Belsara.Utilitys.XmlTools.AppendAttribute(descriptionEle, _valueHeader & CInt(item.Key).ToString(), item.Value)
                     Next
                 Next

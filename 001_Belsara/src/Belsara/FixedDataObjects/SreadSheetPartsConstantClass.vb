@@ -14,6 +14,7 @@ Namespace Belsara.FixedDataObjects
         None = -1
         一級建築士 = 1
         二級建築士 = 2
+        一級 = 一級建築士 : 二級 = 二級建築士 ' 呼び出し側の別名
     End Enum
     ''' <summary>
     ''' 建築士事務所の区分のキー

@@ -358,6 +358,13 @@ Namespace Belsara.DocumentObjects
         個別_宅地造成_造成あり = 個別_宅地造成_図面あり : 個別_宅地造成_造成なし = 個別_宅地造成_図面なし
         個別_地盤工事_有無 = 個別_地盤工事_情報 : 個別_その他工事_有無 = 個別_その他工事_情報 : 基礎工事_有無 = 基礎工事_情報
     End Enum
+
+    ''' <summary>地盤の液状化の各情報の有無（ApplicationLiquefaction が _情報 に保存する値）</summary>
+    Public Enum FormStateType
+        TheIsStated = 1
+        NoneIsStated = 2
+        UnKnown = 3
+    End Enum
 #End Region
 
 End Namespace

@@ -370,6 +370,10 @@ Namespace Belsara.DocumentObjects
         完成時申請 = After221001 : 再予備審査 = After221001 : 更新申請 = After221001 : 着工1以降_1年限 = After221001 : 届出時 = After221001
         平成21年4月 = After221001 : 平成21年度 = After221001 : _2009基準 = After221001 : 新築時_平成22年10月以降 = After221001
         平成23年7月1日以降 = After221001 : 平成27年1月 = After221001 : 平成28年8月1日 = After221001
-        交付申請後 = After220220 : 工事中 = After220220 : 完了検査申請後 = After221001 : 設計住宅性能評価後_交付まで = After221001
+        交付申請後 = After220220 : 工事中 = After220220 : 完了検査申請後 = After221001 : 設計住宅性能評価後_交付まで = After221001 : 竣工等の報告の後 = After221001
     End Enum
+    ''' <summary>印刷のチェック欄に書く文字</summary>
+    Public NotInheritable Class CheckedKeys
+        Public Const [True] As String = ZALLALOR.ZALLALORConstants.ReportMarkChecked
+    End Class
 End Namespace

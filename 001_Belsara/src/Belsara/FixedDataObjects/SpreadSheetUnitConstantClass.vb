@@ -693,5 +693,6 @@ Namespace Belsara.FixedDataObjects
         等級3_共用Room1の場合 = 3
         等級4_共用Room1の場合 = 4
         等級5_共用Room2の場合 = 5
+        等級4 = 等級4_共用Room1の場合 : 等級5 = 等級5_共用Room2の場合 ' 呼び出し側の別名
     End Enum
 End Namespace

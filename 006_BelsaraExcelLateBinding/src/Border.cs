@@ -35,7 +35,7 @@ namespace Belsara.ExcelLateBinding
                 if (disposing && _excelObject != null)
                 {
                     // Release object
-                    Marshal.ReleaseComObject(_excelObject);
+                    ComObject.Release(_excelObject);
                 }
                 // After disposal any property access throws NullReferenceException.
                 _excelObject = null;

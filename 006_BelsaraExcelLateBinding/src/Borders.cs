@@ -69,7 +69,7 @@ namespace Belsara.ExcelLateBinding
 			// Releases only the collection, and only on the first Dispose. Border objects taken
 			// from the indexer are separate wrappers and need their own Dispose.
 			if (! _disposed && disposing && _excelObject != null)
-				System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+				ComObject.Release(_excelObject);
 
 			if (! _disposed)
 				_excelObject = null;

@@ -51,7 +51,7 @@ namespace Belsara.ExcelLateBinding
             // change nothing. After this the field is null, so every member throws
             // NullReferenceException.
             if (!_disposed && disposing && _excelObject != null)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+                ComObject.Release(_excelObject);
 
             if (!_disposed)
                 _excelObject = null;
@@ -106,7 +106,7 @@ namespace Belsara.ExcelLateBinding
                 null);			
             // The intermediate chart object is released here because only its Chart is kept. The
             // returned wrapper owns chart2, and the caller must dispose it.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(chartObj);
+            ComObject.Release(chartObj);
             Chart ret = new Chart(chart2);
             return ret;
         }

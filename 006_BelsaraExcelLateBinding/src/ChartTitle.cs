@@ -50,7 +50,7 @@ namespace Belsara.ExcelLateBinding
 			// Only the first Dispose releases the object. After that the field is null and members
 			// throw NullReferenceException.
 			if (! _disposed && disposing && _excelObject != null)
-				System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+				ComObject.Release(_excelObject);
 
 			if (! _disposed)
 				_excelObject = null;

@@ -140,13 +140,8 @@ namespace Belsara.ExcelLateBinding
 
         public Excel()
         {
-            var type = System.Type.GetTypeFromProgID("Excel.Application");
-            if (type == null)
-            {
-                throw new Exception("Excelがインストールされていません。");
-            }
-
-            _excelObject = Activator.CreateInstance(type);
+            try { _excelObject = Microsoft.VisualBasic.Interaction.CreateObject("Excel.Application"); }
+            catch (Exception) { throw new Exception("Excelがインストールされていません。"); }
             if (_excelObject == null)
             {
                 throw new Exception("Excelを起動できませんでした。");
@@ -194,7 +189,7 @@ namespace Belsara.ExcelLateBinding
 
                 // Window and workbook wrappers handed out earlier hold their own references and
                 // need disposing as well.
-                Marshal.ReleaseComObject(this._excelObject);
+                ComObject.Release(this._excelObject);
                 this._excelObject = null;
 
                 // After this the wrapper is disposed, and any further member throws
@@ -203,5 +198,11 @@ namespace Belsara.ExcelLateBinding
             }
         }
 
+    }
+
+    // COM オブジェクトのときだけ参照を解放する (Excel の代わりがマネージドのときは何もしない)
+    internal static class ComObject
+    {
+        internal static void Release(object o) { if (Marshal.IsComObject(o)) Marshal.ReleaseComObject(o); }
     }
 }

@@ -49,7 +49,7 @@ namespace Belsara.ExcelLateBinding
 		{
 			// Releases only on the first Dispose; afterwards members throw NullReferenceException.
 			if (! _disposed && disposing && _excelObject != null)
-				System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+				ComObject.Release(_excelObject);
 
 			if (! _disposed)
 				_excelObject = null;

@@ -197,7 +197,7 @@ namespace Belsara.ExcelLateBinding {
                 if(disposing == true && _excelObject != null) {
                     // Release happens only on the explicit path. With disposing false the
                     // reference is just dropped.
-                    Marshal.ReleaseComObject(_excelObject);
+                    ComObject.Release(_excelObject);
                 }
                 _excelObject = null;
                 _disposed = true;

@@ -43,7 +43,7 @@ namespace Belsara.ExcelLateBinding
             // Releases only on the first Dispose; afterwards every member throws
             // NullReferenceException.
             if (!_disposed && disposing && _excelObject != null)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+                ComObject.Release(_excelObject);
 
             if (!_disposed)
                 _excelObject = null;

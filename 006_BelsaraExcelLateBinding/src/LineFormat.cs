@@ -45,7 +45,7 @@ namespace Belsara.ExcelLateBinding
                 {
                     if (_excelObject != null)
                     {
-                        Marshal.ReleaseComObject(_excelObject);
+                        ComObject.Release(_excelObject);
                     }
                 }
                 _excelObject = null;

@@ -29,6 +29,7 @@ namespace Belsara.ExcelLateBinding
         {
             xlPortrait = 1,
             xllandscape = 2
+            , Portrait_Orientation = xlPortrait, Landscape = xllandscape, Landscape_Orientation = xllandscape
         }
         /// <summary>
         /// IsPaperSizeSupported compares these values with the printer's PaperSize.RawKind, so each
@@ -43,6 +44,7 @@ namespace Belsara.ExcelLateBinding
             xlPaperA5 = 11,
             xlPaperB4 = 12
             , xlPaperB5 = 13
+            , A3 = xlPaperA3, A3_Paper = xlPaperA3, A4 = xlPaperA4, A4_Paper = xlPaperA4
         }
         public PageSetup(object pageSetupObj)
         {
@@ -61,7 +63,7 @@ namespace Belsara.ExcelLateBinding
             {
                 if (disposing == true && _excelObject != null)
                 {
-                    Marshal.ReleaseComObject(_excelObject);
+                    ComObject.Release(_excelObject);
                 }
 
                 _excelObject = null;

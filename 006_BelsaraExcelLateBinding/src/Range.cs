@@ -44,7 +44,7 @@ namespace Belsara.ExcelLateBinding
             // Releases only on the first Dispose. Afterwards the field is null, so every member
             // throws NullReferenceException.
             if (!_disposed && disposing && _excelObject != null)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+                ComObject.Release(_excelObject);
 
             if (!_disposed)
                 _excelObject = null;

@@ -48,7 +48,7 @@ namespace Belsara.ExcelLateBinding
 		  bool disposing)
 		{
 			if (!_disposed && disposing && _excelObject != null)
-				System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+				ComObject.Release(_excelObject);
 
 			if (!_disposed)
 				_excelObject = null;

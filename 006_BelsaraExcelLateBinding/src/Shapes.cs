@@ -58,7 +58,7 @@ namespace Belsara.ExcelLateBinding
             // Releases only the Shapes collection. The worksheet is dropped, not disposed, because
             // its owner disposes it.
             if (!_disposed && disposing && _excelObject != null)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelObject);
+                ComObject.Release(_excelObject);
 
             if (!_disposed)
             {

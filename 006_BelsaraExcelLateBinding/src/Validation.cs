@@ -147,7 +147,7 @@ namespace Belsara.ExcelLateBinding
                 {
                     // Only an explicit Dispose releases the reference. Otherwise it is simply
                     // dropped.
-                    Marshal.ReleaseComObject(_excelObject);
+                    ComObject.Release(_excelObject);
                 }
 
                 _excelObject = null;

@@ -111,7 +111,7 @@ namespace Belsara.ExcelLateBinding
                 {
                 }
 
-                Marshal.ReleaseComObject(this._excelObject);
+                ComObject.Release(this._excelObject);
                 this._excelObject = null;
 
                 Dispose();

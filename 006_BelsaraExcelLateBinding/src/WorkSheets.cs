@@ -33,7 +33,7 @@ namespace Belsara.ExcelLateBinding
             {
                 if (disposing == true && _excelObject != null)
                 {
-                    Marshal.ReleaseComObject(_excelObject);
+                    ComObject.Release(_excelObject);
                 }
 
                 _excelObject = null;

@@ -14,12 +14,10 @@ Public Class MainForm
         'アイコンインデックス	
         Public dwAttributes As Integer
         'ファイルの属性値	
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260, _
-        ArraySubType:=UnmanagedType.I1)> _
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> _
         Public szDisplayName As String
         'ファイルが所属するフォルダ名	
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80, _
-        ArraySubType:=UnmanagedType.I1)> _
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> _
         Public szTypeName As String
         '作成元アプリケーション名	
     End Structure
@@ -93,7 +91,7 @@ MyBase.New()
     End Property
 
     Private Sub SetIcon(ByVal pic As System.Windows.Forms.PictureBox, ByVal path As String)
-        If File.Exists(path) Then
+        If File.Exists(path) AndAlso Environment.OSVersion.Platform = PlatformID.Win32NT Then
             'The type of hIcon is IntPtr. It's defined by Icon Structure in .NET framework.
             Dim hIcon As IntPtr
 

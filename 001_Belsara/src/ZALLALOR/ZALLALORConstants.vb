@@ -18,16 +18,6 @@ Public Module ZALLALORConstants
         F = 6   '合計
     End Enum
 
-    '光視環境の結果シートの行（方位順）
-    Public Enum ConstructionDirectionKind
-        北 = 0
-        東
-        南
-        西
-        真上
-        単純
-    End Enum
-
     Public Enum ThermalAreaTypeKeys
         ''' <summary>
         ''' 新基準地域8 has no name in GetAreaName.

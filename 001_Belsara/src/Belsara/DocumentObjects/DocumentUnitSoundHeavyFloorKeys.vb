@@ -181,7 +181,5 @@ Namespace Belsara.DocumentObjects
         ''' DocumentUnitSoundHeavyFloorBlockKeys.
         ''' </summary>
         Offset_木造_天井材_40mmロックウール
-        ' 呼び出し側の別名（項目1から連続）
-        Offset_等価厚さ = Offset_等価厚さ_項目1 : Offset_受音室面積 = Offset_受音室面積_項目1 : Offset_端部拘束条件 = Offset_端部拘束条件_項目1
     End Enum
 End Namespace

@@ -59,7 +59,5 @@ Namespace Belsara.DocumentObjects
         ''' 構造区分5 has no 告示, so the explicit 84 keeps 認定番号 at base + 4, leaving 83 unused.
         ''' </summary>
         Offset_床仕上げ_構造区分5_認定番号 = 84
-        ' 呼び出し側の別名（構造区分1から10ずつ）
-        Offset_床仕上コード = Offset_床仕上げ_構造区分1 : Offset_告示 = Offset_床仕上げ_構造区分1_告示 : Offset_試験 = Offset_床仕上げ_構造区分1_試験 : Offset_認定番号 = Offset_床仕上げ_構造区分1_認定番号
     End Enum
 End Namespace

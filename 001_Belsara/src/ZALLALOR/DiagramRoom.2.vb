@@ -177,7 +177,7 @@ Namespace ZALLALOR
         ''' Matches on BuildingNumberIncludedUnitNumber with VB string equality, not on Text as
         ''' FindRepeatedUnitNumberRoom does.
         ''' </summary>
-        Public Function Contains(ByVal unitNumber As String) As Boolean
+        Public Overloads Function Contains(ByVal unitNumber As String) As Boolean
             Dim result As Boolean = False
             For Each item As DiagramRoom In Me
                 If item.BuildingNumberIncludedUnitNumber = unitNumber Then

@@ -138,9 +138,11 @@ Namespace Belsara.DocumentObjects
             End Get
         End Property
         ' DescriptionGroups の呼び出し側の別名
-        Public Function Item(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
-            Return DescriptionGroups(key)
-        End Function
+        Default Public ReadOnly Property Item(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Get
+                Return DescriptionGroups(key)
+            End Get
+        End Property
         Public Function Items(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
             Return DescriptionGroups(key)
         End Function

@@ -169,4 +169,7 @@ namespace GrapeCity.Win.ElTabelleSheet
     public delegate void EnterEditEventHandler(object sender, EnterEditEventArgs e);
     public delegate void LeaveEditEventHandler(object sender, LeaveEditEventArgs e);
     public delegate void SelectionSizeChangedEventHandler(object sender, SelectionSizeChangedEventArgs e);
+
+    // 吹き出しヒント部品: 本プログラムは宣言するだけで使わない
+    public class RichTip : System.ComponentModel.Component { }
 }

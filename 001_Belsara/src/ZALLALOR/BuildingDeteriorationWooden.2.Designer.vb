@@ -2,7 +2,7 @@ Imports Belsara.UserControlObjects
 
 Namespace ZALLALOR
 Partial Class BuildingDeteriorationWooden
-    Inherits AST.BuildingWorkPageFormBase
+    Inherits BuildingWorkPageFormBase
 
     'メモ: 以下のプロシージャは Windows フォーム デザイナで必要です。
     'Windows フォーム デザイナを使用して変更できます。  

@@ -10,12 +10,6 @@ Partial Public Class BuildingDeteriorationWooden
 
 #Region " Fields "
 
-    ''' <summary>１つを選択するチェックグループを管理するためのマネージャー </summary>
-    Private Property _rankCheckGroupManager As CheckGroupManager
-
-    ''' <summary>１つを選択するチェックグループを管理するためのマネージャー </summary>
-    Private Property _credentialCheckGroupManager As CheckGroupManager
-
 #End Region ' Fields
 
 

@@ -165,7 +165,7 @@ Partial Public Class MainWindow
                         targetUnitGroups.Add(_root.ActiveDocument.UnitFireEscape)
                     End If
                     If _root.ActiveDocument.CheckEvaluationItemSelected(EvaluationItemTypeKeys.火災2_7) = True Then
-                        Dim targetUnitGroup As GroupBase = _root.ActiveDocument(WorkPageKeys.住戸_火災_耐火等級)
+                        Dim targetUnitGroup As GroupDocumentBase = _root.ActiveDocument(WorkPageKeys.住戸_火災_耐火等級)
                         For Each targetGroup As Group In targetUnitGroup.Groups
                             ' Every group on the 耐火等級 page must hold data key 100 or 110, and also
                             ' 200 or 210. The first group missing either pair sets hasErrors and

@@ -321,59 +321,9 @@ Namespace ZALLALOR
             _document.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.表示区町村, _displayTown.Text.Trim())
             _document.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.表示番地, _displayNumber.Text.Trim())
             ' 都市計画区域
-            objectString = ""
-            ' Select Case True takes the first true branch, so 11 and 12 together always give "23"
-            ' whichever is reached first. Sub-option 13 is kept only when neither 11 nor 12 is
-            ' checked: 1 with 13 gives "4", but 1 with 11 and 13 gives "2". With nothing checked,
-            ' an empty string is stored.
-            Select Case True
-                Case _cityPlanArea1.Checked
-                    Select Case True
-                        Case _cityPlanArea11.Checked
-                            objectString = "2"
-                            If _cityPlanArea12.Checked Then objectString = "23"
-                        Case _cityPlanArea12.Checked
-                            objectString = "3"
-                            If _cityPlanArea11.Checked Then objectString = "23"
-                        Case _cityPlanArea13.Checked
-                            objectString = "4"
-                        Case Else
-                            objectString = "1"
-                    End Select
-                Case _cityPlanArea2.Checked
-                    objectString = "5"
-                Case _cityPlanArea3.Checked
-                    objectString = "6"
-            End Select
-            _document.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.都市計画区域, objectString)
+            _document.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.都市計画区域, CityPlanAreaCode())
             ' 防火地域
-            objectString = ""
-            ' This builds the same combined code that RefreshPage decodes; for example 2 with 3
-            ' gives "6". With no box checked, an empty string is stored.
-            Select Case True
-                Case _disasterPrevention1.Checked
-                    Select Case True
-                        Case _disasterPrevention2.Checked
-                            If _disasterPrevention3.Checked Then
-                                objectString = "7"
-                            Else
-                                objectString = "4"
-                            End If
-                        Case _disasterPrevention3.Checked
-                            objectString = "5"
-                        Case Else
-                            objectString = "1"
-                    End Select
-                Case _disasterPrevention2.Checked
-                    If _disasterPrevention3.Checked Then
-                        objectString = "6"
-                    Else
-                        objectString = "2"
-                    End If
-                Case _disasterPrevention3.Checked
-                    objectString = "3"
-            End Select
-            _document.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.防火地域, objectString)
+            _document.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.防火地域, DisasterPreventionCode())
             ' 敷地面積
             _document.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.敷地面積, _lotArea.Text.Trim())
             '建て方
@@ -459,6 +409,66 @@ Namespace ZALLALOR
             ' a number, for example "3階" becomes ".3", which is numeric.
             target = Mid(target, 1, 1)
             Return IsNumeric("." & target)
+        End Function
+
+        ''' <summary>都市計画区域のチェック状態を、文書に保存する値にする</summary>
+        Private Function CityPlanAreaCode() As String
+            Dim objectString As String = ""
+            ' Select Case True takes the first true branch, so 11 and 12 together always give "23"
+            ' whichever is reached first. Sub-option 13 is kept only when neither 11 nor 12 is
+            ' checked: 1 with 13 gives "4", but 1 with 11 and 13 gives "2". With nothing checked,
+            ' an empty string is stored.
+            Select Case True
+                Case _cityPlanArea1.Checked
+                    Select Case True
+                        Case _cityPlanArea11.Checked
+                            objectString = "2"
+                            If _cityPlanArea12.Checked Then objectString = "23"
+                        Case _cityPlanArea12.Checked
+                            objectString = "3"
+                            If _cityPlanArea11.Checked Then objectString = "23"
+                        Case _cityPlanArea13.Checked
+                            objectString = "4"
+                        Case Else
+                            objectString = "1"
+                    End Select
+                Case _cityPlanArea2.Checked
+                    objectString = "5"
+                Case _cityPlanArea3.Checked
+                    objectString = "6"
+            End Select
+            Return objectString
+        End Function
+
+        ''' <summary>防火地域のチェック状態を、文書に保存する値にする</summary>
+        Private Function DisasterPreventionCode() As String
+            Dim objectString As String = ""
+            ' This builds the same combined code that RefreshPage decodes; for example 2 with 3
+            ' gives "6". With no box checked, an empty string is stored.
+            Select Case True
+                Case _disasterPrevention1.Checked
+                    Select Case True
+                        Case _disasterPrevention2.Checked
+                            If _disasterPrevention3.Checked Then
+                                objectString = "7"
+                            Else
+                                objectString = "4"
+                            End If
+                        Case _disasterPrevention3.Checked
+                            objectString = "5"
+                        Case Else
+                            objectString = "1"
+                    End Select
+                Case _disasterPrevention2.Checked
+                    If _disasterPrevention3.Checked Then
+                        objectString = "6"
+                    Else
+                        objectString = "2"
+                    End If
+                Case _disasterPrevention3.Checked
+                    objectString = "3"
+            End Select
+            Return objectString
         End Function
 #End Region
 
@@ -554,6 +564,74 @@ Namespace ZALLALOR
                 _adressPref.ForeColor = If(modified(DocumentApplicationBuildingKeys.地名都道府県, _adressPref.Text), ZALLALORConstants.ForeColorModify, ZALLALORConstants.ForeColorNormal)
             End If
         End Sub
+
+        Private Sub inputBox_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _adressCity.TextChanged, _adressTown.TextChanged, _adressNumber.TextChanged, _displayPref.SelectedIndexChanged, _displayCity.TextChanged, _displayTown.TextChanged, _displayNumber.TextChanged, _lotArea.TextChanged, _constructionArea.TextChanged, _totalArea.TextChanged, _unitAmount.TextChanged, _targetAmount.TextChanged, _tatalHeight.TextChanged, _caughtHeight.TextChanged, _upperFloor.TextChanged, _lowerFloor.TextChanged, _otherItem.TextChanged, _memo.TextChanged
+            If _document.Properties.ProjectFileMode = ProjectFileModeKeys.変更 Then
+                Dim box As Control = DirectCast(sender, Control)
+                box.ForeColor = If(modified(KeyOf(box), box.Text), ZALLALORConstants.ForeColorModify, ZALLALORConstants.ForeColorNormal)
+            End If
+        End Sub
+
+        Private Sub numberBox_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles _lotArea.LostFocus, _constructionArea.LostFocus, _totalArea.LostFocus, _unitAmount.LostFocus, _targetAmount.LostFocus, _tatalHeight.LostFocus, _caughtHeight.LostFocus, _upperFloor.LostFocus, _lowerFloor.LostFocus
+            ' 数値でない入力は消してから、文書に保存する
+            Dim box As TextBox = DirectCast(sender, TextBox)
+            If Not IsNumeric(box.Text) Then box.Text = ""
+            _document.ApplicationBuilding.SetValue(KeyOf(box), box.Text.Trim())
+        End Sub
+
+        Private Sub checkBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _cityPlanArea1.CheckedChanged, _cityPlanArea11.CheckedChanged, _cityPlanArea12.CheckedChanged, _cityPlanArea13.CheckedChanged, _cityPlanArea2.CheckedChanged, _cityPlanArea3.CheckedChanged, _disasterPrevention1.CheckedChanged, _disasterPrevention2.CheckedChanged, _disasterPrevention3.CheckedChanged, _houseApartment.CheckedChanged, _houseTerrace.CheckedChanged, _relation1.CheckedChanged, _relation2.CheckedChanged, _relation3.CheckedChanged, _relation4.CheckedChanged, _areaOwnedHouseCheckBox.CheckedChanged, _noAreaOwnedHouseCheckBox.CheckedChanged
+            Dim box As CheckBox = DirectCast(sender, CheckBox)
+            ' 一つだけ選ぶ項目(都市計画区域、建て方、区分所有住宅の該当)は、ほかのチェックを外す
+            If box.Checked Then
+                For Each group As CheckBox() In New CheckBox()() {New CheckBox() {_cityPlanArea1, _cityPlanArea2, _cityPlanArea3}, New CheckBox() {_houseApartment, _houseTerrace}, New CheckBox() {_areaOwnedHouseCheckBox, _noAreaOwnedHouseCheckBox}}
+                    If Array.IndexOf(group, box) >= 0 Then
+                        For Each other As CheckBox In group
+                            If other IsNot box Then other.Checked = False
+                        Next
+                    End If
+                Next
+            End If
+            If _document.Properties.ProjectFileMode = ProjectFileModeKeys.変更 Then
+                Dim cityPlan As Boolean = modified(DocumentApplicationBuildingKeys.都市計画区域, CityPlanAreaCode())
+                Dim disaster As Boolean = modified(DocumentApplicationBuildingKeys.防火地域, DisasterPreventionCode())
+                Dim residential As Boolean = modified(DocumentApplicationBuildingKeys.建て方, If(_houseApartment.Checked, ResidentialTypeKeys.共同住宅等.ToString(), If(_houseTerrace.Checked, ResidentialTypeKeys.長屋.ToString(), "")))
+                Dim areaOwned As Boolean = modified(DocumentApplicationBuildingKeys.区分所有住宅の該当, If(_areaOwnedHouseCheckBox.Checked, "True", If(_noAreaOwnedHouseCheckBox.Checked, "False", "")))
+                For Each pair As KeyValuePair(Of CheckBox, Boolean) In New Dictionary(Of CheckBox, Boolean) From {
+                    {_cityPlanArea1, cityPlan}, {_cityPlanArea11, cityPlan}, {_cityPlanArea12, cityPlan}, {_cityPlanArea13, cityPlan}, {_cityPlanArea2, cityPlan}, {_cityPlanArea3, cityPlan},
+                    {_disasterPrevention1, disaster}, {_disasterPrevention2, disaster}, {_disasterPrevention3, disaster},
+                    {_houseApartment, residential}, {_houseTerrace, residential}, {_areaOwnedHouseCheckBox, areaOwned}, {_noAreaOwnedHouseCheckBox, areaOwned},
+                    {_relation1, modified(DocumentApplicationBuildingKeys.利用関係_持家, If(_relation1.Checked, "1", ""))},
+                    {_relation2, modified(DocumentApplicationBuildingKeys.利用関係_賃貸, If(_relation2.Checked, "1", ""))},
+                    {_relation3, modified(DocumentApplicationBuildingKeys.利用関係_給与住宅, If(_relation3.Checked, "1", ""))},
+                    {_relation4, modified(DocumentApplicationBuildingKeys.利用関係_分譲住宅, If(_relation4.Checked, "1", ""))}}
+                    pair.Key.ForeColor = If(pair.Value, ZALLALORConstants.ForeColorModify, ZALLALORConstants.ForeColorNormal)
+                Next
+            End If
+        End Sub
+
+        ''' <summary>入力欄の値を保存する文書のキー</summary>
+        Private Function KeyOf(ByVal box As Control) As DocumentApplicationBuildingKeys
+            Select Case True
+                Case box Is _adressCity : Return DocumentApplicationBuildingKeys.地名市区郡
+                Case box Is _adressTown : Return DocumentApplicationBuildingKeys.地名区町村
+                Case box Is _adressNumber : Return DocumentApplicationBuildingKeys.地名番地
+                Case box Is _displayPref : Return DocumentApplicationBuildingKeys.表示都道府県
+                Case box Is _displayCity : Return DocumentApplicationBuildingKeys.表示市区郡
+                Case box Is _displayTown : Return DocumentApplicationBuildingKeys.表示区町村
+                Case box Is _displayNumber : Return DocumentApplicationBuildingKeys.表示番地
+                Case box Is _lotArea : Return DocumentApplicationBuildingKeys.敷地面積
+                Case box Is _constructionArea : Return DocumentApplicationBuildingKeys.建築面積
+                Case box Is _totalArea : Return DocumentApplicationBuildingKeys.延べ面積
+                Case box Is _unitAmount : Return DocumentApplicationBuildingKeys.建物全体
+                Case box Is _targetAmount : Return DocumentApplicationBuildingKeys.評価対象戸数
+                Case box Is _tatalHeight : Return DocumentApplicationBuildingKeys.最高の高さ
+                Case box Is _caughtHeight : Return DocumentApplicationBuildingKeys.最高の軒の高さ
+                Case box Is _upperFloor : Return DocumentApplicationBuildingKeys.地上
+                Case box Is _lowerFloor : Return DocumentApplicationBuildingKeys.地下
+                Case box Is _otherItem : Return DocumentApplicationBuildingKeys.その他必要な事項
+                Case Else : Return DocumentApplicationBuildingKeys.備考
+            End Select
+        End Function
 #End Region
 
     End Class

@@ -257,5 +257,21 @@ Partial Public Class ConfirmResultContainer
 
     Private _initializing As Boolean = False
 
+    ''' <summary>
+    ''' 並び順の選択は住戸の自己評価一覧を表示している間だけ見せ、選んだ順をそのページに伝えます。
+    ''' </summary>
+    Private Sub OnActiveItemChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim page As WorkPage = _root.ActiveDocument.WorkPages.ActiveItem
+        Dim unitPage As ConfirmResultSelfEvaluationUnit = Nothing
+        If page IsNot Nothing Then unitPage = TryCast(page.WorkPageForm, ConfirmResultSelfEvaluationUnit)
+        _orderPanel.Visible = unitPage IsNot Nothing
+        If unitPage IsNot Nothing Then
+            RemoveHandler OrderChanged, AddressOf unitPage.OnOrderChanged
+            _orderRadioButton2.Checked = (_root.ActiveDocument.Properties.RoomOrderType = RoomOrderTypeKeys.住戸番号)
+            _orderRadioButton1.Checked = Not _orderRadioButton2.Checked
+            AddHandler OrderChanged, AddressOf unitPage.OnOrderChanged
+        End If
+    End Sub
+
 End Class
 End Namespace

@@ -1,0 +1,59 @@
+Imports System.Reflection
+Imports Xunit
+Imports ZALLALOR
+Imports Belsara.DocumentObjects
+
+' 申請書「建築物に関する事項」のページを、新規の物件で本物のフォームと文書のまま動かす
+Public Class FormsTests
+
+    Private Shared Function OpenBuildingPage(ByVal window As MainWindow, ByRef root As Root) As WorkPageFormBase
+        window.Show()
+        window.OpenDocument("", True)
+        root = CType(GetType(MainWindow).GetField("_root", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window), Root)
+        Dim page As WorkPage = root.ActiveDocument.WorkPages(WorkPageKeys.申請書_建築物に関する事項)
+        page.Activate()
+        Return page.WorkPageForm
+    End Function
+
+    ' 入力欄からフォーカスが離れたときの処理を起こす
+    Private Shared Sub Leave(ByVal box As TextBox, ByVal text As String)
+        box.Text = text
+        GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub LotAreaIsStoredWhenTheBoxIsLeft()
+        Using window As New MainWindow()
+            Dim root As Root = Nothing
+            Dim form As WorkPageFormBase = OpenBuildingPage(window, root)
+            Leave(CType(form.Controls.Find("_lotArea", True)(0), TextBox), "123.45")
+            Assert.Equal("123.45", root.ActiveDocument.ApplicationBuilding.GetValue(DocumentApplicationBuildingKeys.敷地面積))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AreaThatIsNoNumberIsClearedWhenTheBoxIsLeft()
+        Using window As New MainWindow()
+            Dim root As Root = Nothing
+            Dim form As WorkPageFormBase = OpenBuildingPage(window, root)
+            Dim box As TextBox = CType(form.Controls.Find("_totalArea", True)(0), TextBox)
+            Leave(box, "広い")
+            Assert.Equal("", box.Text)
+            Assert.Equal("", root.ActiveDocument.ApplicationBuilding.GetValue(DocumentApplicationBuildingKeys.延べ面積))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckingTerraceHouseUnchecksApartment()
+        Using window As New MainWindow()
+            Dim root As Root = Nothing
+            Dim form As WorkPageFormBase = OpenBuildingPage(window, root)
+            Dim apartment As CheckBox = CType(form.Controls.Find("_houseApartment", True)(0), CheckBox)
+            Dim terrace As CheckBox = CType(form.Controls.Find("_houseTerrace", True)(0), CheckBox)
+            apartment.Checked = True
+            terrace.Checked = True
+            Assert.False(apartment.Checked)
+        End Using
+    End Sub
+
+End Class

@@ -15,6 +15,17 @@ Public Module ZALLALORConstants
         S = 3   '南
         W = 4   '西
         H = 5   '真上
+        F = 6   '合計
+    End Enum
+
+    '光視環境の結果シートの行（方位順）
+    Public Enum ConstructionDirectionKind
+        北 = 0
+        東
+        南
+        西
+        真上
+        単純
     End Enum
 
     Public Enum ThermalAreaTypeKeys

@@ -11,6 +11,7 @@ Namespace Belsara.DocumentObjects
         住戸番号 = 1
         ''' <summary>タイプ名順</summary>
         タイプ名 = 2
+        タイプ = タイプ名 ' 呼び出し側の別名
     End Enum
     ''' <summary>更新履歴対象の処理</summary>
     Public Enum RevisionHistoryTypeKeys
@@ -362,5 +363,17 @@ Namespace Belsara.DocumentObjects
         After221001
         ''' <summary>適用時期1</summary>
         After230401
+        ' 呼び出し側の別名（同じ適用時期を指す）
+        本申請 = After220220 : 長期使用構造_先行取得 = After220220 : 認定申請時 = After220220 : 変更申請 = After220220 : 区分審査2020年10月以降 = After220220
+        適用時期No3 = After220401 : 完了検査 = After220401
+        After221130 = After221001 : 適用時期No4 = After221001 : _4th = After221001 : 第3期_20220801_変更後 = After221001 : 区分審査2022年10月以降 = After221001
+        完成時申請 = After221001 : 再予備審査 = After221001 : 更新申請 = After221001 : 着工1以降_1年限 = After221001 : 届出時 = After221001
+        平成21年4月 = After221001 : 平成21年度 = After221001 : _2009基準 = After221001 : 新築時_平成22年10月以降 = After221001
+        平成23年7月1日以降 = After221001 : 平成27年1月 = After221001 : 平成28年8月1日 = After221001
+        交付申請後 = After220220 : 工事中 = After220220 : 完了検査申請後 = After221001 : 設計住宅性能評価後_交付まで = After221001 : 竣工等の報告の後 = After221001
     End Enum
+    ''' <summary>印刷のチェック欄に書く文字</summary>
+    Public NotInheritable Class CheckedKeys
+        Public Const [True] As String = ZALLALOR.ZALLALORConstants.ReportMarkChecked
+    End Class
 End Namespace

@@ -40,7 +40,7 @@ Namespace Belsara.DocumentObjects
         Protected _displayItemName As String = ""
 
         ''' <summary>表示項目キー</summary>
-        Protected _displayItemKey As Belsara.ZALLALOR.WorkPageKeys = Belsara.ZALLALOR.WorkPageKeys.None
+        Protected _displayItemKey As ZALLALOR.WorkPageKeys = ZALLALOR.WorkPageKeys.None
 
 
         Public Sub New(ByVal document As Document)
@@ -78,7 +78,7 @@ Namespace Belsara.DocumentObjects
             For Each pair In _dataDictionary
                 ' Empty values are skipped, and the loop stops at the first value where
                 ' InstrExternalStr returns a non-negative index.
-                If (pair.Value.Length > 0) AndAlso (Belsara.ZALLALOR.ZALLALORConstants.InstrExternalStr(pair.Value) >= 0) Then
+                If (pair.Value.Length > 0) AndAlso (ZALLALOR.ZALLALORConstants.InstrExternalStr(pair.Value) >= 0) Then
                     res = True
                     Exit For
                 End If
@@ -137,6 +137,28 @@ Namespace Belsara.DocumentObjects
                 Return _descriptions.Item(key)
             End Get
         End Property
+        ' DescriptionGroups の呼び出し側の別名
+        Public Function Item(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function Items(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function DescriptionItems(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function DescriptionGroup(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function Description(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function DescriptionGroupsList(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
+        Public Function DescriptionDictionary(ByVal key As DescriptionGroupKeys) As Dictionary(Of DescriptionItemKeys, String)
+            Return DescriptionGroups(key)
+        End Function
         ''' <summary>
         ''' 記載者の情報辞書を返します。
         ''' </summary>
@@ -278,7 +300,7 @@ Namespace Belsara.DocumentObjects
                     ' with CInt.
                     Belsara.Utilitys.XmlTools.AppendAttribute(descriptionEle, _keyHeader, CInt(grp.Key).ToString())
                     '記載者の要素に内容を追加
-                    For Each item In grp.Value
+                    For Each item As KeyValuePair(Of DescriptionItemKeys, String) In grp.Value
                         Belsara.Utilitys.XmlTools.AppendAttribute(descriptionEle, _valueHeader & CInt(item.Key).ToString(), item.Value)
                     Next
                 Next
@@ -326,7 +348,7 @@ Namespace Belsara.DocumentObjects
         ''' <remarks>XML要素として保存する際のエレメント名</remarks>
         Public Overridable ReadOnly Property XmlElementName() As String
             Get
-                Return Belsara.ZALLALOR.ZALLALORConstants.CheckXmlElementNameText(DisplayItemName)
+                Return ZALLALOR.ZALLALORConstants.CheckXmlElementNameText(DisplayItemName)
             End Get
         End Property
 
@@ -336,11 +358,11 @@ Namespace Belsara.DocumentObjects
         ''' <value>表示項目キー</value>
         ''' <returns>現在の表示項目キー</returns>
         ''' <remarks>このコレクション項目の表示項目キー</remarks>
-        Public Property DisplayItemKey() As Belsara.ZALLALOR.WorkPageKeys
+        Public Property DisplayItemKey() As ZALLALOR.WorkPageKeys
             Get
                 Return Me._displayItemKey
             End Get
-            Set(ByVal value As Belsara.ZALLALOR.WorkPageKeys)
+            Set(ByVal value As ZALLALOR.WorkPageKeys)
                 _displayItemKey = value
             End Set
         End Property

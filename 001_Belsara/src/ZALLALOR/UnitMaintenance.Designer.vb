@@ -1,7 +1,7 @@
 Namespace ZALLALOR
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class UnitMaintenance
-    Inherits Belsara.AST.UnitWorkPageFormBase
+    Inherits UnitWorkPageFormBase
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -8,7 +8,7 @@ Imports Belsara.FixedDataObjects
 
 Namespace ZALLALOR
 Public Class UnitMaintenance
-    Inherits Belsara.AST.UnitWorkPageFormBase
+    Inherits UnitWorkPageFormBase
 
     Public Sub New()
         InitializeComponent()

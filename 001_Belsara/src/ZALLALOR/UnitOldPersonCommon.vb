@@ -2,7 +2,7 @@ Imports Belsara.UserControlObjects
 
 Namespace ZALLALOR
 Partial Public Class UnitOldPersonCommon
-    Inherits Belsara.UserControlObjects.UnitWorkPageFormBase
+    Inherits UnitWorkPageFormBase
 
 #Region " Windows Form Designer generated code "
 

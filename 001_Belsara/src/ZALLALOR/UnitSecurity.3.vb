@@ -6,7 +6,7 @@ Partial Public Class UnitSecurity
 
     'オフセット用コントロールグループ一覧
     '入口数選択用コントロールグループ
-    Private WithEvents _entranceCheckGroupManager1, _entranceCheckGroupManager2, _entranceCheckGroupManager3, _entranceCheckGroupManager4 As CheckGroupManager
+    Private WithEvents _entranceCheckGroupManager1 As CheckGroupManager
 
     Protected Sub SetData()
         SuspendLayout()

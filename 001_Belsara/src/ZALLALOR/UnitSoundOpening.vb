@@ -86,7 +86,7 @@ Public Class UnitSoundOpening
             rankGroup = Nothing
         Next
         InitializeTabIndex(_workAreaPanel)
-        root.SetHelpTopic(Me, Belsara.FixedDataObjects.HelpTopicIDs.等価損失等級_外壁開口部)
+        root.SetHelpTopic(Me, HelpTopicIDs.等価損失等級_外壁開口部)
     End Sub
 
     Protected Sub SetData()

@@ -185,7 +185,7 @@ Partial Public Class LongTermApplication
                 ' Relies on the declaration order of ApplicationTiming: only timings at or after
                 ' 竣工等の報告の後 touch these checkboxes. Earlier timings leave them as they were.
                 ' Reordering the enum therefore changes which applications get this pair filled.
-                If _document.Properties.TimingOfApplication >= MainDocument.ApplicationTiming.竣工等の報告の後 Then
+                If _document.Properties.TimingOfApplication >= TimingOfApplicationKeys.竣工等の報告の後 Then
                     If .DataDictionary.ContainsKey(DocumentLongTermApplicationKeys.マンションの管理の適正化) Then
                         _4apartmentManageCheckbox.Checked = .GetBoolValue(DocumentLongTermApplicationKeys.マンションの管理の適正化)
                         _4noApartmentManageCheckbox.Checked = Not _4apartmentManageCheckbox.Checked

@@ -424,7 +424,7 @@ Public Class LongTermContainer
             Next
 
             '全体計画認定かどうか調べてグループ分類図をひょうじするかどうか調べる
-            If _root.ActiveDocument.Properties.TimingOfApplication >= Belsara.FixedDataObjects.ApplicationTimeKeys.設計住宅性能評価後_交付まで Then
+            If _root.ActiveDocument.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingOfApplicationKeys.設計住宅性能評価後_交付まで Then
                 If _root.ActiveDocument.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.維持4_4).Selected = True Then
                     ' The ownership flag is stored as text, so it is compared with the string
                     ' "False".

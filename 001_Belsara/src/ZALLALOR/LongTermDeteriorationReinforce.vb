@@ -582,7 +582,7 @@ Namespace ZALLALOR
 
 			' The layout, the loaded keys and the stored keys all follow this flag, which is set
 			' only here from the application timing.
-			Me._isNewFormat = Me._document.Properties.TimingOfApplication >= AST_TimingOfApplication.TimingOfApplication._4th
+			Me._isNewFormat = Me._document.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingOfApplicationKeys._4th
 			If Me._isNewFormat Then
 				' The evaluation credential is editable only when the building deterioration
 				' document already flags its credential as used; in the old format it is always

@@ -365,7 +365,7 @@ Namespace ZALLALOR
 
       ' The layout is fixed by the application timing. It must be set before SetData,
       ' RefleshVisibleState and RefreshEnableState, which all branch on it.
-      _isNewFormat = (_document.Properties.TimingOfApplication >= ConstructionTimings.平成28年8月1日)
+      _isNewFormat = (_document.Properties.TimingOfApplication >= TimingOfApplicationKeys.平成28年8月1日)
       If (_isNewFormat) Then
         ' The evaluation flag is only read here. This page writes the evaluation detail keys but
         ' never this flag.

@@ -447,7 +447,7 @@ Partial Public Class LongTermEarthquake
 
         ' Relies on ApplicationTimingKeys being ordered by date, so every timing from 平成21年4月 on
         ' counts as the new format.
-        Me._isNewFormat = (Me._document.Properties.TimingOfApplication >= ApplicationTimingKeys.平成21年4月)
+        Me._isNewFormat = (Me._document.Properties.TimingOfApplication >= TimingOfApplicationKeys.平成21年4月)
 
         ' Reset before the checks, so an old-format document or a rank of 0 never keeps the
         ' evaluation case from an earlier refresh.

@@ -186,7 +186,7 @@ Public Class LongTermEco
 
         ' Set only here, so WorkPageClosing and StorePage act on the format found at the last
         ' refresh.
-        _isNewFormat = _document.Properties.TimingOfApplication >= ApplicationTimingTypes._2009基準
+        _isNewFormat = _document.Properties.TimingOfApplication >= TimingOfApplicationKeys._2009基準
 
         If _isNewFormat = False Then
             ' The input control list is rebuilt only when the active panel switches between the

@@ -23,7 +23,7 @@ Partial Public Class LongTermEcoThermal
         Me._displayItemKey = WorkPageKeys.長期_省エネ
 
         '表示項目の共通設定を行います.
-        Me.InitializeLongTermForm(DisplayItemTypes.Item(Me._displayItemKey).Note, Me._workAreaPanel)
+        Me.InitializeLongTermForm(FixedDatas.DisplayItemTypes.Item(Me._displayItemKey).Note, Me._workAreaPanel)
 
         '各コントロールに外観設定を行います.
         Me.InitializeControlDesignSettings(Me)
@@ -98,12 +98,12 @@ Partial Public Class LongTermEcoThermal
 
         '熱橋部対策認定書
         '名前
-        Me._heatBridgeCheckBox1.Text = UnitThermalHeatBridgeTypes(UnitThermalHeatBridgeTypeKeys.断熱補強有り).Text
+        Me._heatBridgeCheckBox1.Text = FixedDatas.UnitThermalHeatBridgeTypes(UnitThermalHeatBridgeTypeKeys.断熱補強有り).Text
         Me._heatBridgeCheckBox1.Tag = 1
-        Me._heatBridgeCheckBox2.Text = UnitThermalHeatBridgeTypes(UnitThermalHeatBridgeTypeKeys.除外規定適用).Text
+        Me._heatBridgeCheckBox2.Text = FixedDatas.UnitThermalHeatBridgeTypes(UnitThermalHeatBridgeTypeKeys.除外規定適用).Text
         Me._heatBridgeCheckBox2.Tag = 2
         ' The shared item text is reworded for this long-term page.
-        Me._heatBridgeCheckBox3.Text = UnitThermalHeatBridgeTypes(UnitThermalHeatBridgeTypeKeys.認定書等の活用).Text.Replace("品確法", "長期優良")
+        Me._heatBridgeCheckBox3.Text = FixedDatas.UnitThermalHeatBridgeTypes(UnitThermalHeatBridgeTypeKeys.認定書等の活用).Text.Replace("品確法", "長期優良")
         Me._heatBridgeCheckBox3.Tag = 3
         '認定書チェックボックス
         Me._heatBridgeCredentialCheckManager = New CheckGroupManager

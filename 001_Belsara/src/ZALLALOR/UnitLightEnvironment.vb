@@ -2081,6 +2081,18 @@ Public Class UnitLightEnvironment
         max = 6
     End Enum
 
+    ''' <summary>
+    ''' 結果シートの行（方位別開口面積の配列の添字）
+    ''' </summary>
+    Private Enum ConstructionDirectionKind
+        北
+        東
+        南
+        西
+        真上
+        単純
+    End Enum
+
     Private Enum TotalSheetColumnKeys
         ラベル_合計
         床面積合計

@@ -283,7 +283,7 @@ Public Class UnitSoundHeavyFloorPulseSound
                     ' For a homogeneous slab the mapping is direct: box i is stored at Offset_等価厚さ
                     ' + i - 1. The loop bound is the group's item count. The box names must run
                     ' from 1 to that count without gaps, or GetCheckBoxByName finds no match.
-                    If udoc.GetBoolValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ + i - 1, DocumentUnitSoundHeavyFloorKeys))) = True Then
+                    If udoc.GetBoolValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ_項目1 + i - 1, DocumentUnitSoundHeavyFloorKeys))) = True Then
                         GetCheckBoxByName("_equivalenceWidthCheckBox" & i.ToString(), WorkAreaPanel).Checked = True
                     End If
                 Next
@@ -292,7 +292,7 @@ Public Class UnitSoundHeavyFloorPulseSound
                 For i As Integer = 1 To _roomAreaCheckGroupManager.Items.Count
                     ' Box i is stored at Offset_受音室面積 + i - 1. For example, box 10 (20㎡) is stored
                     ' at Offset_受音室面積 + 9.
-                    If udoc.GetBoolValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_受音室面積 + i - 1, DocumentUnitSoundHeavyFloorKeys))) = True Then
+                    If udoc.GetBoolValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_受音室面積_項目1 + i - 1, DocumentUnitSoundHeavyFloorKeys))) = True Then
                         GetCheckBoxByName("_roomAreaCheckBox" & i.ToString(), WorkAreaPanel).Checked = True
                     End If
                 Next
@@ -309,7 +309,7 @@ Public Class UnitSoundHeavyFloorPulseSound
                     ' Slots are tried from Offset_等価厚さ upward, nine in all (i = 0 to 8). The first
                     ' slot that holds True wins. If none does, searchIndex stays -1 and no
                     ' thickness box is checked.
-                    targetKey = CType(DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ + i, DocumentUnitSoundHeavyFloorKeys)
+                    targetKey = CType(DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ_項目1 + i, DocumentUnitSoundHeavyFloorKeys)
                     If udoc.GetBoolValue(udoc.GetDataKey(_dataBlockKey, targetKey)) = True Then
                         searchIndex = i + 1
                         Exit Do
@@ -367,7 +367,7 @@ Public Class UnitSoundHeavyFloorPulseSound
             For i As Integer = 1 To _terminalBindingConditionCheckGroupManager.Items.Count
                 ' Edge restraint uses the direct index rule for both slab types. Box i, which
                 ' shows i - 1 edges, is stored at Offset_端部拘束条件 + i - 1.
-                If udoc.GetBoolValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_端部拘束条件 + i - 1, DocumentUnitSoundHeavyFloorKeys))) = True Then
+                If udoc.GetBoolValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_端部拘束条件_項目1 + i - 1, DocumentUnitSoundHeavyFloorKeys))) = True Then
                     GetCheckBoxByName("_terminalBindingConditionCheckBox" & i.ToString(), WorkAreaPanel).Checked = True
                 End If
             Next
@@ -484,14 +484,14 @@ Public Class UnitSoundHeavyFloorPulseSound
                 ' This is the same direct index rule as in LoadData. Box i is written to
                 ' Offset_等価厚さ + i - 1.
                 If GetCheckBoxByName("_equivalenceWidthCheckBox" & i.ToString(), WorkAreaPanel).Checked = True Then
-                    udoc.SetValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ + i - 1, DocumentUnitSoundHeavyFloorKeys)), "True")
+                    udoc.SetValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ_項目1 + i - 1, DocumentUnitSoundHeavyFloorKeys)), "True")
                 End If
             Next
 
             '受音室面積
             For i As Integer = 1 To _roomAreaCheckGroupManager.Items.Count
                 If GetCheckBoxByName("_roomAreaCheckBox" & i.ToString(), WorkAreaPanel).Checked = True Then
-                    udoc.SetValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_受音室面積 + i - 1, DocumentUnitSoundHeavyFloorKeys)), "True")
+                    udoc.SetValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_受音室面積_項目1 + i - 1, DocumentUnitSoundHeavyFloorKeys)), "True")
                 End If
             Next
         End If
@@ -515,7 +515,7 @@ Public Class UnitSoundHeavyFloorPulseSound
                         Case 2
                             documentKey = DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ_項目9
                         Case 3, 4, 5, 6, 7, 8, 9
-                            documentKey = CType(DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ + CInt(s) - 3, DocumentUnitSoundHeavyFloorKeys)
+                            documentKey = CType(DocumentUnitSoundHeavyFloorKeys.Offset_等価厚さ_項目1 + CInt(s) - 3, DocumentUnitSoundHeavyFloorKeys)
                     End Select
                     udoc.SetValue(udoc.GetDataKey(_dataBlockKey, documentKey), "True")
                 End If
@@ -539,7 +539,7 @@ Public Class UnitSoundHeavyFloorPulseSound
                         ' ElseIf chain in LoadData.
                         Case 2, 3, 4, 5
                             '2～5
-                            documentKey = CType(DocumentUnitSoundHeavyFloorKeys.Offset_受音室面積 + CInt(s) - 2, DocumentUnitSoundHeavyFloorKeys)
+                            documentKey = CType(DocumentUnitSoundHeavyFloorKeys.Offset_受音室面積_項目1 + CInt(s) - 2, DocumentUnitSoundHeavyFloorKeys)
                         Case 10
                             documentKey = DocumentUnitSoundHeavyFloorKeys.Offset_受音室面積_項目5
                         Case 11
@@ -562,7 +562,7 @@ Public Class UnitSoundHeavyFloorPulseSound
         '端部拘束条件
         For i As Integer = 1 To _terminalBindingConditionCheckGroupManager.Items.Count
             If GetCheckBoxByName("_terminalBindingConditionCheckBox" & i.ToString(), WorkAreaPanel).Checked = True Then
-                udoc.SetValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_端部拘束条件 + i - 1, DocumentUnitSoundHeavyFloorKeys)), "True")
+                udoc.SetValue(udoc.GetDataKey(_dataBlockKey, CType(DocumentUnitSoundHeavyFloorKeys.Offset_端部拘束条件_項目1 + i - 1, DocumentUnitSoundHeavyFloorKeys)), "True")
             End If
         Next
 

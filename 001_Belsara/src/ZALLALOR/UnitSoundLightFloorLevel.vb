@@ -140,11 +140,11 @@ Public Class UnitSoundLightFloorLevel
                 Me._roomNameTextBox.Text = .GetValue(.GetDataKey(Me._dataBlockKey, _
                     Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.基準_衝撃音対策等級))
                 ' Each finishing-material row i (1 to 4) reads its keys at the Offset_ value plus
-                ' (i - 1) * 10. For example, row 3's 告示 flag is at Offset_告示 + 20. SaveData uses
+                ' (i - 1) * 10. For example, row 3's 告示 flag is at Offset_床仕上げ_構造区分1_告示 + 20. SaveData uses
                 ' the same stride, so both loops must change together.
                 For i As Integer = 1 To 4
                     If .GetBoolValue(.GetDataKey(Me._dataBlockKey, _
-                        CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上コード, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys))) = True Then
+                        CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys))) = True Then
                         ' Controls are found by building their names, so the designer names
                         ' _finishingMaterialCheckBoxN, _N_1 to _N_3 and _finishingMaterialTextBoxN
                         ' must stay as they are. A lookup that finds nothing leaves Nothing, and
@@ -152,24 +152,24 @@ Public Class UnitSoundLightFloorLevel
                         Dim Checkli As CheckBox = Me.GetCheckBoxByName("_finishingMaterialCheckBox" + i.ToString, Me.WorkAreaPanel)
                         Checkli.Checked = True
                         If .GetBoolValue(.GetDataKey(Me._dataBlockKey, _
-                            CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_告示, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys))) = True Then
+                            CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_告示, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys))) = True Then
                             Checkli = Me.GetCheckBoxByName("_finishingMaterialCheckBox" + i.ToString + "_1", Me.WorkAreaPanel)
                             Checkli.Checked = True
                         End If
                         If .GetBoolValue(.GetDataKey(Me._dataBlockKey, _
-                            CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_試験, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys))) = True Then
+                            CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_試験, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys))) = True Then
                             Checkli = Me.GetCheckBoxByName("_finishingMaterialCheckBox" + i.ToString + "_2", Me.WorkAreaPanel)
                             Checkli.Checked = True
                         End If
                         If .GetBoolValue(.GetDataKey(Me._dataBlockKey, _
-                            CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_特認, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys))) = True Then
+                            CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_特認, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys))) = True Then
                             Checkli = Me.GetCheckBoxByName("_finishingMaterialCheckBox" + i.ToString + "_3", Me.WorkAreaPanel)
                             Checkli.Checked = True
                             ' The certification number is only read back when the 特認 flag is set,
                             ' matching the condition under which SaveData writes it.
                             Dim Textli As TextBox = Me.GetTextBoxByName("_finishingMaterialTextBox" + i.ToString, Me.WorkAreaPanel)
                             Textli.Text = .GetValue(.GetDataKey(Me._dataBlockKey, _
-                                CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_認定番号, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)))
+                                CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_認定番号, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)))
                         End If
                     End If
                 Next
@@ -199,26 +199,26 @@ Public Class UnitSoundLightFloorLevel
                     Dim createli As CheckBox = Me.GetCheckBoxByName("_finishingMaterialCheckBox" + i.ToString, Me.WorkAreaPanel)
                     If createli.Checked = True Then
                         .SetValue(.GetDataKey(Me._dataBlockKey, _
-                            CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上コード, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), "True")
+                            CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), "True")
                         Dim Checkli As CheckBox = Me.GetCheckBoxByName("_finishingMaterialCheckBox" + i.ToString + "_1", Me.WorkAreaPanel)
                         If Checkli.Checked = True Then
                             .SetValue(.GetDataKey(Me._dataBlockKey, _
-                                CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_告示, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), "True")
+                                CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_告示, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), "True")
                         End If
                         Checkli = Me.GetCheckBoxByName("_finishingMaterialCheckBox" + i.ToString + "_2", Me.WorkAreaPanel)
                         If Checkli.Checked = True Then
                             .SetValue(.GetDataKey(Me._dataBlockKey, _
-                                CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_試験, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), "True")
+                                CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_試験, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), "True")
                         End If
                         Checkli = Me.GetCheckBoxByName("_finishingMaterialCheckBox" + i.ToString + "_3", Me.WorkAreaPanel)
                         If Checkli.Checked = True Then
                             .SetValue(.GetDataKey(Me._dataBlockKey, _
-                                CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_特認, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), "True")
+                                CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_特認, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), "True")
                             Dim Textli As TextBox = Me.GetTextBoxByName("_finishingMaterialTextBox" + i.ToString, Me.WorkAreaPanel)
                             ' An empty certification number is not written.
                             If Textli.Text.Length > 0 Then
                                 .SetValue(.GetDataKey(Me._dataBlockKey, _
-                                    CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_認定番号, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), Textli.Text)
+                                    CType(CType(Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1_認定番号, Integer) + (i - 1) * 10, Belsara.DocumentObjects.DocumentUnitSoundLightFloorKeys)), Textli.Text)
                             End If
                         End If
                     End If

@@ -227,24 +227,20 @@ Partial Public Class UnitThermal
             ' If the text does not parse, TryParse leaves iValue at 0.
             Int32.TryParse(.GetValue(DocumentApplicationBuildingKeys.構造), iValue)
             Select Case iValue
-                Case ConstructionTypeKeys.SRC4階以上12階以下, ConstructionTypeKeys.SRC13階以上25階以下, ConstructionTypeKeys.SRC26階以上, _
-                     ConstructionTypeKeys.RC4階以上12階以下, ConstructionTypeKeys.RC13階以上20階以下, ConstructionTypeKeys.RC21階以上, _
-                     ConstructionTypeKeys.SRC3階以下, ConstructionTypeKeys.RC3階以下
+                Case ConstructionDetailTypeKeys.ＲＣ造_一般, ConstructionDetailTypeKeys.ＲＣ造_プレハブ, ConstructionDetailTypeKeys.ＳＲＣ造
                     Me._selected_RC = True
                 Case ConstructionTypeKeys.None
-                Case ConstructionTypeKeys.S3階以下
+                Case ConstructionDetailTypeKeys.Ｓ造_一般, ConstructionDetailTypeKeys.Ｓ造_プレハブ
                 Case Else
             End Select
 
             iValue = 0
             Int32.TryParse(.GetValue(DocumentApplicationBuildingKeys.一部), iValue)
             Select Case iValue
-                Case ConstructionTypeKeys.SRC4階以上12階以下, ConstructionTypeKeys.SRC13階以上25階以下, ConstructionTypeKeys.SRC26階以上, _
-                     ConstructionTypeKeys.RC4階以上12階以下, ConstructionTypeKeys.RC13階以上20階以下, ConstructionTypeKeys.RC21階以上, _
-                     ConstructionTypeKeys.SRC3階以下, ConstructionTypeKeys.RC3階以下
+                Case ConstructionDetailTypeKeys.ＲＣ造_一般, ConstructionDetailTypeKeys.ＲＣ造_プレハブ, ConstructionDetailTypeKeys.ＳＲＣ造
                     Me._selected_RC = True
                 Case ConstructionTypeKeys.None
-                Case ConstructionTypeKeys.S3階以下
+                Case ConstructionDetailTypeKeys.Ｓ造_一般, ConstructionDetailTypeKeys.Ｓ造_プレハブ
                 Case Else
             End Select
 

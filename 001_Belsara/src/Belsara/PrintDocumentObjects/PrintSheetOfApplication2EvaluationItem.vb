@@ -320,7 +320,7 @@ Public Class PrintSheetOfApplication2EvaluationItem
                 For cCnt = 0 To exSheet.GetCol(cPos)
 
 
-                    exSheet.Cell(startRowNo + writingCout - 1, cCnt).Attr.LineBottom = xlLineStyle.xlLineDouble
+                    exSheet.Cell(startRowNo + writingCout - 1, cCnt).Attr.LineBottom = ExcelCreator.xlLineStyle.xlLineDouble
 
                 Next
 
@@ -422,7 +422,7 @@ Public Class PrintSheetOfApplication2EvaluationItem
                 For cCnt As Integer = 0 To exSheet.GetCol(cPos)
 
 
-                    exSheet.Cell(startRowNo + writingCout - 1, cCnt).Attr.LineBottom = xlLineStyle.xlLineDouble
+                    exSheet.Cell(startRowNo + writingCout - 1, cCnt).Attr.LineBottom = ExcelCreator.xlLineStyle.xlLineDouble
 
                 Next
 
@@ -449,29 +449,29 @@ Public Class PrintSheetOfApplication2EvaluationItem
 
                     exSheet.SetValue(CellKey.通しNo, writingCout, 0, "")
 
-                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.通しNo)).Attr.LineBottom = xlLineStyle.xlNone
+                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.通しNo)).Attr.LineBottom = ExcelCreator.xlLineStyle.xlNone
 
-                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.通しNo)).Attr.LineRight = xlLineStyle.xlNone
+                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.通しNo)).Attr.LineRight = ExcelCreator.xlLineStyle.xlNone
                     '空白を表示
 
-                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.タイプ名)).Attr.LineLeft = xlLineStyle.xlNone
+                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.タイプ名)).Attr.LineLeft = ExcelCreator.xlLineStyle.xlNone
 
                     exSheet.SetValue(CellKey.防犯10_1, writingCout, 0, "")
 
-                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineBottom = xlLineStyle.xlNone
+                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineBottom = ExcelCreator.xlLineStyle.xlNone
 
-                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineLeft = xlLineStyle.xlNone
+                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineLeft = ExcelCreator.xlLineStyle.xlNone
 
-                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.高齢9_2)).Attr.LineRight = xlLineStyle.xlNone
+                    exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.高齢9_2)).Attr.LineRight = ExcelCreator.xlLineStyle.xlNone
 
                     If isUsedNewTable Then
                         exSheet.SetValue(CellKey.長期要否, writingCout, 0, "")
 
-                        exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.長期要否)).Attr.LineBottom = xlLineStyle.xlNone
+                        exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.長期要否)).Attr.LineBottom = ExcelCreator.xlLineStyle.xlNone
 
-                        exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.長期要否)).Attr.LineBottom = xlLineStyle.xlNone
-                        exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.長期要否)).Attr.LineLeft = xlLineStyle.xlNone
-                        exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineRight = xlLineStyle.xlNone
+                        exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.長期要否)).Attr.LineBottom = ExcelCreator.xlLineStyle.xlNone
+                        exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.長期要否)).Attr.LineLeft = ExcelCreator.xlLineStyle.xlNone
+                        exSheet.Cell(startRowNo + writingCout, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineRight = ExcelCreator.xlLineStyle.xlNone
                     End If
 
                 End If
@@ -496,8 +496,8 @@ Public Class PrintSheetOfApplication2EvaluationItem
                 '項目名の部分は罫線を開放する
                 For ii3 As Integer = attcolStart To attcolEnd
 
-                    exSheet.Cell((startRowNo + writingCout), ii3).Attr.LineBottom = CType(117440512, xlLineStyle)
-                    exSheet.Cell((startRowNo + writingCout + 1), ii3).Attr.LineTop = xlLineStyle.xlNone
+                    exSheet.Cell((startRowNo + writingCout), ii3).Attr.LineBottom = CType(117440512, ExcelCreator.xlLineStyle)
+                    exSheet.Cell((startRowNo + writingCout + 1), ii3).Attr.LineTop = ExcelCreator.xlLineStyle.xlNone
 
                 Next
 
@@ -505,16 +505,16 @@ Public Class PrintSheetOfApplication2EvaluationItem
                 ' column.
                 For ii3 As Integer = 0 To exSheet.GetCol(cPos)
 
-                    exSheet.Cell(startRowNo + writingCout + newLine - 1, ii3).Attr.LineBottom = xlLineStyle.xlLineDouble
+                    exSheet.Cell(startRowNo + writingCout + newLine - 1, ii3).Attr.LineBottom = ExcelCreator.xlLineStyle.xlLineDouble
 
                 Next
 
                 ' Double left and right edges for every footer row.
                 For ii As Integer = 0 To newLine - 1
 
-                    exSheet.Cell(startRowNo + writingCout + ii, exSheet.GetCol(CellKey.通しNo)).Attr.LineLeft = xlLineStyle.xlLineDouble
+                    exSheet.Cell(startRowNo + writingCout + ii, exSheet.GetCol(CellKey.通しNo)).Attr.LineLeft = ExcelCreator.xlLineStyle.xlLineDouble
 
-                    exSheet.Cell(startRowNo + writingCout + ii, exSheet.GetCol(cPos)).Attr.LineRight = xlLineStyle.xlLineDouble
+                    exSheet.Cell(startRowNo + writingCout + ii, exSheet.GetCol(cPos)).Attr.LineRight = ExcelCreator.xlLineStyle.xlLineDouble
                 Next
 
                 exSheet.Cell(startRowNo + writingCout, attcolStart).Attr.PosHorz = xlPosHorz.xlPosCenter

@@ -145,7 +145,7 @@ Namespace Belsara.PrintDocumentObjects
         ''' 親の本
         ''' </summary>
         ''' <remarks></remarks>
-        Private _parentBookObject As Belsara.DocumentObjects.PrintDocumentBase
+        Private _parentBookObject As Belsara.PrintDocumentObjects.PrintDocumentBase
 
         ''' <summary>1ページ両面目のデータ数</summary>
         Private _recordsOfPage1 As Int32

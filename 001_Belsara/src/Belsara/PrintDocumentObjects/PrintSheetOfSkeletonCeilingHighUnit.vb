@@ -154,7 +154,7 @@ Namespace Belsara.PrintDocumentObjects
 								exSheet.SetValueByAddress(headOfPageRowForMove + intLineCount, r, "")
 							Next
 							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount - 1), sectionRangeRightCol, (headOfPageRowForMove + intLineCount - 1)).Attr.LineTop = 0
-							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount - 1), sectionRangeRightCol, (headOfPageRowForMove + intLineCount - 1)).Attr.LineBottom = CType(16777216, xlLineStyle)
+							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount - 1), sectionRangeRightCol, (headOfPageRowForMove + intLineCount - 1)).Attr.LineBottom = CType(16777216, ExcelCreator.xlLineStyle)
 
 						End If
 						exSheet.SetValue(CellKeys.ナンバー, intLineCount, 0, (ownHouseCount + 1).ToString())
@@ -170,7 +170,7 @@ Namespace Belsara.PrintDocumentObjects
 						If 層数 > 1 Then
 							exSheet.XlBook.RowCopy(headOfPageRowForMove - 1, headOfPageRowForMove + intLineCount)
 							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount), sectionRangeRightCol, (headOfPageRowForMove + intLineCount)).Attr.LineTop = 0
-							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount), sectionRangeRightCol, (headOfPageRowForMove + intLineCount)).Attr.LineBottom = CType(16777216, xlLineStyle)
+							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount), sectionRangeRightCol, (headOfPageRowForMove + intLineCount)).Attr.LineBottom = CType(16777216, ExcelCreator.xlLineStyle)
 							For r As Integer = 1 To 27
 								exSheet.SetValueByAddress(headOfPageRowForMove + intLineCount + 1, r, "")
 							Next
@@ -180,7 +180,7 @@ Namespace Belsara.PrintDocumentObjects
 						If 層数 > 2 Then
 							exSheet.XlBook.RowCopy(headOfPageRowForMove - 1, headOfPageRowForMove + intLineCount + 1)
 							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount + 1), sectionRangeRightCol, (headOfPageRowForMove + intLineCount + 1)).Attr.LineTop = 0
-							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount + 1), sectionRangeRightCol, (headOfPageRowForMove + intLineCount + 1)).Attr.LineBottom = CType(16777216, xlLineStyle)
+							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount + 1), sectionRangeRightCol, (headOfPageRowForMove + intLineCount + 1)).Attr.LineBottom = CType(16777216, ExcelCreator.xlLineStyle)
 							For r As Integer = 1 To 27
 								exSheet.SetValueByAddress(headOfPageRowForMove + intLineCount + 2, r, "")
 							Next
@@ -190,7 +190,7 @@ Namespace Belsara.PrintDocumentObjects
 						If 層数 > 3 Then
 							exSheet.XlBook.RowCopy(headOfPageRowForMove - 1, headOfPageRowForMove + intLineCount + 2)
 							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount + 2), sectionRangeRightCol, (headOfPageRowForMove + intLineCount + 2)).Attr.LineTop = 0
-							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount + 2), sectionRangeRightCol, (headOfPageRowForMove + intLineCount + 2)).Attr.LineBottom = CType(16777216, xlLineStyle)
+							exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount + 2), sectionRangeRightCol, (headOfPageRowForMove + intLineCount + 2)).Attr.LineBottom = CType(16777216, ExcelCreator.xlLineStyle)
 							For r As Integer = 1 To 27
 								exSheet.SetValueByAddress(headOfPageRowForMove + intLineCount + 3, r, "")
 							Next
@@ -205,12 +205,12 @@ Namespace Belsara.PrintDocumentObjects
 								exSheet.XlBook.Pos(p, 隙間削除行1, p, 隙間削除行2 - 1).Attr.LineBottom = 0
 							Next
 							For p As Integer = 4 To 24
-								exSheet.XlBook.Pos(p, 隙間削除行1, p, 隙間削除行2 - 1).Attr.LineBottom = CType(117440512, xlLineStyle)
+								exSheet.XlBook.Pos(p, 隙間削除行1, p, 隙間削除行2 - 1).Attr.LineBottom = CType(117440512, ExcelCreator.xlLineStyle)
 							Next
 							For p As Integer = 25 To 26
 								exSheet.XlBook.Pos(p, 隙間削除行1, p, 隙間削除行2 - 1).Attr.LineBottom = 0
 							Next
-							exSheet.XlBook.Pos(27, 隙間削除行1, 27, 隙間削除行2 - 1).Attr.LineBottom = CType(117440512, xlLineStyle)
+							exSheet.XlBook.Pos(27, 隙間削除行1, 27, 隙間削除行2 - 1).Attr.LineBottom = CType(117440512, ExcelCreator.xlLineStyle)
 						End If
 						Dim rec As New [record]
 						' A record must match on both unit name and storey count; with no match,
@@ -287,7 +287,7 @@ Namespace Belsara.PrintDocumentObjects
 				End If
 			Next
 			' Closes the table with a different bottom line under the last written row.
-			exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount - 2), sectionRangeRightCol, (headOfPageRowForMove + intLineCount - 2)).Attr.LineBottom = CType(33554432, xlLineStyle)
+			exSheet.XlBook.Pos(sectionRangeLeftCol, (headOfPageRowForMove + intLineCount - 2), sectionRangeRightCol, (headOfPageRowForMove + intLineCount - 2)).Attr.LineBottom = CType(33554432, ExcelCreator.xlLineStyle)
 			Dim 注釈1_1 As String = "※1　異なる躯体天井高がある場合は、床面積の1/2が該当する空間の内法高さとする"
 			Dim 注釈1_2 As String = "※2　躯体天井高より低い部分がある場合は、その最も低い部分の空間の内法高さと部位（梁、傾斜屋根等）を記入する"
 			Dim 注釈1_3 As String = "※3　対象住戸及び上階の床面と基準とするＦＬ又はＳＬとのレベル差を記入する"

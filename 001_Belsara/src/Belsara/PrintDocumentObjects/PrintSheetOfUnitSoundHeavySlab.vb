@@ -1,3 +1,6 @@
+Imports Belsara.DocumentObjects
+Imports ZALLALOR
+
 Namespace Belsara.PrintDocumentObjects
     ''' <summary>
     ''' 住戸シート_音環境他 8-1ロ

@@ -196,7 +196,7 @@ Namespace Belsara.PrintDocumentObjects
                         ' createTempSheet wrote. If a title is missing, its position stays 0 and
                         ' the row counts below are worked out from 0.
                         For i As Integer = 1 To sheet.PageRows
-                            If sheet.Cell(i, 0).Value IsNot Nothing Then
+                            If sheet.Cell(i, 1).Value IsNot Nothing Then
                                 Dim sectionText = sheet.Cell(i, 1).Value.ToString
                                 Select Case sectionText
                                     Case _deteriorationTitle

@@ -1692,7 +1692,7 @@ Namespace Belsara.PrintDocumentObjects
         ''' isSubType alone still decides whether the fire, maintenance and renewal parts are
         ''' written.
         ''' </summary>
-        Public Sub New(ByVal printDocumentOfbuilding As PrintDocumentBase, ByVal pageNumber As PrintSheetBase.PageNumber, ByVal isSubType As Boolean, Optional ByVal rcSubSteel As Boolean = False)
+        Public Sub New(ByVal printDocumentOfbuilding As PrintDocumentBase, ByVal pageNumber As PrintSheetBase.PageNumber, Optional ByVal isSubType As Boolean = False, Optional ByVal rcSubSteel As Boolean = False)
             MyBase.New(printDocumentOfbuilding, pageNumber)
             _isSubType = isSubType
             _rcSubSteel = rcSubSteel

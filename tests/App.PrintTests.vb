@@ -1,0 +1,97 @@
+Imports System.IO
+Imports Belsara.DocumentObjects
+Imports Belsara.PrintDocumentObjects
+Imports NPOI.HSSF.UserModel
+Imports NPOI.SS.UserModel
+Imports Xunit
+
+' 印刷書類：文書に値を入れて CreateFile し、出来た .xls をテンプレートの "#キー" の位置で読み返す
+Public Class PrintTests
+
+    ' 新規作成と同じく、ルートに開いた文書を一つ用意する
+    Private Shared Function NewDocument() As Document
+        Dim root As New ZALLALOR.Root()
+        root.AppConfig = New ZALLALOR.AppConfig(Path.Combine(Path.GetTempPath(), "PrintTests"))
+        root.TemporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
+        root.Documents = New Documents(root)
+        Dim doc As Document = root.Documents.Add()
+        root.Documents.ActiveItem = doc
+        doc.Properties.SubjectName = "テスト邸"
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地名都道府県, "東京都")
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地名市区郡, "千代田区")
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地名番地, "1-1")
+        Return doc
+    End Function
+
+    ' シートを一枚選んで CreateFile し、出来たブックのそのシートを返す
+    Private Shared Function CreateFile(ByVal book As PrintDocumentBase, ByVal sheet As PrintSheetBase) As ISheet
+        book.SelectedSheets.Add(sheet)
+        Dim outPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
+        Assert.True(book.CreateFile(outPath))
+        book.OwnerCollection.Dispose()
+        Using fs As FileStream = File.OpenRead(outPath)
+            Return New HSSFWorkbook(fs).GetSheet(sheet.SheetName)
+        End Using
+    End Function
+
+    ' テンプレートのそのシートで "#key" のあったセルの、出力での表示値
+    Private Shared Function ValueAt(ByVal book As PrintDocumentBase, ByVal output As ISheet, ByVal key As Integer) As String
+        Using fs As FileStream = File.OpenRead(book.TemplateFilePath)
+            For Each row As IRow In New HSSFWorkbook(fs).GetSheet(output.SheetName)
+                For Each cell As ICell In row
+                    If cell.ToString() = "#" & key Then
+                        Return New DataFormatter().FormatCellValue(output.GetRow(cell.RowIndex).GetCell(cell.ColumnIndex))
+                    End If
+                Next
+            Next
+        End Using
+        Throw New KeyNotFoundException("#" & key)
+    End Function
+
+    <Fact>
+    Public Sub ApplicationFormFirstSideHoldsApplicantAndApplyDate()
+        Dim doc As Document = NewDocument()
+        doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.申請者会社名, "テスト建設株式会社")
+        doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.申請者氏名, "山田太郎")
+        doc.Properties.ApplyDate = "2024/05/01"
+        Dim book As New PrintDocumentOfApplication(New PrintDocumentCollection(doc))
+        Dim sheet As ISheet = CreateFile(book, New PrintSheetOfApplication1New(book, New PrintSheetBase.PageNumber))
+        Assert.Equal("テスト建設株式会社", ValueAt(book, sheet, 1020))
+        Assert.Equal("山田太郎", ValueAt(book, sheet, 1030))
+        Assert.Equal("2024", ValueAt(book, sheet, 1000))
+        Assert.Equal("5", ValueAt(book, sheet, 1001))
+    End Sub
+
+    <Fact>
+    Public Sub BuildingDescriptionCoverJoinsTheAddressAndNamesTheRater()
+        Dim doc As Document = NewDocument()
+        doc.Properties.RaterName = "評価太郎"
+        Dim book As New PrintDocumentOfBuilding(New PrintDocumentCollection(doc))
+        Dim sheet As ISheet = CreateFile(book, New PrintSheetOfBuildingCover(book, New PrintSheetBase.PageNumber))
+        Assert.Equal("テスト邸", ValueAt(book, sheet, 1100))
+        Assert.Equal("東京都千代田区1-1", ValueAt(book, sheet, 1200))
+        Assert.Equal("評価太郎", ValueAt(book, sheet, 1400))
+    End Sub
+
+    <Fact>
+    Public Sub UnitDescriptionCoverHoldsTheDesigner()
+        Dim doc As Document = NewDocument()
+        doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.設計者事務所名, "テスト設計事務所")
+        doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.設計者氏名, "設計花子")
+        Dim book As New PrintDocumentOfUnit(New PrintDocumentCollection(doc))
+        Dim sheet As ISheet = CreateFile(book, New PrintSheetOfUnitCover(book, New PrintSheetBase.PageNumber))
+        Assert.Equal("テスト設計事務所", ValueAt(book, sheet, 1300))
+        Assert.Equal("設計花子", ValueAt(book, sheet, 1310))
+    End Sub
+
+    <Fact>
+    Public Sub EvaluationListCountsUnitsAgainstTheWholeBuilding()
+        Dim doc As Document = NewDocument()
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "12")
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.建物全体, "40")
+        Dim book As New PrintDocumentOfEvaluation(New PrintDocumentCollection(doc))
+        Dim sheet As ISheet = CreateFile(book, New PrintSheetOfEvaluation(book, New PrintSheetBase.PageNumber))
+        Assert.Equal("テスト邸", ValueAt(book, sheet, 100))
+        Assert.Equal("12 / 40", ValueAt(book, sheet, 104))
+    End Sub
+End Class

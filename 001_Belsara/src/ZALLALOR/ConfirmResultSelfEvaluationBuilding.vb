@@ -105,6 +105,13 @@ Public Class ConfirmResultSelfEvaluationBuilding
     End Property
 #End Region
 #Region "WorkPageFormBase"
+    Public Sub New(ByVal root As Root, ByVal containerKeyValue As WorkPageContainerKeys)
+        MyBase.New(root, containerKeyValue)
+        InitializeComponent()
+        _confirmResultMode = ConfirmResultModeKeys.通常
+        root.SetHelpTopic(Me, HelpTopicIDs.自己評価一覧_住棟)
+    End Sub
+
     Public Overrides Sub RefreshPage()
         MyBase.RefreshPage()
 

@@ -27,6 +27,14 @@ Public Class ConfirmResultSelfEvaluationUnit
 
 #Region "Class Initializing"
 
+    Public Sub New(ByVal root As Root, ByVal containerKeyValue As WorkPageContainerKeys)
+        MyBase.New(root, containerKeyValue)
+        InitializeComponent()
+        _confirmResultMode = ConfirmResultModeKeys.通常
+        _baseRowHeight = Belsara.ElTabelle.EditManager.BaseRowHeight
+        root.SetHelpTopic(Me, HelpTopicIDs.自己評価一覧_住戸)
+    End Sub
+
     ' Definition key of column.
     Private Enum ColumnKeys
         ''' <summary>

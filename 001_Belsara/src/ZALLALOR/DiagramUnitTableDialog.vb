@@ -5,6 +5,7 @@ Imports Belsara.DocumentObjects
 Imports GrapeCity.Win.ElTabelleSheet
 Imports Belsara.ElTabelle
 Imports Belsara.DialogObjects
+Imports Belsara.FixedDataObjects
 
 Namespace ZALLALOR
 ''' <summary>

@@ -275,7 +275,7 @@ Public Class SelectDisplayItemDialog
             ' From the completion-inspection stage on, this cell is disabled and the next cell's
             ' text is cleared. This is the same stage at which LoadData locks the 5-1/5-2
             ' selection columns instead of giving them the thermal color.
-            If root.ActiveDocument.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingsOfJudge.完了検査申請後 Then
+            If root.ActiveDocument.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingOfApplicationKeys.完了検査申請後 Then
                 .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(3, 0, 3, 0), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
                 .Item(4, 0).Text = ""
             Else
@@ -298,7 +298,7 @@ Public Class SelectDisplayItemDialog
         ' long-term check is needed. When False, those columns stay hidden and SaveData skips all
         ' long-term handling.
         If _targetDoc.Properties.ProjectFileMode = Belsara.DocumentObjects.ProjectFileModeKeys.変更 AndAlso _
-            _targetDoc.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingsOfJudge.交付申請後 AndAlso _
+            _targetDoc.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingOfApplicationKeys.交付申請後 AndAlso _
             _targetDoc.ApplicationSummary IsNot Nothing AndAlso _
              _targetDoc.ApplicationSummary.GetBoolValue(Belsara.DocumentObjects.DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否) Then
             _canLongTerm = True
@@ -1000,7 +1000,7 @@ Public Class SelectDisplayItemDialog
                     ' completion-inspection stage on. Before that they get the normal summary.
                     If chkk = ColKeys.住戸5_1_選択 OrElse chkk = ColKeys.住戸5_2_選択 Then
                         ' 温熱断熱・一次には温熱設定、リードオンリーは設定しない
-                        If Root.ActiveDocument.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingsOfJudge.完了検査申請後 Then
+                        If Root.ActiveDocument.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingOfApplicationKeys.完了検査申請後 Then
                             ' ただし、完了申請以降なら出来る。
                             .Item(i, 0).Value = True
                             .Item(i, 0).Lock = True
@@ -1133,7 +1133,7 @@ Public Class SelectDisplayItemDialog
             ' From the completion-inspection stage on, the 5-1/5-2 selection columns are locked
             ' and drawn as required. Before that they stay editable in the thermal color, and the
             ' OK button only demands that each dwelling keeps at least one of the two.
-            If Root.ActiveDocument.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingsOfJudge.完了検査申請後 Then ' 温熱5-1.5-2の選択列は完了検査申請の時だけ選択必須色
+            If Root.ActiveDocument.Properties.TimingOfApplication >= Belsara.DocumentObjects.TimingOfApplicationKeys.完了検査申請後 Then ' 温熱5-1.5-2の選択列は完了検査申請の時だけ選択必須色
                 .Columns(CInt(ColKeys.住戸5_1_選択)).Lock = True
                 .Columns(CInt(ColKeys.住戸5_1_選択)).BackColor = _mustCellColor
                 .Columns(CInt(ColKeys.住戸5_2_選択)).Lock = True

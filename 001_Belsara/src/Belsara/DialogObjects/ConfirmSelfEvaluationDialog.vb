@@ -24,16 +24,23 @@ Public Class ConfirmSelfEvaluationDialog
     Private _buildingSheet As Sheet
 #End Region
 
+    Public Sub New(ByVal root As ZALLALOR.Root)
+        MyBase.New(root)
+        InitializeComponent()
+        Me.Size = Root.AppConfig.GetFormSize(Me)
+        Root.AppConfig.SetFormPosInScreen(Me)
+    End Sub
+
 #Region "イベント"
     Private Sub _closeButton_Click(sender As System.Object, e As System.EventArgs) Handles _closeButton.Click
         Me.Close()
     End Sub
 
-    Private Sub ConfirmSelfEvaluationDialog_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub ConfirmSelfEvaluationDialog_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Root.AppConfig.SetFormBounds(Me)
     End Sub
 
-    Private Sub ConfirmSelfEvaluationDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConfirmSelfEvaluationDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' A tab control raises no SelectedIndexChanged for its initial tab, so this call sets the
         ' help topic and panel state for tab 0.
         _mainTabControl_SelectedIndexChanged(_mainTabControl, New System.EventArgs())

@@ -198,10 +198,12 @@ Public Class OptionDialog
 
 #Region " Dialog Initialize "
     ''' <summary>OptionDialogオブジェクトの新しいインスタンスを初期化します</summary>
-    Public Sub New()
+    Public Sub New(ByVal root As ZALLALOR.Root)
+        MyBase.New(root)
 
         ' この呼び出しは、Windows フォーム デザイナで必要です。
         InitializeComponent()
+        AddHandler tabControl.SelectedIndexChanged, AddressOf tabControl_SelectedIndexChanged
 
         '色見本用の画像サイズ設定
         Me.colorImageSize = New Size(Me.colorImageList.ImageSize.Width - Me.colorImageList.ImageSize.Width \ 3, Me.colorImageList.ImageSize.Height - Me.colorImageList.ImageSize.Height \ 6)

@@ -393,7 +393,7 @@ Namespace ZALLALOR
 		''' <summary>
 		''' 入力ウィンドウが閉じるときのイベントハンドラ
 		''' </summary>
-		Private Sub _containerWindow_CloseContainerEvent()
+		Private Sub _containerWindow_CloseContainerEvent() Handles _containerWindow.CloseContainerEvent
 			' Clearing the field after disposal marks the input window as gone, and the menu is
 			' shown again.
 			_containerWindow.Close()

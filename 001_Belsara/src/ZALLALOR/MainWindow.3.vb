@@ -125,6 +125,7 @@ Partial Public Class MainWindow
             Me._menuUnitOldPersonCommonButton.Tag = Me._root.Commands.Unit_OldPersonCommon
             Me._menuUnitSecurityButton.Tag = Me._root.Commands.Unit_Security
             Me._menuUnitSoundButton.Tag = Me._root.Commands.Unit_SoundHeavyFloor
+            Me._menuLongTermButton.Tag = Me._root.Commands.LongTerm_Deterioration
 
         Else
             Me._importDesignDocumentButton.Visible = False

@@ -15,6 +15,25 @@ Namespace ZALLALOR
         Public Property EditMode As EditModeKeys = EditModeKeys.None
         Public Property CurrentHelpTopicID As HelpTopicIDs = HelpTopicIDs.none
 
+        ' 起動: 設定、一時ファイル、物件、コマンド、ダイアログ、ユーザーマスター、ヘルプ、既定のプリンターの順に作る
+        Public Sub New()
+            Dim folder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), Constants.ProductShortName)
+            IO.Directory.CreateDirectory(folder)
+            AppConfig = New AppConfig(folder)
+            TemporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
+            Documents = New Belsara.DocumentObjects.Documents(Me)
+            Commands = New Belsara.CommandObjects.Commands(Me)
+            Dialogs = New Belsara.DialogObjects.Dialogs(Me)
+            CommonData = New Belsara.CommonDataObjects.CommonDatas(Me).Add()
+            Dim commonFile As String = IO.Path.Combine(AppConfig.CommonFilePath, Belsara.CommonDataObjects.CommonData.CommonFileName & Belsara.CommonDataObjects.CommonData.DefaultFileExtension)
+            If Not CommonData.Open(commonFile) AndAlso Not IO.File.Exists(commonFile) Then
+                IO.Directory.CreateDirectory(AppConfig.CommonFilePath)
+                CommonData.Save()
+            End If
+            HelpProvider = New HelpProvider()
+            ActivePrinterName = New Drawing.Printing.PrinterSettings().PrinterName
+        End Sub
+
         Public ReadOnly Property ActiveDocument() As Belsara.DocumentObjects.Document
             Get
                 Return Documents.ActiveItem

@@ -187,6 +187,7 @@ Namespace Belsara.CommandObjects
             Me.ConfirmResult_SelfEvaluation_Building = New WorkPageCommand(Me, My.Resources.届出書, ZALLALOR.WorkPageKeys.結果確認_自己評価一覧_住棟)
             Me.ConfirmResult_SelfEvaluation_Unit = New WorkPageCommand(Me, My.Resources.届出書, ZALLALOR.WorkPageKeys.結果確認_自己評価一覧_住戸)
             Me.ConfirmResult_Print = New WorkPageCommand(Me, My.Resources.届出書, ZALLALOR.WorkPageKeys.結果確認_印刷)
+            Me.ConfirmResult_ExcelOutput = New WorkPageCommand(Me, My.Resources.届出書, ZALLALOR.WorkPageKeys.結果確認_印刷)
 
             Me.OptionCom = New OptionCommand(Me, Nothing)
             Me.Help = New HelpCommand(Me, My.Resources.Help)
@@ -204,6 +205,7 @@ Namespace Belsara.CommandObjects
             Me._workPageCommandCollection.Add(ZALLALOR.WorkPageKeys.申請書_建築物に関する事項, Me.Application_Building)
             Me._workPageCommandCollection.Add(ZALLALOR.WorkPageKeys.申請書_申請する工事の概要, Me.Application_Construction)
             Me._workPageCommandCollection.Add(ZALLALOR.WorkPageKeys.申請書_地盤の液状化に関する情報提供_申出書, Me.Application_Liquefaction)
+            Me._workPageCommandCollection.Add(ZALLALOR.WorkPageKeys.住戸構成図, Me.UnitDiagram)
 
             Me._workPageCommandCollection.Add(ZALLALOR.WorkPageKeys.住棟_構造, Me.Building_Struct)
             Me._workPageCommandCollection.Add(ZALLALOR.WorkPageKeys.住棟_火災_耐火等級, Me.Building_Fire)

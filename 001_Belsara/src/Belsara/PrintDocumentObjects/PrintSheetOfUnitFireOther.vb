@@ -93,7 +93,7 @@ Namespace Belsara.PrintDocumentObjects
 					If _document.Properties.ProjectFileMode = ProjectFileModeKeys.変更 Then
 						print = False
 						For Each ul In unitGroup.UnitList
-							For Each ms In _document.ModifyRooms
+							For Each ms As ModifyRoom In _document.ModifyRooms
 								If Not ms.CurrentRoom Is Nothing Then
 									If ul.Text = ms.CurrentRoom.Text Then
 										print = True

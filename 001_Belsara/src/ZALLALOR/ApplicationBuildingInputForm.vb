@@ -141,10 +141,10 @@ Partial Public Class ApplicationBuilding
                 End If
             End If
 
-            ' The remarks choice is required only when a remarks entry exists, long-term-use
+            ' The remarks choice is required only when the long-term-use entry exists, long-term-use
             ' confirmation is needed, the application is at completion or later, and neither
             ' checkbox is ticked.
-            If _document.ApplicationSummary.DataDictionary.ContainsKey(CInt(DocumentApplicationSummaryKeys.備考)) AndAlso _
+            If _document.ApplicationSummary.DataDictionary.ContainsKey(CInt(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否)) AndAlso _
                 _document.ApplicationSummary.GetBoolValue(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否) AndAlso _
                 _document.Properties.TimingOfApplication >= TimingOfApplicationKeys.完成時申請 AndAlso _
                 Not _areaOwnedHouseCheckBox.Checked AndAlso _

@@ -684,7 +684,7 @@ Public Class ConfirmResultSelfEvaluationUnit
 
                                     ' 修正履歴をよみとる
                                     Dim wptype As WorkPageKeys = currentSelfEvaluationTable.GetWorkPageKeyFromSelfEvaluationItemKey(key)
-                                    Dim workPage As GroupDocumentBase = Me._document.Item(wptype)
+                                    Dim workPage As GroupDocumentBase = Me._document.GetUnitDocumentFromWorkPageKey(wptype)
                                     If workPage IsNot Nothing Then
                                         Dim grps As GroupCollection = workPage.Groups
                                         If grps IsNot Nothing Then

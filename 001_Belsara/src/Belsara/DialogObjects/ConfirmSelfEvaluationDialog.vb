@@ -29,6 +29,30 @@ Public Class ConfirmSelfEvaluationDialog
         InitializeComponent()
         Me.Size = Root.AppConfig.GetFormSize(Me)
         Root.AppConfig.SetFormPosInScreen(Me)
+
+        ' 住棟・住戸の自己評価一覧を修正履歴モードで各タブに表示する
+        _workPgaeBuilding = New ZALLALOR.ConfirmResultSelfEvaluationBuilding(root, ZALLALOR.WorkPageContainerKeys.結果確認)
+        _workPgaeBuilding.ConfirmResultMode = ZALLALOR.ConfirmResultSelfEvaluationBuilding.ConfirmResultModeKeys.修正履歴
+        _buildingSheet = _workPgaeBuilding._mainSheet
+        ShowPage(_workPgaeBuilding, _buildingTabPage, _buildingSheet)
+        _workPageUnit = New ZALLALOR.ConfirmResultSelfEvaluationUnit(root, ZALLALOR.WorkPageContainerKeys.結果確認)
+        _workPageUnit.ConfirmResultMode = ZALLALOR.ConfirmResultSelfEvaluationUnit.ConfirmResultModeKeys.修正履歴
+        _unitSheet = _workPageUnit._mainSheet
+        ShowPage(_workPageUnit, _unitTabPage, _unitSheet)
+        _orderRadioButton2.Checked = (root.ActiveDocument.Properties.RoomOrderType = Belsara.DocumentObjects.RoomOrderTypeKeys.タイプ)
+        AddHandler OrderChanged, AddressOf _workPageUnit.OnOrderChanged
+        AddHandler DisplayChangeUnit, AddressOf _workPageUnit.OnDisplayChanged
+        AddHandler DisplayChangeBuilding, AddressOf _workPgaeBuilding.OnDisplayChanged
+    End Sub
+
+    Private Sub ShowPage(ByVal page As ZALLALOR.WorkPageFormBase, ByVal tabPage As TabPage, ByVal sheet As Sheet)
+        page.TopLevel = False
+        page.Parent = tabPage
+        page.FormBorderStyle = FormBorderStyle.None
+        page.Dock = DockStyle.Fill
+        tabPage.Tag = sheet
+        page.RefreshPage()
+        page.Show()
     End Sub
 
 #Region "イベント"

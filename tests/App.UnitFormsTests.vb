@@ -1,0 +1,79 @@
+Imports System.Reflection
+Imports Xunit
+Imports ZALLALOR
+Imports Belsara.DocumentObjects
+
+' 長期の認定申請書のページと住戸のページを、新規の物件で本物のフォームと文書のまま動かす
+Public Class UnitFormsTests
+
+    Private Shared Function OpenPage(ByVal window As MainWindow, ByVal key As WorkPageKeys, ByRef root As Root) As WorkPageFormBase
+        window.Show()
+        window.OpenDocument("", True)
+        root = CType(GetType(MainWindow).GetField("_root", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window), Root)
+        Dim page As WorkPage = root.ActiveDocument.WorkPages(key)
+        page.Activate()
+        Return page.WorkPageForm
+    End Function
+
+    Private Shared Function Find(Of T As Control)(ByVal form As Control, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    <Fact>
+    Public Sub ApplicantBoxSelectsItsTextOnEnter()
+        Using window As New MainWindow()
+            Dim root As Root = Nothing
+            Dim box As TextBox = Find(Of TextBox)(OpenPage(window, WorkPageKeys.長期_認定申請書, root), "_applicant2AddressTextbox1")
+            box.Text = "東京都千代田区"
+            box.Select(0, 0)
+            GetType(Control).GetMethod("OnEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
+            Assert.Equal(box.Text.Length, box.SelectionLength)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LawBoxesStayAPairAndTheChoiceIsStored()
+        Using window As New MainWindow()
+            Dim root As Root = Nothing
+            ' 新規の物件は第４項の様式
+            Dim form As WorkPageFormBase = OpenPage(window, WorkPageKeys.長期_認定申請書, root)
+            Find(Of CheckBox)(form, "_4notApplyLawChecbox").Checked = True
+            Assert.False(Find(Of CheckBox)(form, "_4applyLawChecbox").Checked)
+            Assert.Equal("別添設計内容説明書による", Find(Of Label)(form, "_4longTermOverviewCommentLabel").Text)
+            form.StorePage()
+            Assert.Equal("False", root.ActiveDocument.LongTermApplication.GetValue(DocumentLongTermApplicationKeys.法律の適用))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SwitchingToForm1KeepsTheTypedApplicant()
+        Using window As New MainWindow()
+            Dim root As Root = Nothing
+            Dim form As WorkPageFormBase = OpenPage(window, WorkPageKeys.長期_認定申請書, root)
+            Find(Of TextBox)(form, "_4applicantAddressTextbox1").Text = "大阪府大阪市"
+            Find(Of RadioButton)(form, "_longTermApplianceType1RadioButton").Checked = True
+            Assert.Equal("大阪府大阪市", Find(Of TextBox)(form, "_1applicantAddressTextbox1").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RegisteringANewDesignContentMakesAGroup()
+        Using window As New MainWindow()
+            Dim root As Root = Nothing
+            Dim form As UnitWorkPageFormBase = CType(OpenPage(window, WorkPageKeys.住戸_空気_ホルムアルデヒド, root), UnitWorkPageFormBase)
+            form.ContainerForm.EditMode = EditModeKeys.設計内容の入力
+            ' 登録の確認ダイアログは開いたら OK で閉じる
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           For Each f As Form In Application.OpenForms
+                                               If TypeOf f Is GroupConfirmDialog Then f.DialogResult = DialogResult.OK
+                                           Next
+                                       End Sub
+                timer.Start()
+                GetType(UnitWorkPageFormBase).GetMethod("RegistButtonClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+            End Using
+            Assert.Equal(1, root.ActiveDocument.UnitAirFormaldehyde.Groups.Count)
+        End Using
+    End Sub
+
+End Class

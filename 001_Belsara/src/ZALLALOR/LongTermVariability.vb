@@ -110,6 +110,41 @@ Public Class LongTermVariability
         End Set
     End Property
 
+    Public Sub New()
+        MyBase.New()
+
+        'この呼び出しは、Windows フォーム デザイナで必要です。
+        InitializeComponent()
+    End Sub
+
+    Public Sub New(ByVal root As Root, ByVal containerKeyValue As WorkPageContainerKeys)
+        MyBase.New(root, containerKeyValue)
+
+        'この呼び出しは、Windows フォーム デザイナで必要です。
+        InitializeComponent()
+
+        Me.ActiveLongTermDocument = Me._document.LongTermVariability
+        Me._displayItemKey = WorkPageKeys.長期_可変性
+        Me._planContentsItems = New List(Of PlanContentsItem)
+        Me._inputGroups = New GroupCollection(Me._document)
+        Me._chgGrpList = New List(Of Integer)
+
+        'ページの初期化
+        Me.InitializeUnitFormRenewal(Belsara.FixedDataObjects.FixedDatas.DisplayItemTypes(Me._displayItemKey).Note, Me._workAreaPanel)
+        Me.InitializeControlDesignSettings(Me)
+        Me.InitializeControlColorSettings()
+        AddHandler Me.Load, AddressOf LongTermWorkPageFormBase_Load
+        AddHandler Me.Resize, AddressOf Form_Resize
+
+        '記載図書
+        Me._descriptionPanel.Tag = DescriptionGroupKeys.グループ1
+        Me._descriptionCheckBox1.Tag = DescriptionItemKeys.矩計図
+        Me._descriptionCheckBox2.Tag = DescriptionItemKeys.躯体天井高一覧表
+
+        root.SetHelpTopic(Me, HelpTopicIDs.長期可変性)
+    End Sub
+
+
     Protected Sub InitializeUnitFormRenewal(ByVal titleText As String, ByVal workAreaPanel As Panel)
         Me.Initializing = False
         Me._titleText = titleText

@@ -228,6 +228,43 @@ Public Class UnitRenewal
     End Property
 #End Region
 
+#Region "コンストラクタ"
+    Public Sub New()
+        MyBase.New()
+
+        'この呼び出しは、Windows フォーム デザイナで必要です。
+        InitializeComponent()
+    End Sub
+
+    Public Sub New(ByVal root As Root, ByVal containerKeyValue As WorkPageContainerKeys)
+        MyBase.New(root, containerKeyValue)
+
+        'この呼び出しは、Windows フォーム デザイナで必要です。
+        InitializeComponent()
+
+        ActiveUnitDocument = _root.ActiveDocument.UnitRenewal
+        _displayItemKey = WorkPageKeys.住戸_更新対策
+        _planContentsItems = New List(Of PlanContentsItem)
+        _inputGroups = New Belsara.DocumentObjects.GroupCollection(_document)
+        _chgGrpList = New List(Of Integer)
+
+        'ページの初期化
+        InitializeUnitForm(Belsara.FixedDataObjects.FixedDatas.DisplayItemTypes(_displayItemKey).Note, _workAreaPanel)
+        InitializeControlDesignSettings(Me)
+        AddHandler Me.Load, AddressOf UnitRenewal_Load
+        AddHandler Me.Resize, AddressOf Form_Resize
+
+        '記載図書
+        _descriptionPanel.Tag = Belsara.DocumentObjects.DescriptionGroupKeys.グループ1
+        _descriptionCheckBox1.Tag = Belsara.DocumentObjects.DescriptionItemKeys.矩計図
+        _descriptionCheckBox2.Tag = Belsara.DocumentObjects.DescriptionItemKeys.構造図
+        _descriptionCheckBox3.Tag = Belsara.DocumentObjects.DescriptionItemKeys.計算書
+        _descriptionCheckBox4.Tag = Belsara.DocumentObjects.DescriptionItemKeys.躯体天井高一覧表
+
+        root.SetHelpTopic(Me, HelpTopicIDs.更新対策_住戸)
+    End Sub
+#End Region
+
 #Region "メソッド"
     ''' <summary>
     ''' Builds the header and button controls in code. Each one is placed relative to the one

@@ -2182,8 +2182,8 @@ Public Class UnitLightEnvironment
             ' The edit field shows only the number box. The gate text and summary are drawn only
             ' in the list.
             If e.State <> DrawItemState.ComboBoxEdit Then
-                If group.DataDictionary.ContainsKey(CInt(GroupUnitKeys.ゲート領域)) Then
-                    Dim gateStr As String = group.DataDictionary.Item(GroupUnitKeys.ゲート領域)
+                If group.DataDictionary.ContainsKey(CInt(DocumentUnitLightEnvironmentKeys.タイプ名)) Then
+                    Dim gateStr As String = group.DataDictionary.Item(DocumentUnitLightEnvironmentKeys.タイプ名)
                     e.Graphics.DrawString(gateStr, _
                                           Me._groupComboBox.Font, _
                                           If((CInt(e.State) And DrawItemState.Selected) > 0, _

@@ -663,7 +663,7 @@ Namespace Belsara.PrintDocumentObjects
                 ' Both 5_2 templates must be registered, even though only one is used. A
                 ' TimingOfApplication at or after 届出時 selects the 221001以降 sheet.
                 If sheetIDTable.ContainsKey(SheetID.竣工_住戸5_2) AndAlso sheetIDTable.ContainsKey(SheetID.竣工_住戸5_2_221001以降) Then
-                    If Document.Properties.TimingOfApplication >= EnumTimingType.届出時 Then
+                    If Document.Properties.TimingOfApplication >= DocumentObjects.TimingOfApplicationKeys.届出時 Then
                         sheet5_2Index = sheetIDTable.Item(SheetID.竣工_住戸5_2_221001以降)
                     Else
                         sheet5_2Index = sheetIDTable.Item(SheetID.竣工_住戸5_2)

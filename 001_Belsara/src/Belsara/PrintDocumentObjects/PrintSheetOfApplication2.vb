@@ -153,9 +153,9 @@ Public Class PrintSheetOfApplication2
         exSheet.SetValue(CellKeys.設計者住所2, sumObj.GetValue(DocumentApplicationSummaryKeys.設計者番地))
         exSheet.SetValue(CellKeys.設計者電話番号, sumObj.GetValue(DocumentApplicationSummaryKeys.設計者電話番号))
 
-        ' This relies on the order of RemovalsTimings. Every timing at or after 工事中 gets the
+        ' This relies on the order of TimingOfApplicationKeys. Every timing at or after 工事中 gets the
         ' after-construction layout.
-        Dim isAfterApp As Boolean = IIf(_document.Properties.TimingOfApplication >= FixedDataObjects.RemovalsTimings.工事中, True, False)
+        Dim isAfterApp As Boolean = IIf(_document.Properties.TimingOfApplication >= TimingOfApplicationKeys.工事中, True, False)
         Dim isFinalCheck As Boolean = False
         If isAfterApp = True Then
             '長期使用要否確認（完了後）

@@ -91,7 +91,7 @@ Public Class PrintSheetOfApplication2EvaluationItem
     Public Overrides ReadOnly Property SheetName() As String
         Get
             '２０２２年１０月以降
-            If _document.Properties.TimingOfApplication >= ProjectTimingOfApplicationKeys.区分審査2022年10月以降 Then
+            If _document.Properties.TimingOfApplication >= TimingOfApplicationKeys.区分審査2022年10月以降 Then
                 Return "第二面（別紙５）_22年10月以降"
             Else
                 Return "第二面（別紙５）"
@@ -163,7 +163,7 @@ Public Class PrintSheetOfApplication2EvaluationItem
         Dim isUsedNewTable As Boolean = False
 
         '任意項目を使用する
-        If _document.Properties.TimingOfApplication >= ProjectTimingOfApplicationKeys.区分審査2020年10月以降 AndAlso _
+        If _document.Properties.TimingOfApplication >= TimingOfApplicationKeys.区分審査2020年10月以降 AndAlso _
            _document.ApplicationSummary.DataDictionary.ContainsKey(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否) AndAlso _
            _document.ApplicationSummary.GetBoolValue(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否) Then
             isUsedNewTable = True
@@ -397,7 +397,7 @@ Public Class PrintSheetOfApplication2EvaluationItem
 
                 ' From the October 2022 timing on, the 温熱5_1 and 温熱5_2 cells are not written per
                 ' room, and the template content stays.
-                If _document.Properties.TimingOfApplication < ProjectTimingOfApplicationKeys.区分審査2022年10月以降 OrElse unitKey <> CellKey.温熱5_1 AndAlso unitKey <> CellKey.温熱5_2 Then
+                If _document.Properties.TimingOfApplication < TimingOfApplicationKeys.区分審査2022年10月以降 OrElse unitKey <> CellKey.温熱5_1 AndAlso unitKey <> CellKey.温熱5_2 Then
                     exSheet.SetValue(CType(unitKey, Integer), writingCout, 0, If(selected, "■", "□"))
                 End If
             Next

@@ -702,7 +702,7 @@ Namespace Belsara.PrintDocumentObjects
             ' keeps GetBoolValue from being reached when the summary has no entry. When shown, the
             ' column widens colNum2, so row copies, clearing, borders and the print area all
             ' include it.
-            If _document.Properties.TimingOfApplication >= FixedDataObjects.ApplicationTimingKeys.認定申請時 AndAlso _
+            If _document.Properties.TimingOfApplication >= TimingOfApplicationKeys.認定申請時 AndAlso _
                 _document.ApplicationSummary.DataDictionary.ContainsKey(1620) AndAlso _
                 _document.ApplicationSummary.GetBoolValue(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否) Then
                 reiwaCheck = True

@@ -84,12 +84,12 @@ Namespace Belsara.PrintDocumentObjects
                 If Me._sheetType = LongTermApplianceTypes.No4 Then
                     ' Every timing value comparing at or above 新築時_平成22年10月以降 selects the later
                     ' sheet.
-                    If Me._document.Properties.TimingOfApplication >= DocumentTimingOfApplications.新築時_平成22年10月以降 Then
+                    If Me._document.Properties.TimingOfApplication >= TimingOfApplicationKeys.新築時_平成22年10月以降 Then
                         Return "04_第二面_22年10月以降"
                     End If
                     Return "04_第二面"
                 Else
-                    If Me._document.Properties.TimingOfApplication >= DocumentTimingOfApplications.新築時_平成22年10月以降 Then
+                    If Me._document.Properties.TimingOfApplication >= TimingOfApplicationKeys.新築時_平成22年10月以降 Then
                         Return "01_第二面_22年10月以降"
                     End If
                     Return "01_第二面"
@@ -181,7 +181,7 @@ Namespace Belsara.PrintDocumentObjects
 
                 '<2009/02/24>
                 '<bug no="0135" name="第四面二に｢別添設計内容説明書による」が反映されない。">
-                If Me._document.Properties.TimingOfApplication >= DocumentTimingOfApplications.新築時_平成22年10月以降 Then
+                If Me._document.Properties.TimingOfApplication >= TimingOfApplicationKeys.新築時_平成22年10月以降 Then
                     ' The 適用除外 key decides whether 法律の適用 is read at all; without the key the
                     ' design-description text is used.
                     If .DataDictionary.ContainsKey(DocumentLongTermApplicationKeys.適用除外) Then
@@ -229,7 +229,7 @@ Namespace Belsara.PrintDocumentObjects
                 ' This pair is written only for No4 at the later timing; other sheets leave both
                 ' boxes unwritten.
                 If Me._sheetType = LongTermApplianceTypes.No4 _
-                    AndAlso Me._document.Properties.TimingOfApplication >= DocumentTimingOfApplications.新築時_平成22年10月以降 Then
+                    AndAlso Me._document.Properties.TimingOfApplication >= TimingOfApplicationKeys.新築時_平成22年10月以降 Then
                     If (.GetBoolValue(DocumentLongTermApplicationKeys.マンションの管理の適正化)) Then
                         exSheet.SetValue(CellKeys.マンションの管理の適正化_無, "□")
                         exSheet.SetValue(CellKeys.マンションの管理の適正化_有, "☑")

@@ -8,12 +8,10 @@ Imports Xunit
 ' 印刷書類：文書に値を入れて CreateFile し、出来た .xls をテンプレートの "#キー" の位置で読み返す
 Public Class PrintTests
 
-    ' 新規作成と同じく、ルートに開いた文書を一つ用意する
+    ' 起動と新規作成と同じく、ルートとメインウィンドウに文書を一つ開く
     Private Shared Function NewDocument() As Document
         Dim root As New ZALLALOR.Root()
-        root.AppConfig = New ZALLALOR.AppConfig(Path.Combine(Path.GetTempPath(), "PrintTests"))
-        root.TemporaryFiles = New Belsara.BaseCollections.TemporaryFiles()
-        root.Documents = New Documents(root)
+        Dim mainWindow As New ZALLALOR.MainWindow(root)
         Dim doc As Document = root.Documents.Add()
         root.Documents.ActiveItem = doc
         doc.Properties.SubjectName = "テスト邸"
@@ -25,6 +23,10 @@ Public Class PrintTests
 
     ' シートを一枚選んで CreateFile し、出来たブックのそのシートを返す
     Private Shared Function CreateFile(ByVal book As PrintDocumentBase, ByVal sheet As PrintSheetBase) As ISheet
+        ' テンプレートはプログラムのフォルダ（テストではテストホストのフォルダ）から読まれるので、テストの出力フォルダ（App.exe の隣）から置く
+        Dim shipped As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ExcelTemplate", book.TemplateFileName)
+        Directory.CreateDirectory(Path.GetDirectoryName(book.TemplateFilePath))
+        File.Copy(shipped, book.TemplateFilePath, True)
         book.SelectedSheets.Add(sheet)
         Dim outPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
         Assert.True(book.CreateFile(outPath))

@@ -6,13 +6,12 @@ Imports Belsara.DocumentObjects
 ' 長期の認定申請書のページと住戸のページを、新規の物件で本物のフォームと文書のまま動かす
 Public Class UnitFormsTests
 
-    Private Shared Function OpenPage(ByVal window As MainWindow, ByVal key As WorkPageKeys, ByRef root As Root) As WorkPageFormBase
+    ' メニューのボタンと同じく、そのページのコマンドで開く
+    Private Shared Function OpenPage(ByVal window As MainWindow, ByVal root As Root, ByVal key As WorkPageKeys) As WorkPageFormBase
         window.Show()
         window.OpenDocument("", True)
-        root = CType(GetType(MainWindow).GetField("_root", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window), Root)
-        Dim page As WorkPage = root.ActiveDocument.WorkPages(key)
-        page.Activate()
-        Return page.WorkPageForm
+        root.Commands.GetCommandFromWorkPageKey(key).Click()
+        Return root.ActiveWorkPage.WorkPageForm
     End Function
 
     Private Shared Function Find(Of T As Control)(ByVal form As Control, ByVal name As String) As T
@@ -21,9 +20,9 @@ Public Class UnitFormsTests
 
     <Fact>
     Public Sub ApplicantBoxSelectsItsTextOnEnter()
-        Using window As New MainWindow(New Root())
-            Dim root As Root = Nothing
-            Dim box As TextBox = Find(Of TextBox)(OpenPage(window, WorkPageKeys.長期_認定申請書, root), "_applicant2AddressTextbox1")
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim box As TextBox = Find(Of TextBox)(OpenPage(window, root, WorkPageKeys.長期_認定申請書), "_applicant2AddressTextbox1")
             box.Text = "東京都千代田区"
             box.Select(0, 0)
             GetType(Control).GetMethod("OnEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
@@ -33,10 +32,10 @@ Public Class UnitFormsTests
 
     <Fact>
     Public Sub LawBoxesStayAPairAndTheChoiceIsStored()
-        Using window As New MainWindow(New Root())
-            Dim root As Root = Nothing
+        Dim root As New Root()
+        Using window As New MainWindow(root)
             ' 新規の物件は第４項の様式
-            Dim form As WorkPageFormBase = OpenPage(window, WorkPageKeys.長期_認定申請書, root)
+            Dim form As WorkPageFormBase = OpenPage(window, root, WorkPageKeys.長期_認定申請書)
             Find(Of CheckBox)(form, "_4notApplyLawChecbox").Checked = True
             Assert.False(Find(Of CheckBox)(form, "_4applyLawChecbox").Checked)
             Assert.Equal("別添設計内容説明書による", Find(Of Label)(form, "_4longTermOverviewCommentLabel").Text)
@@ -47,9 +46,9 @@ Public Class UnitFormsTests
 
     <Fact>
     Public Sub SwitchingToForm1KeepsTheTypedApplicant()
-        Using window As New MainWindow(New Root())
-            Dim root As Root = Nothing
-            Dim form As WorkPageFormBase = OpenPage(window, WorkPageKeys.長期_認定申請書, root)
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim form As WorkPageFormBase = OpenPage(window, root, WorkPageKeys.長期_認定申請書)
             Find(Of TextBox)(form, "_4applicantAddressTextbox1").Text = "大阪府大阪市"
             Find(Of RadioButton)(form, "_longTermApplianceType1RadioButton").Checked = True
             Assert.Equal("大阪府大阪市", Find(Of TextBox)(form, "_1applicantAddressTextbox1").Text)
@@ -58,14 +57,14 @@ Public Class UnitFormsTests
 
     <Fact>
     Public Sub RegisteringANewDesignContentMakesAGroup()
-        Using window As New MainWindow(New Root())
-            Dim root As Root = Nothing
-            Dim form As UnitWorkPageFormBase = CType(OpenPage(window, WorkPageKeys.住戸_空気_ホルムアルデヒド, root), UnitWorkPageFormBase)
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim form As UnitWorkPageFormBase = CType(OpenPage(window, root, WorkPageKeys.住戸_空気_ホルムアルデヒド), UnitWorkPageFormBase)
             form.ContainerForm.EditMode = EditModeKeys.設計内容の入力
             ' 登録の確認ダイアログは開いたら OK で閉じる
             Using timer As New Timer With {.Interval = 100}
                 AddHandler timer.Tick, Sub()
-                                           For Each f As Form In Application.OpenForms
+                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                                If TypeOf f Is GroupConfirmDialog Then f.DialogResult = DialogResult.OK
                                            Next
                                        End Sub

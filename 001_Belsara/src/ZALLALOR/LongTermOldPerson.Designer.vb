@@ -77,7 +77,7 @@ Partial Class LongTermOldPerson
         Me._workAreaPanel.Controls.Add(Me._elevatorGroupBox)
         Me._workAreaPanel.Location = New System.Drawing.Point(7, 7)
         Me._workAreaPanel.Name = "_workAreaPanel"
-        Me._workAreaPanel.Size = New System.Drawing.Size(619, 440)
+        Me._workAreaPanel.Size = New System.Drawing.Size(619, 500)
         Me._workAreaPanel.TabIndex = 0
         '
         '_displayItemHeaderLabel1
@@ -145,7 +145,7 @@ Partial Class LongTermOldPerson
         Me._stairsGroupBox.Controls.Add(Me._stairsPanel)
         Me._stairsGroupBox.Location = New System.Drawing.Point(13, 134)
         Me._stairsGroupBox.Name = "_stairsGroupBox"
-        Me._stairsGroupBox.Size = New System.Drawing.Size(599, 161)
+        Me._stairsGroupBox.Size = New System.Drawing.Size(599, 205)
         Me._stairsGroupBox.TabIndex = 7
         Me._stairsGroupBox.TabStop = False
         Me._stairsGroupBox.Text = "共用階段"
@@ -170,7 +170,7 @@ Partial Class LongTermOldPerson
         Me._stairsPanel.Controls.Add(Me._stairsWidthCheckBox)
         Me._stairsPanel.Location = New System.Drawing.Point(6, 40)
         Me._stairsPanel.Name = "_stairsPanel"
-        Me._stairsPanel.Size = New System.Drawing.Size(587, 115)
+        Me._stairsPanel.Size = New System.Drawing.Size(587, 159)
         Me._stairsPanel.TabIndex = 9
         '
         '_slopeCheckBox1
@@ -184,7 +184,7 @@ Partial Class LongTermOldPerson
         '_slopeCheckBox2
         '
         Me._slopeCheckBox2.AutoSize = True
-        Me._slopeCheckBox2.Location = New System.Drawing.Point(300, 3)
+        Me._slopeCheckBox2.Location = New System.Drawing.Point(9, 25)
         Me._slopeCheckBox2.Name = "_slopeCheckBox2"
         Me._slopeCheckBox2.TabIndex = 11
         Me._slopeCheckBox2.UseVisualStyleBackColor = True
@@ -192,7 +192,7 @@ Partial Class LongTermOldPerson
         '_riserCheckBox1
         '
         Me._riserCheckBox1.AutoSize = True
-        Me._riserCheckBox1.Location = New System.Drawing.Point(9, 25)
+        Me._riserCheckBox1.Location = New System.Drawing.Point(9, 47)
         Me._riserCheckBox1.Name = "_riserCheckBox1"
         Me._riserCheckBox1.TabIndex = 12
         Me._riserCheckBox1.UseVisualStyleBackColor = True
@@ -200,7 +200,7 @@ Partial Class LongTermOldPerson
         '_riserCheckBox2
         '
         Me._riserCheckBox2.AutoSize = True
-        Me._riserCheckBox2.Location = New System.Drawing.Point(300, 25)
+        Me._riserCheckBox2.Location = New System.Drawing.Point(9, 69)
         Me._riserCheckBox2.Name = "_riserCheckBox2"
         Me._riserCheckBox2.TabIndex = 13
         Me._riserCheckBox2.UseVisualStyleBackColor = True
@@ -208,7 +208,7 @@ Partial Class LongTermOldPerson
         '_formCheckBox1
         '
         Me._formCheckBox1.AutoSize = True
-        Me._formCheckBox1.Location = New System.Drawing.Point(9, 47)
+        Me._formCheckBox1.Location = New System.Drawing.Point(9, 91)
         Me._formCheckBox1.Name = "_formCheckBox1"
         Me._formCheckBox1.TabIndex = 14
         Me._formCheckBox1.UseVisualStyleBackColor = True
@@ -216,7 +216,7 @@ Partial Class LongTermOldPerson
         '_stairsLawCheckBox
         '
         Me._stairsLawCheckBox.AutoSize = True
-        Me._stairsLawCheckBox.Location = New System.Drawing.Point(9, 69)
+        Me._stairsLawCheckBox.Location = New System.Drawing.Point(9, 113)
         Me._stairsLawCheckBox.Name = "_stairsLawCheckBox"
         Me._stairsLawCheckBox.TabIndex = 15
         Me._stairsLawCheckBox.Text = "建築基準法施行令第23条から第27条まで及び第126条第1項の基準に適合"
@@ -225,7 +225,7 @@ Partial Class LongTermOldPerson
         '_stairsWidthCheckBox
         '
         Me._stairsWidthCheckBox.AutoSize = True
-        Me._stairsWidthCheckBox.Location = New System.Drawing.Point(9, 91)
+        Me._stairsWidthCheckBox.Location = New System.Drawing.Point(9, 135)
         Me._stairsWidthCheckBox.Name = "_stairsWidthCheckBox"
         Me._stairsWidthCheckBox.TabIndex = 16
         Me._stairsWidthCheckBox.Text = "有効幅員が900mm以上"
@@ -235,9 +235,9 @@ Partial Class LongTermOldPerson
         '
         Me._elevatorGroupBox.Controls.Add(Me._elevatorNoneCheckBox)
         Me._elevatorGroupBox.Controls.Add(Me._elevatorPanel)
-        Me._elevatorGroupBox.Location = New System.Drawing.Point(13, 305)
+        Me._elevatorGroupBox.Location = New System.Drawing.Point(13, 349)
         Me._elevatorGroupBox.Name = "_elevatorGroupBox"
-        Me._elevatorGroupBox.Size = New System.Drawing.Size(599, 117)
+        Me._elevatorGroupBox.Size = New System.Drawing.Size(599, 139)
         Me._elevatorGroupBox.TabIndex = 17
         Me._elevatorGroupBox.TabStop = False
         Me._elevatorGroupBox.Text = "エレベーター"
@@ -259,7 +259,7 @@ Partial Class LongTermOldPerson
         Me._elevatorPanel.Controls.Add(Me._elevatorHallCheckBox)
         Me._elevatorPanel.Location = New System.Drawing.Point(6, 40)
         Me._elevatorPanel.Name = "_elevatorPanel"
-        Me._elevatorPanel.Size = New System.Drawing.Size(587, 71)
+        Me._elevatorPanel.Size = New System.Drawing.Size(587, 93)
         Me._elevatorPanel.TabIndex = 19
         '
         '_elevatorUseCheckBox1
@@ -273,7 +273,7 @@ Partial Class LongTermOldPerson
         '_elevatorUseCheckBox2
         '
         Me._elevatorUseCheckBox2.AutoSize = True
-        Me._elevatorUseCheckBox2.Location = New System.Drawing.Point(300, 3)
+        Me._elevatorUseCheckBox2.Location = New System.Drawing.Point(9, 25)
         Me._elevatorUseCheckBox2.Name = "_elevatorUseCheckBox2"
         Me._elevatorUseCheckBox2.TabIndex = 21
         Me._elevatorUseCheckBox2.UseVisualStyleBackColor = True
@@ -281,7 +281,7 @@ Partial Class LongTermOldPerson
         '_elevatorSpecCheckBox1
         '
         Me._elevatorSpecCheckBox1.AutoSize = True
-        Me._elevatorSpecCheckBox1.Location = New System.Drawing.Point(9, 25)
+        Me._elevatorSpecCheckBox1.Location = New System.Drawing.Point(9, 47)
         Me._elevatorSpecCheckBox1.Name = "_elevatorSpecCheckBox1"
         Me._elevatorSpecCheckBox1.TabIndex = 22
         Me._elevatorSpecCheckBox1.UseVisualStyleBackColor = True
@@ -289,7 +289,7 @@ Partial Class LongTermOldPerson
         '_elevatorHallCheckBox
         '
         Me._elevatorHallCheckBox.AutoSize = True
-        Me._elevatorHallCheckBox.Location = New System.Drawing.Point(9, 47)
+        Me._elevatorHallCheckBox.Location = New System.Drawing.Point(9, 69)
         Me._elevatorHallCheckBox.Name = "_elevatorHallCheckBox"
         Me._elevatorHallCheckBox.TabIndex = 23
         Me._elevatorHallCheckBox.Text = "エレベーターホール1,500mm角以上"

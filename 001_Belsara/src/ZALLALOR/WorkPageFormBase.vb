@@ -99,7 +99,9 @@ Namespace ZALLALOR
             Dim headerCount As Integer = 1
             Dim descriptionCount As Integer = 1
 
-            For Each ctrl As Control In top.Controls
+            ' Labels added below (titles, underlines) are not visited: the loop runs over the
+            ' controls that were there when it started.
+            For Each ctrl As Control In top.Controls.Cast(Of Control)().ToArray()
 
                 If TypeOf ctrl Is Belsara.UserControlObjects.GroupCheckBox Then
                     With CType(ctrl, Belsara.UserControlObjects.GroupCheckBox)

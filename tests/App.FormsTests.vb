@@ -6,13 +6,13 @@ Imports Belsara.DocumentObjects
 ' 申請書「建築物に関する事項」のページを、新規の物件で本物のフォームと文書のまま動かす
 Public Class FormsTests
 
-    Private Shared Function OpenBuildingPage(ByVal window As MainWindow, ByRef root As Root) As WorkPageFormBase
+    Private Shared Function OpenBuildingPage(ByVal window As MainWindow, ByVal root As Root) As WorkPageFormBase
         window.Show()
         window.OpenDocument("", True)
-        root = CType(GetType(MainWindow).GetField("_root", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window), Root)
-        Dim page As WorkPage = root.ActiveDocument.WorkPages(WorkPageKeys.申請書_建築物に関する事項)
-        page.Activate()
-        Return page.WorkPageForm
+        ' メニューの「申請書の作成」と同じく概要のページから入り、建築物のページへ移る
+        root.Commands.Application_Summary.Click()
+        root.Commands.Application_Building.Click()
+        Return root.ActiveWorkPage.WorkPageForm
     End Function
 
     ' 入力欄からフォーカスが離れたときの処理を起こす
@@ -23,8 +23,8 @@ Public Class FormsTests
 
     <Fact>
     Public Sub LotAreaIsStoredWhenTheBoxIsLeft()
-        Using window As New MainWindow()
-            Dim root As Root = Nothing
+        Dim root As New Root()
+        Using window As New MainWindow(root)
             Dim form As WorkPageFormBase = OpenBuildingPage(window, root)
             Leave(CType(form.Controls.Find("_lotArea", True)(0), TextBox), "123.45")
             Assert.Equal("123.45", root.ActiveDocument.ApplicationBuilding.GetValue(DocumentApplicationBuildingKeys.敷地面積))
@@ -33,8 +33,8 @@ Public Class FormsTests
 
     <Fact>
     Public Sub AreaThatIsNoNumberIsClearedWhenTheBoxIsLeft()
-        Using window As New MainWindow()
-            Dim root As Root = Nothing
+        Dim root As New Root()
+        Using window As New MainWindow(root)
             Dim form As WorkPageFormBase = OpenBuildingPage(window, root)
             Dim box As TextBox = CType(form.Controls.Find("_totalArea", True)(0), TextBox)
             Leave(box, "広い")
@@ -45,8 +45,8 @@ Public Class FormsTests
 
     <Fact>
     Public Sub CheckingTerraceHouseUnchecksApartment()
-        Using window As New MainWindow()
-            Dim root As Root = Nothing
+        Dim root As New Root()
+        Using window As New MainWindow(root)
             Dim form As WorkPageFormBase = OpenBuildingPage(window, root)
             Dim apartment As CheckBox = CType(form.Controls.Find("_houseApartment", True)(0), CheckBox)
             Dim terrace As CheckBox = CType(form.Controls.Find("_houseTerrace", True)(0), CheckBox)

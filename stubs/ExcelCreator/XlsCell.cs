@@ -49,7 +49,7 @@ namespace ExcelCreator
       set { RowHeight = value; }
     }
     // 幅は 1/256 文字
-    public double ColWidth2 { get { return S.GetColumnWidth(C1); } }
+    public int ColWidth2 { get { return (int)S.GetColumnWidth(C1); } }
     // 改ページ: この行の上、(列が 0 でなければ) この列の左
     public bool Break
     {

@@ -1,19 +1,14 @@
 Imports System.IO
-Imports Belsara.BaseCollections
 Imports Belsara.CommonDataObjects
 Imports Belsara.DocumentObjects
 Imports Xunit
 Imports ZALLALOR
 
 Public Class ModelTests
-    ' プログラムの起動と同じ順で Root を組み立てる
-    Private Shared Function NewRoot(ByVal dir As String) As Root
+    ' プログラムの起動と同じく Root を作り、メインウィンドウに渡す
+    Private Shared Function NewRoot() As Root
         Dim root As New Root()
-        root.AppConfig = New AppConfig(dir)
-        root.TemporaryFiles = New TemporaryFiles()
-        root.MainWindow = New MainWindow()
-        root.Documents = New Documents(root)
-        root.Commands = New Belsara.CommandObjects.Commands(root)
+        Dim window As New MainWindow(root)
         Return root
     End Function
 
@@ -24,7 +19,7 @@ Public Class ModelTests
     <Fact>
     Public Sub DocumentSavedAsZallalorOpensWithTheSameValues()
         Dim dir = NewDir()
-        Dim root = NewRoot(dir)
+        Dim root = NewRoot()
         Dim doc As Document = root.Documents.Add()
         doc.Properties.TimingOfApplication = TimingOfApplicationKeys.After221001
         doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.申請者氏名, "山田太郎")
@@ -47,7 +42,7 @@ Public Class ModelTests
     <Fact>
     Public Sub CommonDataMasterFileReadsBackItsNames()
         Dim dir = NewDir()
-        Dim root = NewRoot(dir)
+        Dim root = NewRoot()
         Dim master As CommonData = New CommonDatas(root).Add()
         master.NonUnitRoomNames.Add("機械室")
         master.FilePath = Path.Combine(dir, "master.velvodex")
@@ -59,7 +54,7 @@ Public Class ModelTests
 
     <Fact>
     Public Sub FullLongTermClearDropsTheConfirmationAndTheLongTermPages()
-        Dim root = NewRoot(NewDir())
+        Dim root = NewRoot()
         Dim doc As Document = root.Documents.Add()
         doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否, "True")
         doc.LongTermDeterioration.SetValue(DocumentLongTermDeteriorationKeys.鉄筋_認定書等_活用, "True")
@@ -70,7 +65,7 @@ Public Class ModelTests
 
     <Fact>
     Public Sub RenumberingAfterAReceiptNumberAddsARevisionHistory()
-        Dim root = NewRoot(NewDir())
+        Dim root = NewRoot()
         Dim doc As Document = root.Documents.Add()
         doc.Activate()
         doc.Properties.ReceiptNumber = "R-0001"

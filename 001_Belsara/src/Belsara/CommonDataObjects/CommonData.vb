@@ -609,10 +609,14 @@ Namespace Belsara.CommonDataObjects
             If temporaryFile IsNot Nothing Then
                 Try
                     xmlDoc.Save(temporaryFile.FullPath)
-                    ' The target's attributes are read, cleared to Normal so the overwriting copy
-                    ' is allowed, then restored. For example, a hidden target stays hidden.
-                    Dim attr As FileAttributes = IO.File.GetAttributes(filePath)
-                    System.IO.File.SetAttributes(filePath, FileAttributes.Normal)
+                    ' An existing target's attributes are read, cleared to Normal so the overwriting
+                    ' copy is allowed, then restored. For example, a hidden target stays hidden. A new
+                    ' file ends up Normal.
+                    Dim attr As FileAttributes = FileAttributes.Normal
+                    If IO.File.Exists(filePath) Then
+                        attr = IO.File.GetAttributes(filePath)
+                        System.IO.File.SetAttributes(filePath, FileAttributes.Normal)
+                    End If
                     System.IO.File.Copy(temporaryFile.FullPath, filePath, True)
                     System.IO.File.SetAttributes(filePath, attr)
                 Catch saveException As Exception

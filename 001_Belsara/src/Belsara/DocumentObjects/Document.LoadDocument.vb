@@ -65,10 +65,12 @@ Namespace Belsara.DocumentObjects
             Next
         End Sub
 
-        ''' <summary>自己評価一覧表（住棟・住戸）の子要素を読み込む</summary>
+        ''' <summary>自己評価一覧表（住棟・住戸）の子要素を読み込む（空の表は書かれていない）</summary>
         Private Sub LoadTables(ByVal parent As XmlElement, ByVal building As SelfEvaluationTableBuilding, ByVal units As SelfEvaluationTableCollection)
-            building.LoadXml(XmlTools.GetChildElement(parent, XmlNodeName.自己評価一覧表_住棟))
-            units.LoadXml(XmlTools.GetChildElement(parent, XmlNodeName.自己評価一覧表_住戸))
+            For Each child As XmlElement In parent.ChildNodes
+                If child.Name = XmlNodeName.自己評価一覧表_住棟 Then building.LoadXml(child)
+                If child.Name = XmlNodeName.自己評価一覧表_住戸 Then units.LoadXml(child)
+            Next
         End Sub
 
 #End Region

@@ -257,6 +257,8 @@ Namespace Belsara.CommandObjects
                         Dim newText As String = ""
                         Dim index As Integer
 
+                        ' Mono では Text を設定していない項目の Text が Nothing（.NET では ""）
+                        If item.Text Is Nothing Then item.Text = ""
                         index = item.Text.IndexOf("(&")
 
                         ' A mnemonic at the very start is kept as a prefix. For example,

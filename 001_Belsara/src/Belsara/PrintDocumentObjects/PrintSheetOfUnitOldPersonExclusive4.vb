@@ -123,7 +123,7 @@ Namespace Belsara.PrintDocumentObjects
                         ' Groups at any other grade are skipped here and do not advance groupCount
                         ' or cellColNum. Grade 5 groups are printed by
                         ' PrintSheetOfUnitOldPersonExclusive5.
-                        If instReturnValue = LevelKeys.等級4 Then
+                        If instReturnValue = FixedDataObjects.UnitOPERankTypeKeys.等級4 Then
                             ' A new page starts every fifth printed group, at groupCount 0, 5, 10
                             ' and so on. Only groups that pass the change-mode and grade checks
                             ' are counted, so skipped groups leave no empty columns.

@@ -122,7 +122,7 @@ Namespace Belsara.PrintDocumentObjects
                         ' Only grade 5 groups are printed here; others leave groupCount and
                         ' cellColNum unchanged. Grade 4 groups go to
                         ' PrintSheetOfUnitOldPersonExclusive4.
-                        If instReturnValue = LevelKeys.等級5 Then
+                        If instReturnValue = FixedDataObjects.UnitOPERankTypeKeys.等級5 Then
 
                             ' Paging counts only printed groups: a page starts at groupCount 0, 5,
                             ' 10 and so on. Groups skipped by change mode or grade do not consume

@@ -21,7 +21,7 @@ Public Class UnitFormsTests
 
     <Fact>
     Public Sub ApplicantBoxSelectsItsTextOnEnter()
-        Using window As New MainWindow()
+        Using window As New MainWindow(New Root())
             Dim root As Root = Nothing
             Dim box As TextBox = Find(Of TextBox)(OpenPage(window, WorkPageKeys.長期_認定申請書, root), "_applicant2AddressTextbox1")
             box.Text = "東京都千代田区"
@@ -33,7 +33,7 @@ Public Class UnitFormsTests
 
     <Fact>
     Public Sub LawBoxesStayAPairAndTheChoiceIsStored()
-        Using window As New MainWindow()
+        Using window As New MainWindow(New Root())
             Dim root As Root = Nothing
             ' 新規の物件は第４項の様式
             Dim form As WorkPageFormBase = OpenPage(window, WorkPageKeys.長期_認定申請書, root)
@@ -47,7 +47,7 @@ Public Class UnitFormsTests
 
     <Fact>
     Public Sub SwitchingToForm1KeepsTheTypedApplicant()
-        Using window As New MainWindow()
+        Using window As New MainWindow(New Root())
             Dim root As Root = Nothing
             Dim form As WorkPageFormBase = OpenPage(window, WorkPageKeys.長期_認定申請書, root)
             Find(Of TextBox)(form, "_4applicantAddressTextbox1").Text = "大阪府大阪市"
@@ -58,7 +58,7 @@ Public Class UnitFormsTests
 
     <Fact>
     Public Sub RegisteringANewDesignContentMakesAGroup()
-        Using window As New MainWindow()
+        Using window As New MainWindow(New Root())
             Dim root As Root = Nothing
             Dim form As UnitWorkPageFormBase = CType(OpenPage(window, WorkPageKeys.住戸_空気_ホルムアルデヒド, root), UnitWorkPageFormBase)
             form.ContainerForm.EditMode = EditModeKeys.設計内容の入力

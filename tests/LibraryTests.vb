@@ -3,6 +3,9 @@ Imports Belsara.BaseCollections
 Imports Belsara.UserControlObjects
 Imports Xunit
 
+' 物件・設定ファイルとフォームを共有するので、テストは一つずつ実行する
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class NodeTree
     Inherits NodeCountKeyCollectionBase(Of NodeTree, NodeCountKeyObjectItem(Of NodeTree))
 End Class

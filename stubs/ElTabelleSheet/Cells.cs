@@ -40,7 +40,7 @@ namespace GrapeCity.Win.ElTabelleSheet
         Column Col { get { return sheet.Columns[col]; } }
         internal Position Position { get { return new Position(col, row.Index); } }
 
-        public object Value { get { return value; } set { sheet.SetValue(this, value); } }
+        public object Value { get { return value; } set { sheet.SetValue(this, Editor is ComboBoxEditor ? ComboBoxEditor.Index(value) : value); } }
         public string Text { get { return Editor.Format(value); } set { sheet.SetValue(this, Editor.Parse(value ?? "")); } }
         public object Tag { get; set; }
         public Color BackColor { get { return back ?? row.back ?? Col.back ?? sheet.BackColor; } set { back = value; Changed(); } }

@@ -140,7 +140,7 @@ namespace GrapeCity.Win.ElTabelleSheet.Editors
         public override object Clone() { ComboBoxEditor e = (ComboBoxEditor)base.Clone(); e.items = new ComboItemCollection(); e.items.items.AddRange(items.items); return e; }
         internal override string Format(object value)
         {
-            if (value is int || value is short || value is long)
+            if (value is int || value is short || value is long || value is double)
             {
                 int i = Convert.ToInt32(value);
                 return i >= 0 && i < items.Count ? Convert.ToString(items[i]) : "";
@@ -149,8 +149,8 @@ namespace GrapeCity.Win.ElTabelleSheet.Editors
         }
         internal override object Parse(string text)
         {
-            for (int i = 0; i < items.Count; i++) if (Convert.ToString(items[i]) == text) return i;
-            return Editable && text.Length > 0 ? text : (object)(-1);
+            for (int i = 0; i < items.Count; i++) if (Convert.ToString(items[i]) == text) return (double)i;
+            return Editable && text.Length > 0 ? text : null;
         }
         internal override Control CreateControl(Cell cell)
         {
@@ -160,10 +160,11 @@ namespace GrapeCity.Win.ElTabelleSheet.Editors
             c.MaxDropDownItems = Math.Max(1, Math.Min(100, MaxDropDownItems));
             if (DropDownWidth > 0) c.DropDownWidth = DropDownWidth;
             object v = cell.Value;
-            if (v is int && (int)v < c.Items.Count) c.SelectedIndex = (int)v; else if (Editable) c.Text = cell.Text;
+            if (v is double && (double)v < c.Items.Count) c.SelectedIndex = (int)(double)v; else if (Editable) c.Text = cell.Text;
             return c;
         }
-        internal override object GetValue(Control c) { ComboBox b = (ComboBox)c; return b.SelectedIndex >= 0 ? b.SelectedIndex : Parse(b.Text); }
+        internal override object GetValue(Control c) { ComboBox b = (ComboBox)c; return b.SelectedIndex >= 0 ? (double)b.SelectedIndex : Parse(b.Text); }
+        internal static object Index(object v) { if (v is int || v is short || v is long || v is double) { double d = Convert.ToDouble(v); return d < 0 ? null : (object)d; } return v; }
     }
 
     public class SuperiorComboEditor : ComboBoxEditor

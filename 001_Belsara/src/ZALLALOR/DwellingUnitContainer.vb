@@ -206,6 +206,12 @@ Public Class DwellingUnitContainer
             _groupingToolStripButton.Enabled = False
         End If
     End Sub
+
+    Public Overrides Sub InitializeContainer(ByVal newWorkPage As WorkPage)
+        MyBase.InitializeContainer(newWorkPage)
+        _activeWorkPageForm = CType(newWorkPage.WorkPageForm, UnitWorkPageFormBase)
+    End Sub
+
     ''' <summary>再初期化処理</summary>
     Public Overrides Sub ResetContainer()
         MyBase.ResetContainer()

@@ -216,8 +216,8 @@ Namespace ZALLALOR
         ''' </summary>
         Public Sub RefreshToolStripItems()
             Command.RefreshToolStripItems(toolStripItems)
-            ' グループ分類図は住戸のページを開いている間だけ表示できる
-            _groupMenuItem.Enabled = _root.ActiveWorkPage IsNot Nothing AndAlso TypeOf _root.ActiveWorkPage.WorkPageForm Is UnitWorkPageFormBase
+            ' 表示メニュー（グループ分類図）は住戸のページを開いている間だけ出す
+            viewsMenuItem.Visible = _root.ActiveWorkPage IsNot Nothing AndAlso TypeOf _root.ActiveWorkPage.WorkPageForm Is UnitWorkPageFormBase
         End Sub
 
         ''' <summary>

@@ -420,6 +420,8 @@ namespace Belsara.ExcelLateBinding
         {
             bool paperSizeSupported = false;
             PrintDocument pDoc = new PrintDocument();
+            // プリンターが無いとき (Mono は一覧を読むと例外になる) は、どの用紙も対応外とする
+            if (!pDoc.PrinterSettings.IsValid) return false;
             foreach (PaperSize size in pDoc.PrinterSettings.PaperSizes)
             {
                 // Matches on RawKind, the numeric paper kind, rather than on the paper name.

@@ -170,7 +170,6 @@ Namespace ZALLALOR
             If files IsNot Nothing AndAlso files.Length > 0 AndAlso LCase(Path.GetExtension(files(0))) = Document.DefaultFileExtension Then
                 MenuClickPreRoutine()
                 OpenDocument(files(0), False)
-                RefreshToolStripItems()
             End If
         End Sub
 

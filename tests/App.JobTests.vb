@@ -1,0 +1,208 @@
+Imports System.IO
+Imports Belsara.DocumentObjects
+Imports Xunit
+Imports ZALLALOR
+
+' 仕事ごとに一つ：起動と同じ Root とメインウィンドウで、メニューとコマンドから行い、その結果を確かめる
+Public Class JobTests
+
+    Private Shared Function Find(Of T As Control)(ByVal form As Control, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    ' 新規の物件を一つ開いたメインウィンドウ
+    Private Shared Function NewProject(ByVal root As Root) As MainWindow
+        Dim window As New MainWindow(root)
+        window.Show()
+        root.Commands.NewCom.Click()
+        Return window
+    End Function
+
+    ' モーダルで開くダイアログ（メッセージボックス、ファイルの選択も）には、開くたびに answer で答えながら action を行う
+    ' （答えはダイアログの上で後から行い、そこから開くダイアログにもタイマーが答えられるようにする）
+    Private Shared Sub Answering(ByVal answer As Action(Of Form), ByVal action As Action)
+        Dim seen As New HashSet(Of Form)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If f.Modal AndAlso seen.Add(f) Then f.BeginInvoke(answer, f)
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+    End Sub
+
+    ' ファイルの選択ダイアログでファイル名を入れて開く／保存する（空ならそのまま）
+    Private Shared Sub ChooseFile(ByVal dialog As Form, ByVal path As String)
+        If path <> "" Then dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+        dialog.AcceptButton.PerformClick()
+    End Sub
+
+    ' 保存コマンドで新しいファイルに保存し、閉じて開き直す
+    Private Shared Function SaveAndReopen(ByVal window As MainWindow, ByVal root As Root) As Document
+        Dim doc As Document = root.ActiveDocument
+        doc.FilePath = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "物件" & Document.DefaultFileExtension)
+        root.Commands.Save.Click()
+        doc.TempFilePath = ""
+        root.Commands.Close.Click()
+        Assert.True(window.OpenDocument(doc.FilePath, False))
+        Return root.ActiveDocument
+    End Function
+
+    <Fact>
+    Public Sub J2NewFromAnExistingFileIsAnUnsavedCopyWithANewDataCode()
+        Dim root As New Root()
+        Using window As MainWindow = NewProject(root)
+            Dim doc As Document = root.ActiveDocument
+            doc.Properties.SubjectName = "テスト邸"
+            doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.申請者氏名, "山田太郎")
+            doc.Properties.ReceiptNumber = "R-0001"
+            Dim source As Document = SaveAndReopen(window, root)
+            Dim code As String = source.Properties.SubmissionCode
+            Dim bytes As Byte() = File.ReadAllBytes(source.FilePath)
+            Answering(Sub(f) ChooseFile(f, source.FilePath), AddressOf root.Commands.BrowsNew.Click)
+            Dim copy As Document = root.ActiveDocument
+            Assert.Equal("", copy.FilePath)
+            Assert.Equal("テスト邸", copy.Properties.SubjectName)
+            Assert.Equal("山田太郎", copy.ApplicationSummary.GetValue(DocumentApplicationSummaryKeys.申請者氏名))
+            Assert.Equal("", copy.Properties.ReceiptNumber)
+            Assert.NotEqual(code, copy.Properties.SubmissionCode)
+            Assert.Equal(bytes, File.ReadAllBytes(source.FilePath))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J5ChoosingAPeriodUnlocksTheMenuAndChangingItLocksItAgain()
+        Dim root As New Root()
+        Using window As MainWindow = NewProject(root)
+            Dim menuButton As Button = Find(Of Button)(window, "_menuApplicationButton")
+            ' 新規の物件は最新の時期が選ばれている：「申請時期の変更」で選び直しになり、メニューは使えなくなる
+            Find(Of Button)(window, "_changeRequestTimeButton").PerformClick()
+            Assert.Equal(TimingOfApplicationKeys.None, root.ActiveDocument.Properties.TimingOfApplication)
+            Assert.False(menuButton.Enabled)
+            Find(Of Button)(window, "_select20221001AfterButton").PerformClick()
+            Assert.Equal(TimingOfApplicationKeys.After221001, root.ActiveDocument.Properties.TimingOfApplication)
+            Assert.True(menuButton.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J7LiquefactionEntriesComeBackAfterSaveAndReopen()
+        Dim root As New Root()
+        Using window As MainWindow = NewProject(root)
+            root.Commands.Application_Liquefaction.Click()
+            Dim form As Form = root.ActiveWorkPage.WorkPageForm
+            Find(Of RadioButton)(form, "_mapThereRadioButton").Checked = True
+            Find(Of TextBox)(form, "_liquefyInformationTextBox").Text = "液状化マップに記載あり"
+            Find(Of RadioButton)(form, "_waterLevelThereRadioButton").Checked = True
+            Find(Of TextBox)(form, "_waterLevelTextBox").Text = "2.5"
+            SaveAndReopen(window, root)
+            root.Commands.Application_Liquefaction.Click()
+            form = root.ActiveWorkPage.WorkPageForm
+            Assert.True(Find(Of RadioButton)(form, "_mapThereRadioButton").Checked)
+            Assert.Equal("液状化マップに記載あり", Find(Of TextBox)(form, "_liquefyInformationTextBox").Text)
+            Assert.True(Find(Of RadioButton)(form, "_waterLevelThereRadioButton").Checked)
+            Assert.Equal("2.5", Find(Of TextBox)(form, "_waterLevelTextBox").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J9StructureGradeAndDocumentComeBackAndAnEmptyCertificateNumberIsRefused()
+        Dim root As New Root()
+        Using window As MainWindow = NewProject(root)
+            root.Commands.Building_Struct.Click()
+            Dim page As WorkPage = root.ActiveWorkPage
+            Dim form As Form = page.WorkPageForm
+            Find(Of CheckBox)(form, "_structureOtherCheckBox").Checked = True
+            Find(Of CheckBox)(form, "_otherRankCollapseCheckBox1").Checked = True
+            Find(Of CheckBox)(window, "_descriptionCheckBox1").Checked = True
+            Find(Of CheckBox)(form, "_otherCredentialCollapseCheckBox").Checked = True
+            ' 認定番号が空のまま次のページ（維持管理）へ移ろうとすると、警告が出てページに留まる
+            Dim shown As Integer = 0
+            Dim menu As ToolStrip = Find(Of ToolStrip)(CType(form, BuildingWorkPageFormBase).ContainerForm, "_workPagesToolStrip")
+            Dim nextPage As ToolStripButton = menu.Items.OfType(Of ToolStripButton)().First(Function(b) b.Tag Is root.Commands.Building_Maintenance)
+            Answering(Sub(f)
+                          shown += 1
+                          f.DialogResult = DialogResult.OK
+                      End Sub, AddressOf nextPage.PerformClick)
+            Assert.Equal(1, shown)
+            Assert.Same(page, root.ActiveWorkPage)
+            SaveAndReopen(window, root)
+            root.Commands.Building_Struct.Click()
+            form = root.ActiveWorkPage.WorkPageForm
+            Assert.True(Find(Of CheckBox)(form, "_otherRankCollapseCheckBox1").Checked)
+            Assert.True(Find(Of CheckBox)(window, "_descriptionCheckBox1").Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J12SelfEvaluationListShowsTheGradeOfTheBuildingPage()
+        Dim root As New Root()
+        Using window As MainWindow = NewProject(root)
+            root.Commands.Building_Struct.Click()
+            Dim form As Form = root.ActiveWorkPage.WorkPageForm
+            Find(Of CheckBox)(form, "_structureOtherCheckBox").Checked = True
+            Find(Of CheckBox)(form, "_otherRankCollapseCheckBox2").Checked = True
+            root.Commands.ConfirmResult_SelfEvaluation_Building.Click()
+            Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = Find(Of GrapeCity.Win.ElTabelleSheet.Sheet)(root.ActiveWorkPage.WorkPageForm, "_mainSheet")
+            ' 1 行目が耐震等級（倒壊等防止）
+            Assert.Equal("2", sheet.Item(4, 1).Text.Trim())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J14ApplicationXmlHoldsTheBuildingAndApplicantAndNeedsAStructure()
+        Dim root As New Root()
+        Using window As MainWindow = NewProject(root)
+            Dim doc As Document = root.ActiveDocument
+            doc.Properties.SubjectName = "テスト邸"
+            doc.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.申請者氏名, "山田太郎")
+            doc.Properties.ApplyDate = "2024/05/01"
+            doc.FilePath = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "物件" & Document.DefaultFileExtension)
+            Dim xml As String = Path.Combine(Path.GetDirectoryName(doc.FilePath), "テスト邸.xml")
+            Dim outputButton As Button = Find(Of Button)(window, "_outputXMLButton")
+            ' 構造が選ばれていなければ、警告だけで何も書かない
+            Answering(Sub(f) f.DialogResult = DialogResult.OK, AddressOf outputButton.PerformClick)
+            Assert.False(File.Exists(xml))
+            doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, CInt(Belsara.FixedDataObjects.ConstructionDetailTypeKeys.ＲＣ造_一般).ToString())
+            Answering(Sub(f) ChooseFile(f, ""), AddressOf outputButton.PerformClick)
+            Dim text As String = File.ReadAllText(xml)
+            Assert.Contains("<t_name>テスト邸</t_name>", text)
+            Assert.Contains("<name>山田太郎</name>", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J19OptionIsWrittenToProgramConfigAndAnInvalidValueIsRefused()
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), Root.Constants.ProductShortName)
+        Dim config As String = Path.Combine(folder, AppConfig.ConfigFileName)
+        Dim saved As Byte() = If(File.Exists(config), File.ReadAllBytes(config), Nothing)
+        Try
+            Dim root As New Root()
+            Dim window As New MainWindow(root)
+            window.Show()
+            Dim before As String = root.AppConfig.DefaultLightEnvironmentDecreaseValue
+            Dim refused As String = Nothing
+            Answering(Sub(f)
+                          If TypeOf f Is Belsara.DialogObjects.OptionDialog Then
+                              Dim light As TextBox = Find(Of TextBox)(f, "_lightDecreaseValueTextBox")
+                              light.Text = "6"
+                              GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(light, New Object() {EventArgs.Empty})
+                              refused = light.Text
+                              Find(Of TextBox)(f, "_renewalDecreaseValueTextBox").Text = "7"
+                              Find(Of Button)(f, "_okButton").PerformClick()
+                          Else
+                              f.DialogResult = DialogResult.OK
+                          End If
+                      End Sub, AddressOf root.Commands.OptionCom.Click)
+            Assert.Equal(before, refused)
+            window.Close()
+            Dim reread As New AppConfig(folder)
+            Assert.Equal("7", reread.DefaultRenewalDecreaseValue)
+            Assert.Equal(before, reread.DefaultLightEnvironmentDecreaseValue)
+        Finally
+            If saved Is Nothing Then File.Delete(config) Else File.WriteAllBytes(config, saved)
+        End Try
+    End Sub
+End Class

@@ -33,6 +33,16 @@ Public Class JobTests
         End Using
     End Sub
 
+    ' action の間に開いたモーダルのダイアログの数（どれも閉じる）
+    Private Shared Function DialogsShownBy(ByVal action As Action) As Integer
+        Dim shown As Integer = 0
+        Answering(Sub(f)
+                      shown += 1
+                      f.DialogResult = DialogResult.Cancel
+                  End Sub, action)
+        Return shown
+    End Function
+
     ' ファイルの選択ダイアログでファイル名を入れて開く／保存する（空ならそのまま）
     Private Shared Sub ChooseFile(ByVal dialog As Form, ByVal path As String)
         If path <> "" Then dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
@@ -119,14 +129,9 @@ Public Class JobTests
             Find(Of CheckBox)(window, "_descriptionCheckBox1").Checked = True
             Find(Of CheckBox)(form, "_otherCredentialCollapseCheckBox").Checked = True
             ' 認定番号が空のまま次のページ（維持管理）へ移ろうとすると、警告が出てページに留まる
-            Dim shown As Integer = 0
             Dim menu As ToolStrip = Find(Of ToolStrip)(CType(form, BuildingWorkPageFormBase).ContainerForm, "_workPagesToolStrip")
             Dim nextPage As ToolStripButton = menu.Items.OfType(Of ToolStripButton)().First(Function(b) b.Tag Is root.Commands.Building_Maintenance)
-            Answering(Sub(f)
-                          shown += 1
-                          f.DialogResult = DialogResult.OK
-                      End Sub, AddressOf nextPage.PerformClick)
-            Assert.Equal(1, shown)
+            Assert.Equal(1, DialogsShownBy(AddressOf nextPage.PerformClick))
             Assert.Same(page, root.ActiveWorkPage)
             SaveAndReopen(window, root)
             root.Commands.Building_Struct.Click()
@@ -162,8 +167,8 @@ Public Class JobTests
             doc.FilePath = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "物件" & Document.DefaultFileExtension)
             Dim xml As String = Path.Combine(Path.GetDirectoryName(doc.FilePath), "テスト邸.xml")
             Dim outputButton As Button = Find(Of Button)(window, "_outputXMLButton")
-            ' 構造が選ばれていなければ、警告だけで何も書かない
-            Answering(Sub(f) f.DialogResult = DialogResult.OK, AddressOf outputButton.PerformClick)
+            ' 構造が選ばれていなければ、警告だけで保存先も訊かず、何も書かない
+            Assert.Equal(1, DialogsShownBy(AddressOf outputButton.PerformClick))
             Assert.False(File.Exists(xml))
             doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, CInt(Belsara.FixedDataObjects.ConstructionDetailTypeKeys.ＲＣ造_一般).ToString())
             Answering(Sub(f) ChooseFile(f, ""), AddressOf outputButton.PerformClick)

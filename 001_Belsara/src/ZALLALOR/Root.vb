@@ -30,7 +30,7 @@ Namespace ZALLALOR
                 IO.Directory.CreateDirectory(AppConfig.CommonFilePath)
                 CommonData.Save()
             End If
-            HelpProvider = New HelpProvider()
+            HelpProvider = New HelpProvider() With {.HelpNamespace = IO.Path.Combine(Application.StartupPath, "Help.html")}
             ActivePrinterName = New Drawing.Printing.PrinterSettings().PrinterName
         End Sub
 

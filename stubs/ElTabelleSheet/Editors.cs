@@ -181,6 +181,8 @@ namespace GrapeCity.Win.ElTabelleSheet.Editors
         internal static CheckState State(object v)
         {
             if (v is bool) return (bool)v ? CheckState.Checked : CheckState.Unchecked;
+            // 列挙値・数値は、文字列でなく数値として読む
+            if (v is Enum || v is decimal || v is IConvertible && v.GetType().IsPrimitive) v = Convert.ToInt64(v, CultureInfo.InvariantCulture);
             int i; return v != null && int.TryParse(v.ToString(), out i) && i >= 1 && i <= 2 ? (CheckState)i : CheckState.Unchecked;
         }
         internal object Next(object v)

@@ -50,6 +50,10 @@ Namespace ZALLALOR
             ' 2 to 4 are zone 1 with one sub-option, 23 is zone 1 with sub-options 11 and 12, and
             ' 5 and 6 are zones 2 and 3. StorePage writes the same codes, so a change to one side
             ' must be made on the other.
+            ' 都市計画区域・防火地域は、保存されたコードのチェックだけにする
+            For Each box As CheckBox In New CheckBox() {_cityPlanArea1, _cityPlanArea11, _cityPlanArea12, _cityPlanArea13, _cityPlanArea2, _cityPlanArea3, _disasterPrevention1, _disasterPrevention2, _disasterPrevention3}
+                box.Checked = False
+            Next
             objectString = _document.ApplicationBuilding.GetValue(DocumentApplicationBuildingKeys.都市計画区域)
             Select Case objectString
                 Case "1"

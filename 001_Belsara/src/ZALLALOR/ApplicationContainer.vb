@@ -673,8 +673,8 @@ Public Class ApplicationContainer
                         '代設監_番地 
                     Case SupportToolNodeName.代設監_番地
                         _CurAppSummary.SetValue(DocumentApplicationSummaryKeys.代理者番地, elem1.InnerXml)
-                        '代設監_郵便番号　精査が必要
-                    Case SupportToolNodeName.代設監_郵便番号
+                        '代設監_電話番号
+                    Case SupportToolNodeName.代設監_電話番号
                         _CurAppSummary.SetValue(DocumentApplicationSummaryKeys.代理者電話番号, elem1.InnerXml)
                 End Select
             Next
@@ -740,8 +740,8 @@ Public Class ApplicationContainer
                         '代設監_番地 
                     Case SupportToolNodeName.代設監_番地
                         _CurAppSummary.SetValue(DocumentApplicationSummaryKeys.設計者番地, elem1.InnerXml)
-                        '代設監_郵便番号 　精査が必要
-                    Case SupportToolNodeName.代設監_郵便番号
+                        '代設監_電話番号
+                    Case SupportToolNodeName.代設監_電話番号
                         _CurAppSummary.SetValue(DocumentApplicationSummaryKeys.設計者電話番号, elem1.InnerXml)
                 End Select
             Next
@@ -811,8 +811,8 @@ Public Class ApplicationContainer
                                     '代設監_番地
                                 Case SupportToolNodeName.代設監_番地
                                     ds.Item(13) = elem2.InnerXml
-                                    '代設監_郵便番号 
-                                Case SupportToolNodeName.代設監_郵便番号
+                                    '代設監_電話番号
+                                Case SupportToolNodeName.代設監_電話番号
                                     ds.Item(14) = elem2.InnerXml
                             End Select
                         Next
@@ -919,8 +919,8 @@ Public Class ApplicationContainer
                             '代設監_番地 
                         Case SupportToolNodeName.代設監_番地
                             _CurAppSummary.SetValue(DocumentApplicationSummaryKeys.工事監理者番地, elem1.InnerXml)
-                            '代設監_郵便番号 　精査が必要
-                        Case SupportToolNodeName.代設監_郵便番号
+                            '代設監_電話番号
+                        Case SupportToolNodeName.代設監_電話番号
                             _CurAppSummary.SetValue(DocumentApplicationSummaryKeys.工事監理者電話番号, elem1.InnerXml)
                     End Select
                 Next
@@ -988,8 +988,8 @@ Public Class ApplicationContainer
                                         '代設監_番地
                                     Case SupportToolNodeName.代設監_番地
                                         ds.Item(13) = elem2.InnerXml
-                                        '代設監_郵便番号 
-                                    Case SupportToolNodeName.代設監_郵便番号
+                                        '代設監_電話番号
+                                    Case SupportToolNodeName.代設監_電話番号
                                         ds.Item(14) = elem2.InnerXml
                                 End Select
                             Next

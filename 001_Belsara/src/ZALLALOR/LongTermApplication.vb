@@ -137,6 +137,7 @@ Partial Public Class LongTermApplication
         _1architecturalFundingPlanTextbox1.Enter, _1architecturalFundingPlanTextbox2.Enter, _1architecturalFundingPlanTextbox3.Enter, _
         _1fundingPlanForMaintenanceTextbox1.Enter, _1fundingPlanForMaintenanceTextbox2.Enter, _1fundingPlanForMaintenanceTextbox3.Enter, _
         _1maintenanceAfterConstructionTextbox1.Enter, _1maintenanceAfterConstructionTextbox2.Enter, _1maintenanceAfterConstructionTextbox3.Enter, _1maintenanceAfterConstructionTextbox4.Enter, _
+        _4applicantAddressTextbox1.Enter, _4applicantAddressTextbox2.Enter, _
         _4architecturalFundingPlanTextbox1.Enter, _4architecturalFundingPlanTextbox2.Enter, _4architecturalFundingPlanTextbox3.Enter, _
         _4maintenanceAfterConstructionTextbox1.Enter, _4maintenanceAfterConstructionTextbox2.Enter, _4maintenanceAfterConstructionTextbox3.Enter, _
         _applicant2AddressTextbox1.Enter, _applicant2AddressTextbox2.Enter, _applicant2NameTextbox1.Enter, _applicant2NameTextbox2.Enter, _

@@ -184,6 +184,7 @@ Namespace ZALLALOR
                 If Not _closed Then
                     RefreshTitle()
                     RefreshProjectInformation()
+                    RefreshButtonState()
                     RefreshToolStripItems()
                 End If
             End If

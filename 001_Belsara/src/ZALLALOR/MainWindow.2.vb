@@ -111,8 +111,8 @@ Namespace ZALLALOR
 					Dim modifyStartup As Boolean = False
 					Dim startupResult As DialogResult = Windows.Forms.DialogResult.OK
 					' This branch runs only for a modification application that is not evaluated
-					' and has no modification rooms yet.
-					If _root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更 AndAlso Not _root.ActiveDocument.Properties.Evaluated AndAlso _root.ActiveDocument.ModifyRooms.Count = 0 Then
+					' and has no modification rooms yet, until the start is confirmed once.
+					If _root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更 AndAlso Not _root.ActiveDocument.Properties.Evaluated AndAlso _root.ActiveDocument.ModifyRooms.Count = 0 AndAlso Not _root.ActiveDocument.Properties.ModifyConstructionApplicationImported Then
 						modifyStartup = True
 						If _root.ActiveDocument.FileReadOnly Then
 							If _root.ActiveDocument.FilePath.EndsWith("回目.zallalor") Then

@@ -66,6 +66,7 @@ Namespace Belsara.DocumentObjects
             Properties.ReceiptDate = DateTime.MinValue
             Properties.RaterName = ""
             Properties.RoomDecided = False
+            Properties.ModifyConstructionApplicationImported = False
 
             ' Groups of the design stage are locked against editing in the modified file. The
             ' groups themselves are kept.

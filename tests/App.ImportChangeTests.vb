@@ -124,6 +124,7 @@ Public Class ImportChangeTests
             End Using
             Assert.Equal(1, counts("ModifyStartupDialog"))
             Assert.Equal(ProjectFileModeKeys.変更, root.ActiveDocument.Properties.ProjectFileMode)
+            Assert.Equal(ModifyRoomRangeKeys.一部住戸, CType(root.ActiveDocument.ApplicationChangeOutline.GetIntValue(DocumentApplicationChangeOutlineKeys.住戸範囲区分), ModifyRoomRangeKeys))
             Assert.EndsWith("_変更設計1回目" & Document.DefaultFileExtension, root.ActiveDocument.FilePath)
             root.Commands.Close.Click()
         End Using

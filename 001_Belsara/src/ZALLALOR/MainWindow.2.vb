@@ -133,6 +133,8 @@ Namespace ZALLALOR
 						' checks on the reopened document.
 						If startupResult = Windows.Forms.DialogResult.OK Then
 							_root.ActiveDocument.Properties.ModifyConstructionApplicationImported = True
+							' 変更範囲は一部住戸から始める（全住戸へは変更の概要で切り替える）
+							_root.ActiveDocument.ApplicationChangeOutline.SetValue(DocumentApplicationChangeOutlineKeys.住戸範囲区分, ModifyRoomRangeKeys.一部住戸)
 							_root.ActiveDocument.UnLockDocumentFile()
 							_root.ActiveDocument.Save()
 							Dim reopenFilePath As String = _root.ActiveDocument.FilePath

@@ -111,8 +111,8 @@ Namespace ZALLALOR
 					Dim modifyStartup As Boolean = False
 					Dim startupResult As DialogResult = Windows.Forms.DialogResult.OK
 					' This branch runs only for a modification application that is not evaluated
-					' and has no modification rooms yet.
-					If _root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更 AndAlso Not _root.ActiveDocument.Properties.Evaluated AndAlso _root.ActiveDocument.ModifyRooms.Count = 0 Then
+					' and has no modification rooms yet, until the start is confirmed once.
+					If _root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更 AndAlso Not _root.ActiveDocument.Properties.Evaluated AndAlso _root.ActiveDocument.ModifyRooms.Count = 0 AndAlso Not _root.ActiveDocument.Properties.ModifyConstructionApplicationImported Then
 						modifyStartup = True
 						If _root.ActiveDocument.FileReadOnly Then
 							If _root.ActiveDocument.FilePath.EndsWith("回目.zallalor") Then
@@ -133,6 +133,8 @@ Namespace ZALLALOR
 						' checks on the reopened document.
 						If startupResult = Windows.Forms.DialogResult.OK Then
 							_root.ActiveDocument.Properties.ModifyConstructionApplicationImported = True
+							' 変更範囲は一部住戸から始める（全住戸へは変更の概要で切り替える）
+							_root.ActiveDocument.ApplicationChangeOutline.SetValue(DocumentApplicationChangeOutlineKeys.住戸範囲区分, ModifyRoomRangeKeys.一部住戸)
 							_root.ActiveDocument.UnLockDocumentFile()
 							_root.ActiveDocument.Save()
 							Dim reopenFilePath As String = _root.ActiveDocument.FilePath

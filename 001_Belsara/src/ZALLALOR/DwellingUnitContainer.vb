@@ -1,4 +1,4 @@
-Imports Belsara.FixedDataObjects
+﻿Imports Belsara.FixedDataObjects
 Imports Belsara.Windows.Forms
 Imports Belsara.CommandObjects
 Imports Belsara.DocumentObjects
@@ -209,7 +209,119 @@ Public Class DwellingUnitContainer
 
     Public Overrides Sub InitializeContainer(ByVal newWorkPage As WorkPage)
         MyBase.InitializeContainer(newWorkPage)
+
+        'パフォーマンス向上のため、レイアウト処理を行わない
+        Me.SuspendLayout()
+
+        If _root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.新規 And _root.ActiveDocument.Properties.Evaluated Then
+            _returnMenuToolStripButton.Text = "メインメニューへ"
+            _returnMenuToolStripButton.Image = My.Resources.FolderOpen
+        Else
+            _returnMenuToolStripButton.Text = "保存してメインメニューへ"
+            _returnMenuToolStripButton.Image = My.Resources.SaveDocument
+        End If
+
         _activeWorkPageForm = CType(newWorkPage.WorkPageForm, UnitWorkPageFormBase)
+        _activeUnitDocument = _activeWorkPageForm.ActiveUnitDocument
+        _assessItemKey = newWorkPage.AssessItemKey
+
+        ' 評価項目ごとの表示事項
+        Dim itemPages As New Dictionary(Of AssessItemKeys, WorkPageKeys())
+        itemPages.Add(AssessItemKeys.火災時の安全, New WorkPageKeys() {WorkPageKeys.住戸_火災_感知警報_自住戸, WorkPageKeys.住戸_火災_感知警報_他住戸, WorkPageKeys.住戸_火災_排煙形式, WorkPageKeys.住戸_火災_平面形状, WorkPageKeys.住戸_火災_脱出対策, WorkPageKeys.住戸_火災_耐火等級})
+        itemPages.Add(AssessItemKeys.維持管理, New WorkPageKeys() {WorkPageKeys.住戸_維持管理})
+        itemPages.Add(AssessItemKeys.更新対策, New WorkPageKeys() {WorkPageKeys.住戸_更新対策})
+        itemPages.Add(AssessItemKeys.温熱環境, New WorkPageKeys() {WorkPageKeys.住戸_温熱環境_断熱性能, WorkPageKeys.住戸_温熱環境_一次エネ})
+        itemPages.Add(AssessItemKeys.空気環境, New WorkPageKeys() {WorkPageKeys.住戸_空気_ホルムアルデヒド, WorkPageKeys.住戸_空気_換気})
+        itemPages.Add(AssessItemKeys.光視環境, New WorkPageKeys() {WorkPageKeys.住戸_光視環境})
+        itemPages.Add(AssessItemKeys.高齢者_専用, New WorkPageKeys() {WorkPageKeys.住戸_高齢者_専用})
+        itemPages.Add(AssessItemKeys.高齢者_共用, New WorkPageKeys() {WorkPageKeys.住戸_高齢者_共用})
+        itemPages.Add(AssessItemKeys.防犯, New WorkPageKeys() {WorkPageKeys.住戸_防犯})
+        itemPages.Add(AssessItemKeys.音環境, New WorkPageKeys() {WorkPageKeys.住戸_音_重量床, WorkPageKeys.住戸_音_軽量床, WorkPageKeys.住戸_音_界壁, WorkPageKeys.住戸_音_外壁開口部})
+
+        'ボタンバー生成
+        With _workPagesToolStrip.Items
+            .Clear()
+
+            Dim label As New ToolStripLabel("評価項目")
+            label.TextAlign = ContentAlignment.MiddleLeft
+            label.BackColor = _menuToolStripLabelBackColor
+            label.ForeColor = _menuToolStripLabelForeColor
+            label.Margin = New Padding(label.Margin.Left, _menuToolStripItemLargeMargin, label.Margin.Right, label.Margin.Bottom)
+            label.Padding = New Padding(_menuToolStripItemPaddingAll)
+            .Add(label)
+
+            ' 評価項目の選択
+            _comboBoxInitializing = True
+            _assessItemComboBox = New ToolStripComboBox
+            _assessItemComboBox.DropDownStyle = ComboBoxStyle.DropDownList
+            _assessItemComboBox.Width = _menuToolStripItemWidth_Unit - 10
+            For Each kv As KeyValuePair(Of AssessItemKeys, WorkPageKeys()) In itemPages
+                Dim cb As New ComboBoxItem(kv.Key, FixedDatas.AssessItemTypes(kv.Key).Text, _root.Commands.GetCommandFromWorkPageKey(kv.Value(0)))
+                _assessItemComboBox.Items.Add(cb)
+                If kv.Key = _assessItemKey Then _assessItemComboBox.SelectedItem = cb
+            Next
+            AddHandler _assessItemComboBox.SelectedIndexChanged, AddressOf SelectedIndexChanged
+            .Add(_assessItemComboBox)
+            _comboBoxInitializing = False
+
+            label = New ToolStripLabel("表示事項")
+            label.TextAlign = ContentAlignment.MiddleLeft
+            label.BackColor = _menuToolStripLabelBackColor
+            label.ForeColor = _menuToolStripLabelForeColor
+            label.Margin = New Padding(label.Margin.Left, _menuToolStripItemLargeMargin, label.Margin.Right, label.Margin.Bottom)
+            label.Padding = New Padding(_menuToolStripItemPaddingAll)
+            .Add(label)
+
+            ' 表示事項ごとのボタン
+            For Each wpKey As WorkPageKeys In itemPages(_assessItemKey)
+                Dim btn As New ToolStripButton(FixedDatas.DisplayItemTypes(wpKey).Text)
+                btn.ToolTipText = FixedDatas.DisplayItemTypes(wpKey).Note
+                btn.Padding = New Padding(_menuToolStripItemPaddingAll)
+                btn.Margin = New Padding(btn.Margin.Left, 0, btn.Margin.Right, btn.Margin.Bottom)
+                btn.TextAlign = ContentAlignment.MiddleLeft
+                btn.BackColor = _menuToolStripButtonBackColor
+                btn.Checked = (newWorkPage.Key = wpKey)
+                btn.Tag = _root.Commands.GetCommandFromWorkPageKey(wpKey)
+                AddHandler btn.Click, AddressOf ButtonClicked
+                .Add(btn)
+            Next
+
+            ' ページのツールボタン（開口部の登録、入力ガイド、記入例）
+            If TypeOf _activeWorkPageForm Is UnitLightEnvironment Then
+                Dim btn As New ToolStripButton("開口部の登録", My.Resources.RegistOpenings.ToBitmap, AddressOf CType(_activeWorkPageForm, UnitLightEnvironment).RegistOpeningsButtonClicked, "_registOpeningButton")
+                btn.Margin = New Padding(btn.Margin.Left, _menuToolStripItemLargeMargin, btn.Margin.Right, btn.Margin.Bottom)
+                btn.TextAlign = ContentAlignment.MiddleLeft
+                .Add(btn)
+            ElseIf TypeOf _activeWorkPageForm Is UnitRenewal Then
+                Dim btn As New ToolStripButton("躯体天井高入力ガイド", My.Resources.更新_入力ガイド_16x16, AddressOf CType(_activeWorkPageForm, UnitRenewal).GuideButtonClickEvent)
+                btn.Margin = New Padding(btn.Margin.Left, _menuToolStripItemLargeMargin, btn.Margin.Right, btn.Margin.Bottom)
+                btn.TextAlign = ContentAlignment.MiddleLeft
+                .Add(btn)
+                btn = New ToolStripButton("躯体天井高（記入例）", My.Resources.Renewal_sample, AddressOf CType(_activeWorkPageForm, UnitRenewal).ExampleButtonClickEvent)
+                btn.TextAlign = ContentAlignment.MiddleLeft
+                .Add(btn)
+            End If
+        End With
+
+        ' 表示事項ボタンの有効・無効
+        If _root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更 Then
+            SetDisplayItemEnabled()
+        Else
+            buttonEnabledControl_EvaluatItemSelected()
+        End If
+        menuButtonCtrl()
+
+        ' 設計内容がなければ新しい設計内容の登録、あれば設計内容の変更から始める
+        _activeEditModeKey = EditModeKeys.None
+        If _activeUnitDocument.Groups.Count = 0 Then
+            EditModeToolStripButtonClickEvent(_addPlanningToolStripButton, New System.EventArgs)
+        Else
+            EditModeToolStripButtonClickEvent(_modifyPlanningToolStripButton, New System.EventArgs)
+        End If
+        RefreshButtonEnabled()
+
+        'レイアウト処理を再開
+        Me.ResumeLayout(True)
     End Sub
 
     ''' <summary>再初期化処理</summary>

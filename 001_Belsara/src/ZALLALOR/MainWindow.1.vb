@@ -216,7 +216,7 @@ Namespace ZALLALOR
         Public Sub RefreshToolStripItems()
             Command.RefreshToolStripItems(toolStripItems)
             ' 表示メニュー（グループ分類図）は住戸のページを開いている間だけ出す
-            viewsMenuItem.Visible = _root.ActiveWorkPage IsNot Nothing AndAlso TypeOf _root.ActiveWorkPage.WorkPageForm Is UnitWorkPageFormBase
+            viewsMenuItem.Visible = _root.ActiveWorkPage IsNot Nothing AndAlso TypeOf _root.ActiveWorkPage.WorkPageForm Is UnitWorkPageFormBase AndAlso _root.ActiveWorkPage.WorkPageForm.ContainerKey = WorkPageContainerKeys.住戸
         End Sub
 
         ''' <summary>

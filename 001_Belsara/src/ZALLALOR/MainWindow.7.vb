@@ -249,6 +249,17 @@ Partial Public Class MainWindow
 
     Private Sub _menuEvaluationItemSelectButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
+        Dim dialog As New UnitEvaluationItemSelectDialog(_root)
+
+        If dialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            RefreshButtonState()
+            RefreshMenuButtonBackColor()
+            ' 住戸のページを開いていれば、選択に合わせて更新する
+            If _root.ActiveWorkPage IsNot Nothing AndAlso TypeOf _root.ActiveWorkPage.WorkPageForm Is UnitWorkPageFormBase Then
+                CType(_root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase).ContainerForm.InitializeContainer(_root.ActiveWorkPage)
+                _root.ActiveWorkPage.RefreshPage()
+            End If
+        End If
     End Sub
 
 

@@ -24,8 +24,8 @@ Namespace Belsara.CommandObjects
 			' either does not hold.
 			Dim containerKey As ZALLALOR.WorkPageContainerKeys = CType(Root.ActiveWorkPage.WorkPageForm, ZALLALOR.UnitWorkPageFormBase).ContainerKey
 			Dim form As ZALLALOR.DwellingUnitContainer = CType(Root.ActiveDocument.WorkPages.WorkPageContainerCollection.Item(containerKey).ContainerForm, ZALLALOR.DwellingUnitContainer)
-			' Passing the main window as owner keeps the modeless diagram above it.
-			form.GroupDiagramForm.Show(Root.MainWindow)
+			' ページの分類図ボタンと同じく表示する
+			form.VisibleGroupDiagram = True
 		End Sub
 
 	End Class

@@ -911,8 +911,8 @@ Public Class GroupDiagramForm
                         Using foreBrush As New SolidBrush(fontBackColor)
                             .DrawString(gp.ArrangedGroupNumber.ToString, Me._groupListView.Font, foreBrush, e.Bounds.Left + (e.Bounds.Width - strSize.Width) \ 2, e.Bounds.Top + (e.Bounds.Height - strSize.Height) \ 2)
                         End Using
-                    ElseIf _root.ActiveDocument.ActiveWorkPage IsNot Nothing AndAlso TypeOf _root.ActiveDocument.ActiveWorkPage.WorkPageForm Is UnitSoundHeavyFloor OrElse _
-                        TypeOf _root.ActiveDocument.ActiveWorkPage.WorkPageForm Is UnitSoundLightFloor Then
+                    ElseIf _root.ActiveDocument.ActiveWorkPage IsNot Nothing AndAlso (TypeOf _root.ActiveDocument.ActiveWorkPage.WorkPageForm Is UnitSoundHeavyFloor OrElse _
+                        TypeOf _root.ActiveDocument.ActiveWorkPage.WorkPageForm Is UnitSoundLightFloor) Then
                         gpColor = Me._root.AppConfig.GroupColorInformations(gp.ArrangedGroupNumber).DisplayColor
                         Using gpBrush As New SolidBrush(gpColor)
                             .FillRectangle(gpBrush, rct)

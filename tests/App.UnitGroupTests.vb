@@ -1,0 +1,108 @@
+Imports System.IO
+Imports Xunit
+Imports ZALLALOR
+Imports Belsara.DocumentObjects
+
+' 住戸のページ：グループの登録、住戸ごとの性能表示項目の選択、グループ分類図の表示を起動と同じ Root とメインウィンドウで行う
+Public Class UnitGroupTests
+
+    ' 開いたダイアログを、ユーザと同じく OK で閉じる（住戸ごとの項目選択では 10-1 防犯を全住戸で外す）
+    Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If TypeOf f Is GroupConfirmDialog Then f.DialogResult = DialogResult.OK
+            If TypeOf f Is DiagramBuildFloorsDialog Then CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
+            If TypeOf f Is UnitEvaluationItemSelectDialog AndAlso f.Visible Then
+                Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(f.Controls.Find("_dataSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
+                For row As Integer = 1 To sheet.MaxRows - 1
+                    sheet.Item(21, row).Value = False
+                Next
+                CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
+            End If
+        Next
+    End Sub
+
+    ' 新規の物件を作り、住戸のページをそのコマンドで開く
+    Private Shared Function OpenUnitPage(ByVal window As MainWindow, ByVal root As Root, ByVal key As WorkPageKeys) As UnitWorkPageFormBase
+        window.Show()
+        window.OpenDocument("", True)
+        root.Commands.GetCommandFromWorkPageKey(key).Click()
+        ' 表示した分類図のウィンドウの通知を、ユーザの操作の前と同じく処理しておく
+        Application.DoEvents()
+        Return CType(root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase)
+    End Function
+
+    Private Shared Function MenuItem(ByVal window As MainWindow, ByVal name As String) As ToolStripItem
+        For Each strip As MenuStrip In window.Controls.OfType(Of MenuStrip)()
+            For Each top As ToolStripMenuItem In strip.Items
+                For Each item As ToolStripItem In top.DropDownItems
+                    If item.Name = name Then Return item
+                Next
+            Next
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub TwoGroupsRegisteredOnAUnitPageAreReadBackAfterSaveAndOpen()
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & Document.DefaultFileExtension)
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, AddressOf AnswerDialogs
+            timer.Start()
+            Dim form As UnitWorkPageFormBase = OpenUnitPage(window, root, WorkPageKeys.住戸_火災_感知警報_自住戸)
+            Dim rank As Belsara.UserControlObjects.GroupCheckBox = CType(form.Controls.Find("_rankGroupCheckBox", True)(0), Belsara.UserControlObjects.GroupCheckBox)
+            ' ページを開いた時の「新しい設計内容の登録」のまま、等級４と等級３の設計内容を登録する
+            For i As Integer = 0 To 1
+                rank.Items(i).Checked = True
+                GetType(UnitWorkPageFormBase).GetMethod("RegistButtonClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+            Next
+            root.ActiveDocument.FilePath = path
+            root.Commands.Save.Click()
+            root.ActiveDocument.TempFilePath = ""
+            root.Commands.Close.Click()
+            Assert.True(window.OpenDocument(path, False))
+            Assert.Equal(New String() {"4", "3"}, root.ActiveDocument.UnitFireSensorAlarm.Groups.Cast(Of Group)().Select(Function(g) g.DataDictionary(CInt(DocumentUnitFireAlarmKeys.等級))).ToArray())
+            root.Commands.Close.Click()
+        End Using
+        File.Delete(path)
+    End Sub
+
+    <Fact>
+    Public Sub EvaluationItemSelectionFromTheToolsMenuShowsOnTheMenuPanel()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, AddressOf AnswerDialogs
+            timer.Start()
+            window.Show()
+            window.OpenDocument("", True)
+            ' 申請書（階数・戸数・構造と 5-1、10-1 の選択）を入れ、住戸構成図で１階５戸を作ってメインメニューへ戻る
+            With root.ActiveDocument.ApplicationBuilding
+                .SetValue(DocumentApplicationBuildingKeys.地上, "1")
+                .SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "5")
+                .SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            End With
+            root.ActiveDocument.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.温熱5_1).Selected = True
+            root.ActiveDocument.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.防犯10_1).Selected = True
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            root.ActiveDocument.WorkPages.ReturnMainMenu()
+            Dim security As Button = CType(window.Controls.Find("_menuUnitSecurityButton", True)(0), Button)
+            Assert.True(security.Enabled)
+            MenuItem(window, "_unitEvaluateItemSelectToolStripMenuItem").PerformClick()
+            ' 防犯を選ぶ住戸がなくなったので、メニューの防犯のボタンは使えなくなる
+            Assert.False(security.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GroupDiagramOpensFromTheViewMenuOnAUnitPage()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, AddressOf AnswerDialogs
+            timer.Start()
+            Dim form As UnitWorkPageFormBase = OpenUnitPage(window, root, WorkPageKeys.住戸_防犯)
+            MenuItem(window, "_groupMenuItem").PerformClick()
+            Assert.True(form.ContainerForm.GroupDiagramForm.Visible)
+        End Using
+    End Sub
+
+End Class

@@ -586,6 +586,8 @@ Public Class DwellingUnitContainer
             _showGroupDiagramButton.Enabled = False
 
         End If
+        ' 入力画面が参照する編集モード
+        _root.EditMode = _activeEditModeKey
         If Not _activeWorkPageForm Is Nothing Then
             _groupDiagramForm.EditModeChanged(_activeEditModeKey)
             ' 割り当て変更

@@ -132,6 +132,8 @@ Namespace Belsara.DocumentObjects
                         Next
                 End Select
             Next
+            ' グループ番号の整理は保存されないので、読み込んだ設計内容から求め直す
+            Grouping()
         End Sub
         Overrides Sub AppendXml(ByVal parent As XmlElement)
             'Groups

@@ -255,8 +255,8 @@ Partial Public Class MainWindow
             RefreshButtonState()
             RefreshMenuButtonBackColor()
             ' 住戸のページを開いていれば、選択に合わせて更新する
-            If _root.ActiveWorkPage IsNot Nothing AndAlso TypeOf _root.ActiveWorkPage.WorkPageForm Is UnitWorkPageFormBase Then
-                CType(_root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase).ContainerForm.InitializeContainer(_root.ActiveWorkPage)
+            If _root.ActiveWorkPage IsNot Nothing AndAlso _root.ActiveWorkPage.WorkPageForm.ContainerKey = WorkPageContainerKeys.住戸 Then
+                _root.ActiveDocument.WorkPages.WorkPageContainerCollection(WorkPageContainerKeys.住戸).ContainerForm.InitializeContainer(_root.ActiveWorkPage)
                 _root.ActiveWorkPage.RefreshPage()
             End If
         End If

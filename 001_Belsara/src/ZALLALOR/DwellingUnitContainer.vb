@@ -1,4 +1,4 @@
-﻿Imports Belsara.FixedDataObjects
+Imports Belsara.FixedDataObjects
 Imports Belsara.Windows.Forms
 Imports Belsara.CommandObjects
 Imports Belsara.DocumentObjects

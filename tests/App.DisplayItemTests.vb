@@ -53,6 +53,7 @@ Public Class DisplayItemTests
                 Dim modifyRoom As ModifyRoom = CType(sheet.Rows(1).Tag, ModifyRoom)
                 Invoke(dialog, "_okButton_Click")
                 Assert.Contains(WorkPageKeys.住戸_火災_感知警報_自住戸, modifyRoom.ModifyItems)
+                Assert.True(modifyRoom.CurrentRoom.EvaluationItemSelectedStates(EvaluationItemTypeKeys.火災2_1).Selected)
             End Using
         End Using
         Directory.Delete(folder, True)

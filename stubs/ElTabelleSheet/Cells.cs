@@ -40,7 +40,8 @@ namespace GrapeCity.Win.ElTabelleSheet
         Column Col { get { return sheet.Columns[col]; } }
         internal Position Position { get { return new Position(col, row.Index); } }
 
-        public object Value { get { return value; } set { sheet.SetValue(this, Editor is ComboBoxEditor ? ComboBoxEditor.Index(value) : value); } }
+        // チェックボックスのセルは、真偽値を入れても状態の番号 (0/1) で返す
+        public object Value { get { return Editor is CheckBoxEditor && value is bool ? (object)(int)CheckBoxEditor.State(value) : value; } set { sheet.SetValue(this, Editor is ComboBoxEditor ? ComboBoxEditor.Index(value) : value); } }
         public string Text { get { return Editor.Format(value); } set { sheet.SetValue(this, Editor.Parse(value ?? "")); } }
         public object Tag { get; set; }
         public Color BackColor { get { return back ?? row.back ?? Col.back ?? sheet.BackColor; } set { back = value; Changed(); } }

@@ -68,8 +68,9 @@ Public Class WorkPage
                 End If
             End If
             _workPageForm = Nothing
-            ' Clear the collection's active item so it never points at a disposed page.
-            If _ownerCollection.ActiveItem Is Me Then
+            ' Clear the collection's active item so it never points at a disposed page. Not from
+            ' the finalizer: the collection and its document may already be finalized then.
+            If disposing AndAlso _ownerCollection.ActiveItem Is Me Then
                 _ownerCollection.ActiveItem = Nothing
             End If
             MyBase.Dispose(disposing)

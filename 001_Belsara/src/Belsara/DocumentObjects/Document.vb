@@ -313,8 +313,9 @@ Namespace Belsara.DocumentObjects
                 _backupDiagramRoot = Nothing
 
                 ' Clears the owner's active item if it is this document, so the collection does
-                ' not keep pointing at a disposed document.
-                If Me.OwnerCollection.ActiveItem Is Me Then
+                ' not keep pointing at a disposed document. Not from the finalizer, where the
+                ' collection and the main window may already be finalized.
+                If disposing AndAlso Me.OwnerCollection.ActiveItem Is Me Then
                     _ownerCollection.ActiveItem = Nothing
                 End If
 

@@ -41,7 +41,10 @@ Public Class IssueNumberDialog
             _organizerNumber = appRoot.AppConfig.EvaluationOrganizationNumber
         End If
 
+        ' 文書の交付番号は入力の検査を通さずに読み込む
+        RemoveHandler _entrySheet.ValueChanging, AddressOf _entrySheet_ValueChanging
         LoadData()
+        AddHandler _entrySheet.ValueChanging, AddressOf _entrySheet_ValueChanging
 
         appRoot.SetHelpTopic(Me, ZALLALOR.HelpTopicIDs.住戸番号_交付番号の入力)
 

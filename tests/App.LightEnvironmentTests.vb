@@ -1,0 +1,28 @@
+Imports Xunit
+Imports ZALLALOR
+Imports Belsara.DocumentObjects
+Imports GrapeCity.Win.ElTabelleSheet.Editors
+
+' 光・視環境：開口部リストを使う物件で、ページを開くと開口符号の欄に登録した開口部が並ぶ
+Public Class LightEnvironmentTests
+
+    <Fact>
+    Public Sub LightEnvironmentPageOpensWithTheRegisteredOpenings()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            window.Show()
+            window.OpenDocument("", True)
+            ' 開口部リストを使うと選び、開口部を１つ登録した物件
+            root.ActiveDocument.Properties.UseOpenSectionListMode = UseOpenSectionListKeys.Use
+            With root.ActiveDocument.Openings.Add()
+                .Number = 1
+                .SpecSymbol = "W1"
+            End With
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_光視環境).Click()
+            Application.DoEvents()
+            Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
+            Assert.Equal("W1", CType(sheet.Item(3, 0).Editor, ComboBoxEditor).Items(0).ToString())
+        End Using
+    End Sub
+
+End Class

@@ -137,6 +137,7 @@ namespace ExcelCreator
 
     internal ICell Get(ISheet s, int r, int c, bool create)
     {
+      if (r < 0 || c < 0) return null; // シートの左・上の外の位置は何もしない
       var row = s.GetRow(r) ?? (create ? s.CreateRow(r) : null);
       return row == null ? null : (row.GetCell(c) ?? (create ? row.CreateCell(c) : null));
     }

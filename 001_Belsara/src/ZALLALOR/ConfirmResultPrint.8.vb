@@ -368,6 +368,11 @@ Partial Public Class ConfirmResultPrint
         End Try
     End Sub
 
+    ' ページがアクティブになった時も読み込む（Mono ではコントロールを持つページに GotFocus が来ない）
+    Public Overrides Sub PageActivated()
+        ConfirmResultPrint_GotFocus(Me, EventArgs.Empty)
+    End Sub
+
     Protected Overrides Sub WorkPageFormBase_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
         _itemTree.Focus()
     End Sub

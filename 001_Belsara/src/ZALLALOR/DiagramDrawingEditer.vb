@@ -107,7 +107,7 @@ Public Class DiagramDrawingEditer
 
         _grid.Dock = DockStyle.Fill
         ' The screen DPI is read once here, and every point-to-pixel conversion uses it.
-        With _grid.CreateGraphics
+        With Graphics.FromHwnd(IntPtr.Zero)
             _dpiX = .DpiX
             _dpiY = .DpiY
             .Dispose()
@@ -1677,7 +1677,8 @@ Public Class DiagramDrawingEditer
         '保存
         Try
             ' A failed write is reported by returning False and is not thrown.
-            System.IO.File.WriteAllBytes(filePath, memoryStream.ToArray())
+            ' EMF を記録できない環境（Mono の libgdiplus では空のまま）では PNG で保存する
+            If memoryStream.Length = 0 Then Me.SavePng(filePath) Else System.IO.File.WriteAllBytes(filePath, memoryStream.ToArray())
         Catch ex As Exception
             isSuccess = False
         End Try

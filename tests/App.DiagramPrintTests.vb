@@ -1,0 +1,154 @@
+Imports System.IO
+Imports System.Reflection
+Imports Belsara.DocumentObjects
+Imports Belsara.PrintDocumentObjects
+Imports NPOI.HSSF.UserModel
+Imports Xunit
+Imports ZALLALOR
+
+' 新規の物件で住戸構成図の階を作り、結果確認の印刷書類と建設申請書類を書き出す（起動と同じ Root とメインウィンドウから）
+Public Class DiagramPrintTests
+
+    ' 開いたモーダルのダイアログ（階の作成、メッセージ）を OK で閉じる
+    Private Shared Function AnswerDialogs() As Timer
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If f.Modal Then f.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+        timer.Start()
+        Return timer
+    End Function
+
+    ' テンプレートはプログラムのフォルダ（テストではテストホストのフォルダ）から読まれるので、App.exe の隣から置く
+    Private Shared Sub PutTemplates()
+        Dim folder As String = Path.Combine(Application.StartupPath, "ExcelTemplate")
+        Directory.CreateDirectory(folder)
+        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ExcelTemplate"))
+            File.Copy(f, Path.Combine(folder, Path.GetFileName(f)), True)
+        Next
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(ByVal form As Control, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    ' 新規作成し、申請書の建物（木造 2 階）を入れて住戸構成図のコマンドで開く（階の作成ダイアログは OK）
+    Private Shared Function NewDiagram(ByVal window As MainWindow, ByVal root As Root) As WorkPageFormBase
+        window.Show()
+        window.OpenDocument("", True)
+        Dim doc As Document = root.ActiveDocument
+        doc.Properties.SubjectName = "テスト邸"
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "8")
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+        Using AnswerDialogs()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+        End Using
+        Dim number As Integer = 100
+        For Each room As DiagramRoom In doc.DiagramRoot.Rooms
+            number += 1
+            room.UnitNumber = number.ToString()
+        Next
+        Return root.ActiveWorkPage.WorkPageForm
+    End Function
+
+    Private Shared Function FindGrid(ByVal parent As Control) As C1.Win.C1FlexGrid.C1FlexGrid
+        For Each c As Control In parent.Controls
+            If TypeOf c Is C1.Win.C1FlexGrid.C1FlexGrid Then Return CType(c, C1.Win.C1FlexGrid.C1FlexGrid)
+            Dim g As C1.Win.C1FlexGrid.C1FlexGrid = FindGrid(c)
+            If g IsNot Nothing Then Return g
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub BuildingFloorsShowsTheDiagram()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = FindGrid(NewDiagram(window, root))
+            Assert.True(grid.Visible AndAlso grid.Rows.Count > 2)
+            ' Mono の X11 で、グリッドのウィンドウが親（ページ）のウィンドウの中に置かれていること
+            Dim hwnd As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Hwnd")
+            Dim gridHwnd As Object = hwnd.GetMethod("ObjectFromHandle").Invoke(Nothing, New Object() {grid.Handle})
+            Assert.NotNull(hwnd.GetProperty("Parent").GetValue(gridHwnd))
+        End Using
+    End Sub
+
+    ' 結果確認 > 印刷のページで全部を選び、選ばれた書類をそれぞれブックに書いて、出来たシートの名前を集める
+    <Fact>
+    Public Sub PrintPageWritesEverySheetOfTheApplication()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            NewDiagram(window, root)
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.結果確認_印刷).Click()
+            Dim form As WorkPageFormBase = root.ActiveWorkPage.WorkPageForm
+            Find(Of Button)(form, "_allSelectButton").PerformClick()
+            Dim books As New List(Of PrintDocumentBase)
+            form.GetType().GetMethod("SetPrintDocument", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Find(Of TreeView)(form, "_itemTree").Nodes, books})
+            Dim sheets As New List(Of String)
+            PutTemplates()
+            Dim answer As Timer = AnswerDialogs()
+            For Each book As PrintDocumentBase In books
+                book.MapPaperSize = "A4"
+                book.MapOrientation = "Landscape"
+                book.MapWholePagePrint = True
+                Dim outPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
+                Assert.True(book.CreateFile(outPath))
+                Using fs As FileStream = File.OpenRead(outPath)
+                    Dim wb As New HSSFWorkbook(fs)
+                    For i As Integer = 0 To wb.NumberOfSheets - 1
+                        sheets.Add(wb.GetSheetName(i))
+                    Next
+                End Using
+            Next
+            answer.Dispose()
+            Assert.Contains("第二面（別紙５）_22年10月以降", sheets)
+            Assert.Contains("タイプ分類図", sheets)
+        End Using
+    End Sub
+
+    ' 評価済みの物件で建設申請書類の Excel 出力のダイアログを開き、一覧の書類を全部書き出す
+    <Fact>
+    Public Sub ConstructionExportWritesEveryListedBook()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            NewDiagram(window, root)
+            root.ActiveDocument.Properties.Evaluated = True
+            PutTemplates()
+            Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(folder)
+            Dim books As New List(Of String)
+            Using timer As New Timer With {.Interval = 200}
+                AddHandler timer.Tick, Sub()
+                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                               If TypeOf f Is Belsara.DialogObjects.CreateApplicationDocumentDialog Then
+                                                   If books.Count > 0 Then Continue For
+                                                   Find(Of TextBox)(f, "_exportFolderPathTextBox").Text = folder
+                                                   Find(Of CheckBox)(f, "_openOutputFolderCheckBox").Checked = False
+                                                   Dim nodes As New List(Of TreeNode)
+                                                   ZALLALORConstants.GetAllTreeViewItems(Find(Of TreeView)(f, "_itemTree").Nodes, nodes, True)
+                                                   For Each node As TreeNode In nodes
+                                                       node.Checked = True
+                                                       If TypeOf node.Tag Is PrintDocumentBase Then books.Add(CType(node.Tag, PrintDocumentBase).Text & "_テスト邸")
+                                                   Next
+                                                   ' 押すのはタイマーの外で（出力の終わりのメッセージもタイマーで閉じる）
+                                                   f.BeginInvoke(New Action(AddressOf Find(Of Button)(f, "_exportButton").PerformClick))
+                                               ElseIf f.Modal Then
+                                                   ' 出力の終わりのメッセージ
+                                                   f.DialogResult = DialogResult.OK
+                                               End If
+                                           Next
+                                       End Sub
+                timer.Start()
+                ' メインウィンドウのボタンと同じく開く
+                Dim dialog As New Belsara.DialogObjects.CreateApplicationDocumentDialog(root)
+                dialog.ShowDialog()
+            End Using
+            Assert.Contains("施工状況報告書【低層用】木造_テスト邸", books)
+            Assert.Equal(books.Distinct().OrderBy(Function(b) b), Directory.GetFiles(folder).Select(Function(f) Path.GetFileNameWithoutExtension(f)).OrderBy(Function(b) b))
+        End Using
+    End Sub
+
+End Class

@@ -43,6 +43,9 @@ Public Class DiagramPrintTests
         doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
         doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "8")
         doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+        For Each k As Belsara.FixedDataObjects.EvaluationItemTypeKeys In [Enum].GetValues(GetType(Belsara.FixedDataObjects.EvaluationItemTypeKeys))
+            If doc.EvaluationItemSelectedStates.Contains(k) Then doc.EvaluationItemSelectedStates(k).Selected = True
+        Next
         Using AnswerDialogs()
             root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
         End Using

@@ -233,6 +233,7 @@ namespace ExcelApplication
         static (int, int) Cell(double pos, Func<int, double> size, int unit)
         {
             int i = 0;
+            pos = Math.Max(pos, 0); // シートの左・上の外はシートの端に置く
             while (size(i + 1) <= pos && i < 65535) pos -= size(++i);
             return (i, size(i + 1) == 0 ? 0 : (int)(pos / size(i + 1) * unit));
         }

@@ -2047,6 +2047,8 @@ Public Class LongTermVariability
             Return MyBase.EditMode
         End Get
         Set(ByVal value As EditModeKeys)
+            ' A page just made (still without a mode) holds no ticks yet: its boxes are loaded by SetData.
+            Dim hasTicks As Boolean = MyBase.EditMode <> EditModeKeys.None
             MyBase.EditMode = value
 
             Select Case value
@@ -2056,7 +2058,7 @@ Public Class LongTermVariability
 
                     ' This must come before SetData. SetData reloads the check boxes from the
                     ' document, so unsaved ticks would otherwise be lost.
-                    Me.UpdateInputSaveData()
+                    If hasTicks Then Me.UpdateInputSaveData()
 
 
                     Me.SetData()

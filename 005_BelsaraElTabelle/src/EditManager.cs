@@ -330,6 +330,7 @@ namespace Belsara.ElTabelle
                 sheet.Focus();
                 switch (sheet.HitTest(new Point(x, y), ref hitCellRange))
                 {
+                    case SheetArea.Cells:
                     case SheetArea.CornerHeaderArea:
                     case SheetArea.ColumnHeaderLine:
                     case SheetArea.RowHeaderLine:
@@ -385,7 +386,6 @@ namespace Belsara.ElTabelle
                     case SheetArea.RowHeader:
                     case SheetArea.RowHeaderToCells:
                     case SheetArea.CornerHeader:
-                    case SheetArea.Cells:
                         // Row-selectable sheets likewise select the clicked rows unless the top
                         // one is already selected; other sheets raise no event.
                         if (sheet.SelectableArea == SelectableArea.Row)

@@ -48,8 +48,8 @@ namespace ExcelCreator
       get { var row = S.GetRow(R1); return row == null ? S.DefaultRowHeightInPoints : row.HeightInPoints; }
       set { RowHeight = value; }
     }
-    // 幅は 1/256 文字
-    public int ColWidth2 { get { return (int)S.GetColumnWidth(C1); } }
+    // 幅は 1/256 文字を負の数で返す (プログラムはどこでも -1 を掛けて使う)
+    public int ColWidth2 { get { return -(int)S.GetColumnWidth(C1); } }
     // 改ページ: この行の上、(列が 0 でなければ) この列の左
     public bool Break
     {

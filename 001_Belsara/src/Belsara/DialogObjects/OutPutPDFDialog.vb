@@ -280,10 +280,10 @@ Public Class OutPutPDFDialog
           'Template先頭行を残してSheet追加し
           'その他のTemplate行を削除
           '先頭行を削除するAddの仕様不備
-          sheets.Add(sheets.Item(0), SheetPosition.After)
-          ' Sheets are deleted from the end until one remains, so only the sheet at index 0 is
-          ' kept. Excel only allows Delete without a confirmation prompt because DisplayAlerts was
-          ' switched off above.
+          sheets.Add(sheets.Item(0), SheetPosition.Before)
+          ' Sheets are deleted from the end until one remains, so only the added blank sheet at
+          ' index 0 is kept. Excel only allows Delete without a confirmation prompt because
+          ' DisplayAlerts was switched off above.
           If sheets.Count > 1 Then
             Dim sheet As WorkSheet = Nothing
             While sheets.Count <> 1

@@ -1,0 +1,69 @@
+Imports System.IO
+Imports System.Reflection
+Imports Belsara.DocumentObjects
+Imports Belsara.PrintDocumentObjects
+Imports NPOI.HSSF.UserModel
+Imports Xunit
+Imports ZALLALOR
+
+' 結果確認 > 印刷のページから、タイプ分類図の絵、PDF の連結、印刷プレビューの書類ごとのボタンを通す
+Public Class PrintPassTests
+
+    ' 新規の物件（木造 2 階）で住戸構成図の階を作り（ダイアログは OK）、印刷のページで全部を選んだ書類を返す
+    Private Shared Function PrintDocuments(ByVal window As MainWindow, ByVal root As Root) As List(Of PrintDocumentBase)
+        window.Show()
+        window.OpenDocument("", True)
+        Dim doc As Document = root.ActiveDocument
+        doc.Properties.SubjectName = "テスト邸"
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "8")
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+        Using Answer(Of Form)(Sub(f) f.DialogResult = DialogResult.OK)
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+        End Using
+        root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.結果確認_印刷).Click()
+        Dim form As WorkPageFormBase = root.ActiveWorkPage.WorkPageForm
+        CType(form.Controls.Find("_allSelectButton", True)(0), Button).PerformClick()
+        Dim books As New List(Of PrintDocumentBase)
+        form.GetType().GetMethod("SetPrintDocument", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {CType(form.Controls.Find("_itemTree", True)(0), TreeView).Nodes, books})
+        ' テンプレートはプログラムのフォルダ（テストではテストホストのフォルダ）から読まれる
+        Dim folder As String = Path.Combine(Application.StartupPath, "ExcelTemplate")
+        Directory.CreateDirectory(folder)
+        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ExcelTemplate"))
+            File.Copy(f, Path.Combine(folder, Path.GetFileName(f)), True)
+        Next
+        For Each book As PrintDocumentBase In books
+            book.MapPaperSize = "A4"
+            book.MapOrientation = "Landscape"
+        Next
+        Return books
+    End Function
+
+    ' 開いたモーダルの T に act をする（メッセージなど他のモーダルは OK で閉じる）
+    Private Shared Function Answer(Of T As Form)(ByVal act As Action(Of T)) As Timer
+        Dim timer As New Timer With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If Not f.Modal OrElse Not f.Visible Then Continue For
+                                       If TypeOf f Is T Then act(CType(f, T)) Else f.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+        timer.Start()
+        Return timer
+    End Function
+
+    ' タイプ分類図のシートに置かれた絵が、テンプレートの分類図の範囲に合わせた大きさで描かれている
+    <Fact>
+    Public Sub TypeMapSheetHoldsAFullSizeMap()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim book As PrintDocumentBase = PrintDocuments(window, root).First(Function(b) TypeOf b Is PrintDocumentOfTypeMap)
+            Dim outPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
+            Assert.True(book.CreateFile(outPath))
+            Using fs As FileStream = File.OpenRead(outPath), ms As New MemoryStream(New HSSFWorkbook(fs).GetAllPictures().Cast(Of HSSFPictureData)().Last().Data), img As Image = Image.FromStream(ms)
+                Assert.True(img.Width > 200 AndAlso img.Height > 200, img.Size.ToString())
+            End Using
+        End Using
+    End Sub
+
+End Class

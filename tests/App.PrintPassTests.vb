@@ -44,7 +44,7 @@ Public Class PrintPassTests
         Dim timer As New Timer With {.Interval = 300}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                       If Not f.Modal OrElse Not f.Visible Then Continue For
+                                       If Not f.Modal OrElse Not f.Visible OrElse TypeOf f Is AnotherThreadProgress Then Continue For
                                        If TypeOf f Is T Then act(CType(f, T)) Else f.DialogResult = DialogResult.OK
                                    Next
                                End Sub
@@ -63,6 +63,53 @@ Public Class PrintPassTests
             Using fs As FileStream = File.OpenRead(outPath), ms As New MemoryStream(New HSSFWorkbook(fs).GetAllPictures().Cast(Of HSSFPictureData)().Last().Data), img As Image = Image.FromStream(ms)
                 Assert.True(img.Width > 200 AndAlso img.Height > 200, img.Size.ToString())
             End Using
+        End Using
+    End Sub
+
+    ' 先頭の書類を PDF に出すと、その書類のシートだけが頁になり、テンプレートのキーだけの頁は付かない
+    <Fact>
+    Public Sub PdfHoldsNoTemplatePage()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim pdf As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".pdf")
+            Dim dialog As New Belsara.DialogObjects.OutPutPDFDialog(root) With {.PdfOutputPath = pdf, .MapPaperSize = "A4", .MapOrientation = "Landscape"}
+            dialog.PrintDocuments = PrintDocuments(window, root).Take(1).ToList()
+            Using Answer(Of Belsara.DialogObjects.OutPutPDFDialog)(Sub(d)
+                                                                       Dim output As Button = CType(d.Controls.Find("_outputButton", True)(0), Button)
+                                                                       CType(d.Controls.Find("_fileOpenCheckBox", True)(0), CheckBox).Checked = False
+                                                                       If d.Tag Is Nothing Then d.Tag = output : d.BeginInvoke(New Action(AddressOf output.PerformClick)) Else If Not output.Enabled Then d.DialogResult = DialogResult.OK
+                                                                   End Sub)
+                dialog.ShowDialog()
+            End Using
+            Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim text As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Assert.Contains("テスト邸", text)
+            Assert.DoesNotContain("#100", text)
+        End Using
+    End Sub
+
+    ' 印刷プレビューの書類一覧で、一つ目の書類の「プレビュー」のセルを押すと、その書類のプレビューの設定が開く
+    <Fact>
+    Public Sub PreviewListButtonOpensThePreview()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim dialog As New Belsara.DialogObjects.PreviewOptionDialog(root) With {.MapPaperSize = "A4", .MapOrientation = "Landscape"}
+            dialog.PrintDocuments = PrintDocuments(window, root).Take(2).ToList()
+            Dim opened As Boolean = False
+            Using Answer(Of Belsara.DialogObjects.PreviewOptionDialog)(Sub(d)
+                                                                           d.Tag = If(d.Tag Is Nothing, 0, CInt(d.Tag)) + 1
+                                                                           opened = opened OrElse Application.OpenForms.OfType(Of Belsara.DialogObjects.PrintOptionDialog)().Any(Function(f) f.Visible)
+                                                                           Dim list As Control = d.Controls.Find("_resaltList", True)(0)
+                                                                           ' 窓マネージャーの無いテストの画面では、ダイアログが活性になった知らせ（一覧を作る）をここで送る
+                                                                           If CInt(d.Tag) = 1 Then GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d, New Object() {EventArgs.Empty})
+                                                                           ' 1 列目（幅 300）の 1 行目をマウスで押す
+                                                                           Dim press As Action = Sub() GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 340, 10, 0)})
+                                                                           If CInt(d.Tag) = 2 Then d.BeginInvoke(press) Else If opened OrElse CInt(d.Tag) > 10 Then d.DialogResult = DialogResult.Cancel
+                                                                       End Sub)
+                dialog.ShowDialog(window)
+            End Using
+            Assert.True(opened)
         End Using
     End Sub
 

@@ -103,7 +103,7 @@ Public Class PrintPassTests
                                                                            Dim list As Control = d.Controls.Find("_resaltList", True)(0)
                                                                            ' 窓マネージャーの無いテストの画面では、ダイアログが活性になった知らせ（一覧を作る）をここで送る
                                                                            If CInt(d.Tag) = 1 Then GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d, New Object() {EventArgs.Empty})
-                                                                           ' 1 列目（幅 300）の 1 行目をマウスで押す
+                                                                           ' 1 行目の「プレビュー」のセル（幅 300 の書類名の列の右）をマウスで押す
                                                                            Dim press As Action = Sub() GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 340, 10, 0)})
                                                                            If CInt(d.Tag) = 2 Then d.BeginInvoke(press) Else If opened OrElse CInt(d.Tag) > 10 Then d.DialogResult = DialogResult.Cancel
                                                                        End Sub)

@@ -78,6 +78,16 @@ namespace GrapeCity.Win.ElTabelleSheet.Editors
         }
     }
 
+    /// <summary>編集中のコンボボックスも、シートが扱うなら Tab をシートに渡す。</summary>
+    class EditCombo : ComboBox
+    {
+        protected override bool IsInputKey(Keys keyData)
+        {
+            Sheet s = Parent as Sheet;
+            return (keyData & Keys.KeyCode) == Keys.Tab && s != null && s.ProcessTabKey || base.IsInputKey(keyData);
+        }
+    }
+
     public class TextEditor : GridEditor
     {
         public bool MultiLine { get; set; }
@@ -154,7 +164,7 @@ namespace GrapeCity.Win.ElTabelleSheet.Editors
         }
         internal override Control CreateControl(Cell cell)
         {
-            ComboBox c = new ComboBox();
+            ComboBox c = new EditCombo();
             c.DropDownStyle = Editable ? ComboBoxStyle.DropDown : ComboBoxStyle.DropDownList;
             foreach (object o in items) c.Items.Add(Convert.ToString(o));
             c.MaxDropDownItems = Math.Max(1, Math.Min(100, MaxDropDownItems));

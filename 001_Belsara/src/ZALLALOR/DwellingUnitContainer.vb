@@ -286,12 +286,15 @@ Public Class DwellingUnitContainer
                 .Add(btn)
             Next
 
-            ' ページのツールボタン（開口部の登録、入力ガイド、記入例）
+            ' ページのツールボタン（開口部の登録、室名の登録、低減値の設定、入力方法、入力ガイド、記入例）
             If TypeOf _activeWorkPageForm Is UnitLightEnvironment Then
                 Dim btn As New ToolStripButton("開口部の登録", My.Resources.RegistOpenings.ToBitmap, AddressOf CType(_activeWorkPageForm, UnitLightEnvironment).RegistOpeningsButtonClicked, "_registOpeningButton")
                 btn.Margin = New Padding(btn.Margin.Left, _menuToolStripItemLargeMargin, btn.Margin.Right, btn.Margin.Bottom)
                 btn.TextAlign = ContentAlignment.MiddleLeft
                 .Add(btn)
+                .Add(New ToolStripButton("室名の登録", My.Resources.InputRoomName, AddressOf CType(_activeWorkPageForm, UnitLightEnvironment).RegistRoomNameButtonClicked) With {.TextAlign = ContentAlignment.MiddleLeft})
+                .Add(New ToolStripButton("低減値の設定", My.Resources.InputDecreaseValue, AddressOf CType(_activeWorkPageForm, UnitLightEnvironment).DecreaseValueSttingsButtonClicked) With {.TextAlign = ContentAlignment.MiddleLeft})
+                .Add(New ToolStripButton("光視環境の設計内容入力方法", Nothing, AddressOf CType(_activeWorkPageForm, UnitLightEnvironment).UseOpenSectionListButtonClicked) With {.TextAlign = ContentAlignment.MiddleLeft})
             ElseIf TypeOf _activeWorkPageForm Is UnitRenewal Then
                 Dim btn As New ToolStripButton("躯体天井高入力ガイド", My.Resources.更新_入力ガイド_16x16, AddressOf CType(_activeWorkPageForm, UnitRenewal).GuideButtonClickEvent)
                 btn.Margin = New Padding(btn.Margin.Left, _menuToolStripItemLargeMargin, btn.Margin.Right, btn.Margin.Bottom)

@@ -103,8 +103,8 @@ namespace GrapeCity.Win.ElTabelleSheet
     /// <summary>キーに割り当てる動作。NewLine(7) は編集中の改行、BeginEdit(14) は編集開始。</summary>
     public enum KeyAction { MoveLeft, MoveRight, MoveUp, MoveDown, NextCell, PrevCell, ReverseDirection, NewLine = 7, BeginEdit = 14 }
     public enum CellInfo { Enabled, Locked, BackColor, ForeColor, Editor, AlignHorizontal, DisabledBackColor, DefaultStyle }
-    /// <summary>ボタンのクリック Click(10) はプログラムが数値で比べる。</summary>
-    public enum CellNotifyEvents { ValueChanged, CheckStateChange, CheckStateChanged = CheckStateChange, ComboChange, OpenDropDown, Click = 10 }
+    /// <summary>ボタンとチェックボックスのクリック Click(10)、チェック変更後 CheckStateChanged(11) はプログラムが数値で比べる。</summary>
+    public enum CellNotifyEvents { ValueChanged, CheckStateChange, ComboChange, OpenDropDown, Click = 10, CheckStateChanged }
     /// <summary>Cells と CellsArea はセル領域。</summary>
     public enum SheetArea
     {

@@ -71,7 +71,6 @@ Partial Class DiagramBuildFloorsDialog
         Me._colCountPerFloorNumericUpDown.Name = "_colCountPerFloorNumericUpDown"
         Me._colCountPerFloorNumericUpDown.Size = New System.Drawing.Size(62, 19)
         Me._colCountPerFloorNumericUpDown.TabIndex = 6
-        Me._colCountPerFloorNumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me._colCountPerFloorNumericUpDown.Value = New Decimal(New Integer() {5, 0, 0, 0})
         '
         'Label1
@@ -121,7 +120,6 @@ Partial Class DiagramBuildFloorsDialog
         Me._groundFloorCountNumericUpDown.Name = "_groundFloorCountNumericUpDown"
         Me._groundFloorCountNumericUpDown.Size = New System.Drawing.Size(62, 19)
         Me._groundFloorCountNumericUpDown.TabIndex = 2
-        Me._groundFloorCountNumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me._groundFloorCountNumericUpDown.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         '_undergroundFloorCountNumericUpDown
@@ -130,7 +128,6 @@ Partial Class DiagramBuildFloorsDialog
         Me._undergroundFloorCountNumericUpDown.Name = "_undergroundFloorCountNumericUpDown"
         Me._undergroundFloorCountNumericUpDown.Size = New System.Drawing.Size(62, 19)
         Me._undergroundFloorCountNumericUpDown.TabIndex = 4
-        Me._undergroundFloorCountNumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label4
         '

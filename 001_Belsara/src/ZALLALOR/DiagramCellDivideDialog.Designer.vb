@@ -67,7 +67,6 @@ Partial Class DiagramCellDivideDialog
         Me._cellDivideCountNumericUpDown.Name = "_cellDivideCountNumericUpDown"
         Me._cellDivideCountNumericUpDown.Size = New System.Drawing.Size(62, 19)
         Me._cellDivideCountNumericUpDown.TabIndex = 0
-        Me._cellDivideCountNumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me._cellDivideCountNumericUpDown.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'DiagramCellDivideDialog

@@ -1,0 +1,43 @@
+Imports System.Reflection
+Imports Belsara.DocumentObjects
+Imports GrapeCity.Win.ElTabelleSheet
+Imports Xunit
+Imports ZALLALOR
+
+' 住戸構成図のコマンドを通る（起動と同じ Root とメインウィンドウから）
+Public Class DiagramPassTests
+
+    ' 新規の 2 階建てで左端の列をメゾネットに結合し、住戸情報で上階の玄関階をチェックすると、その避難階が入力できるようになる
+    <Fact>
+    Public Sub MaisonetteDoorFloorEnablesItsExitFloor()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
+            window.Show()
+            window.OpenDocument("", True)
+            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            Dim exitEnabled As Boolean = False
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If TypeOf f Is DiagramCellPropertyDialog Then
+                                               Dim sheet As Sheet = CType(f.Controls.Find("_maisonetteOptionSheet", True)(0), Sheet)
+                                               sheet.ActivePosition = New Position(0, 0)
+                                               GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sheet, New Object() {New KeyEventArgs(Keys.Space)})
+                                               exitEnabled = sheet(1, 0).Enabled
+                                               f.DialogResult = DialogResult.Cancel
+                                           ElseIf f.Modal Then
+                                               f.DialogResult = DialogResult.OK
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            Dim page As Form = root.ActiveWorkPage.WorkPageForm
+            Dim member = Function(name As String) GetType(DiagramCreater).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(page)
+            CType(member("_drawingEditer"), DiagramDrawingEditer).SelectActiveColAllCell()
+            CType(CType(member("_mergeCellMenuItem"), ToolStripItem).Tag, Belsara.CommandObjects.Command).Click()
+            CType(CType(member("_cellPropertyToolButton"), ToolStripItem).Tag, Belsara.CommandObjects.Command).Click()
+            Assert.True(exitEnabled)
+        End Using
+    End Sub
+End Class

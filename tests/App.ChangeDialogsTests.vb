@@ -1,0 +1,89 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+Imports ZALLALOR
+Imports Belsara.DialogObjects
+Imports Belsara.DocumentObjects
+Imports Belsara.FixedDataObjects
+
+' 評価済みの物件から変更設計を始め、変更の概要で全住戸にした物件の変更表示事項の選択と、住戸番号、交付番号の入力
+Public Class ChangeDialogsTests
+
+    Private Shared Sub Invoke(ByVal target As Object, ByVal name As String)
+        ' 開いたメッセージボックスには「はい」、変更申請の開始には OK と答える
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If f.Modal Then f.DialogResult = If(TypeOf f Is ModifyStartupDialog, DialogResult.OK, DialogResult.Yes)
+                                       Next
+                                   End Sub
+            timer.Start()
+            target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(target, New Object() {target, EventArgs.Empty})
+        End Using
+    End Sub
+
+    ' 住戸が二つ（2-1 と 5-1 を評価）の評価済みの物件を保存し、変更設計を始めて、変更の概要で変更範囲を全住戸に切り替える
+    Private Shared Sub StartChangeOfAllUnits(ByVal window As MainWindow, ByVal root As Root, ByVal folder As String)
+        window.Show()
+        window.OpenDocument("", True)
+        For k As Integer = 1 To 2
+            Dim room As DiagramRoom = root.ActiveDocument.DiagramRoot.Rooms.Add()
+            room.UnitNumber = "10" & k
+            room.EvaluationItemSelectedStates(EvaluationItemTypeKeys.火災2_1).Selected = True
+            room.EvaluationItemSelectedStates(EvaluationItemTypeKeys.温熱5_1).Selected = True
+        Next
+        root.ActiveDocument.Properties.Evaluated = True
+        root.ActiveDocument.FilePath = Path.Combine(folder, "物件" & Document.DefaultFileExtension)
+        root.Commands.Save.Click()
+        root.ActiveDocument.TempFilePath = ""
+        Invoke(window, "_modiryDesignButton_Click")
+        root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.申請書_変更概要).Click()
+        Invoke(root.ActiveWorkPage.WorkPageForm, "_changeModifyRangeButton_Click")
+    End Sub
+
+    <Fact>
+    Public Sub FirstUnitItemTicksAndSaves()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            StartChangeOfAllUnits(window, root, folder)
+            Using dialog As New SelectDisplayItemDialog(root)
+                dialog.Show()
+                Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(dialog.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
+                ' 利用者と同じく、1 行目の住戸の 2-1 変更欄でスペースキーを押す
+                sheet.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(27, 1)
+                GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sheet, New Object() {New KeyEventArgs(Keys.Space)})
+                Dim modifyRoom As ModifyRoom = CType(sheet.Rows(1).Tag, ModifyRoom)
+                Invoke(dialog, "_okButton_Click")
+                Assert.Contains(WorkPageKeys.住戸_火災_感知警報_自住戸, modifyRoom.ModifyItems)
+                Assert.True(modifyRoom.CurrentRoom.EvaluationItemSelectedStates(EvaluationItemTypeKeys.火災2_1).Selected)
+            End Using
+        End Using
+        Directory.Delete(folder, True)
+    End Sub
+
+    ' 「住戸番号、交付番号の入力」を OK で閉じても、最初の住戸の評価書交付番号が残る
+    <Fact>
+    Public Sub FirstUnitKeepsIssueNumber()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            StartChangeOfAllUnits(window, root, folder)
+            Dim first As ModifyRoom = root.ActiveDocument.ModifyRooms.Cast(Of ModifyRoom)().First()
+            Dim high As String = first.DeliveryNumber_High
+            For Each m As ModifyRoom In root.ActiveDocument.ModifyRooms
+                m.DeliveryNumber_Low = "00001"
+            Next
+
+            Using dialog As New IssueNumberDialog(root)
+                dialog.Show()
+                Invoke(dialog, "_okButton_Click")
+                Assert.Equal(DialogResult.OK, dialog.DialogResult)
+            End Using
+            Assert.NotEqual("", high)
+            Assert.Equal(high, first.DeliveryNumber_High)
+        End Using
+        Directory.Delete(folder, True)
+    End Sub
+
+End Class

@@ -9,6 +9,13 @@ namespace Belsara.Utilitys
   /// <summary>提供處理檔案的增強型工具。</summary>
   public static class FileTools
   {
+    /// <summary>以關聯的程式開啟檔案、資料夾或網址（Linux 上 Mono 的 Process.Start 無法開啟文件，交給 xdg-open）。</summary>
+    /// <param name="path">待開啟的路徑或網址。</param>
+    public static void OpenWithShell(string path)
+    {
+      if (System.Environment.OSVersion.Platform == System.PlatformID.Unix) System.Diagnostics.Process.Start("xdg-open", "\"" + path + "\"");
+      else System.Diagnostics.Process.Start(path);
+    }
     /// <summary>判斷檔案是否於開啟狀態。</summary>
     /// <param name="filePath">待判斷檔案路徑及檔名。</param>
     /// <returns>檔案開啟返回true，否則返回false。</returns>

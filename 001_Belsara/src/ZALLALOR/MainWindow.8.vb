@@ -192,7 +192,7 @@ Partial Public Class MainWindow
         Try
             ' With the .NET Framework defaults, Process.Start opens the PDF in the application
             ' associated with that file type.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & filePath & """") Else Process.Start(filePath)
+            Belsara.Utilitys.FileTools.OpenWithShell(filePath)
         Catch ex As Exception
             If Form.ActiveForm IsNot Nothing Then
                 Form.ActiveForm.Cursor = Cursors.Default

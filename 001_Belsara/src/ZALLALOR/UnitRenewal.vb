@@ -1127,7 +1127,7 @@ Public Class UnitRenewal
     Public Sub ExampleButtonClickEvent(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim filePath As String = System.IO.Path.Combine(Application.StartupPath, "躯体天井高（記入例）.pdf")
         Try
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & filePath & """") Else Process.Start(filePath)
+            Belsara.Utilitys.FileTools.OpenWithShell(filePath)
         Catch ex As Exception
             If Form.ActiveForm IsNot Nothing Then
                 Form.ActiveForm.Cursor = Cursors.Default

@@ -23,7 +23,7 @@ Namespace Belsara.CommandObjects
             Dim s As String = "http://www.housing-center.example/capsnet/"
             Try
                 ' Process.Start hands the URL to the shell, which opens it in the default browser.
-                If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & s & """") Else System.Diagnostics.Process.Start(s)
+                Belsara.Utilitys.FileTools.OpenWithShell(s)
             Catch ex As System.Exception
                 ' The cursor is reset before the message box so the warning is not shown under a
                 ' wait cursor. It is reset again below on both paths.

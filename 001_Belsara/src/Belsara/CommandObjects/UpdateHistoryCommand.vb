@@ -29,7 +29,7 @@ Namespace Belsara.CommandObjects
 			Try
                 ' Passing a file path opens it with whatever application Windows associates with
                 ' that file type.
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & path & """") Else Process.Start(path)
+                Belsara.Utilitys.FileTools.OpenWithShell(path)
 
             Catch ex As Exception
 				If Not mf Is Nothing Then

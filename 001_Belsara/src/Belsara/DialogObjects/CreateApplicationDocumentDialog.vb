@@ -325,7 +325,7 @@ Public Class CreateApplicationDocumentDialog
 
             Me._document.Properties.ExcelExportFolder = Me._exportFolderPathTextBox.Text
             If Me._openOutputFolderCheckBox.Checked Then
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & Me._document.Properties.ExcelExportFolder & """") Else Process.Start(Me._document.Properties.ExcelExportFolder)
+                Belsara.Utilitys.FileTools.OpenWithShell(Me._document.Properties.ExcelExportFolder)
             End If
 
             Me.Root.AppConfig.ExcelExportOpenFolder = Me._openOutputFolderCheckBox.Checked

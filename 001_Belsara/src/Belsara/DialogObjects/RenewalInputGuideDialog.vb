@@ -61,7 +61,7 @@ Public Class RenewalInputGuideDialog
         Try
             ' The PDF opens in its associated program. A missing file or no associated viewer ends
             ' up in the catch below.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & filePath & """") Else Process.Start(filePath)
+            Belsara.Utilitys.FileTools.OpenWithShell(filePath)
         Catch ex As Exception
             ' Windows Vista対策としてカーソルを消す
             If Not System.Windows.Forms.Form.ActiveForm Is Nothing Then

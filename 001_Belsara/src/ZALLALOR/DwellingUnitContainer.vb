@@ -225,18 +225,13 @@ Public Class DwellingUnitContainer
         _activeUnitDocument = _activeWorkPageForm.ActiveUnitDocument
         _assessItemKey = newWorkPage.AssessItemKey
 
-        ' 評価項目ごとの表示事項
-        Dim itemPages As New Dictionary(Of AssessItemKeys, WorkPageKeys())
-        itemPages.Add(AssessItemKeys.火災時の安全, New WorkPageKeys() {WorkPageKeys.住戸_火災_感知警報_自住戸, WorkPageKeys.住戸_火災_感知警報_他住戸, WorkPageKeys.住戸_火災_排煙形式, WorkPageKeys.住戸_火災_平面形状, WorkPageKeys.住戸_火災_脱出対策, WorkPageKeys.住戸_火災_耐火等級})
-        itemPages.Add(AssessItemKeys.維持管理, New WorkPageKeys() {WorkPageKeys.住戸_維持管理})
-        itemPages.Add(AssessItemKeys.更新対策, New WorkPageKeys() {WorkPageKeys.住戸_更新対策})
-        itemPages.Add(AssessItemKeys.温熱環境, New WorkPageKeys() {WorkPageKeys.住戸_温熱環境_断熱性能, WorkPageKeys.住戸_温熱環境_一次エネ})
-        itemPages.Add(AssessItemKeys.空気環境, New WorkPageKeys() {WorkPageKeys.住戸_空気_ホルムアルデヒド, WorkPageKeys.住戸_空気_換気})
-        itemPages.Add(AssessItemKeys.光視環境, New WorkPageKeys() {WorkPageKeys.住戸_光視環境})
-        itemPages.Add(AssessItemKeys.高齢者_専用, New WorkPageKeys() {WorkPageKeys.住戸_高齢者_専用})
-        itemPages.Add(AssessItemKeys.高齢者_共用, New WorkPageKeys() {WorkPageKeys.住戸_高齢者_共用})
-        itemPages.Add(AssessItemKeys.防犯, New WorkPageKeys() {WorkPageKeys.住戸_防犯})
-        itemPages.Add(AssessItemKeys.音環境, New WorkPageKeys() {WorkPageKeys.住戸_音_重量床, WorkPageKeys.住戸_音_軽量床, WorkPageKeys.住戸_音_界壁, WorkPageKeys.住戸_音_外壁開口部})
+        ' 評価項目ごとの表示事項（住戸のページを、ページの評価項目ごとに文書の順で）
+        Dim itemPages As New Dictionary(Of AssessItemKeys, List(Of WorkPageKeys))
+        For Each page As WorkPage In _root.ActiveDocument.WorkPages
+            If page.AssessItemKey = AssessItemKeys.None OrElse page.AssessItemKey = AssessItemKeys.長期使用構造等 Then Continue For
+            If Not itemPages.ContainsKey(page.AssessItemKey) Then itemPages.Add(page.AssessItemKey, New List(Of WorkPageKeys))
+            itemPages(page.AssessItemKey).Add(page.Key)
+        Next
 
         'ボタンバー生成
         With _workPagesToolStrip.Items
@@ -255,7 +250,7 @@ Public Class DwellingUnitContainer
             _assessItemComboBox = New ToolStripComboBox
             _assessItemComboBox.DropDownStyle = ComboBoxStyle.DropDownList
             _assessItemComboBox.Width = _menuToolStripItemWidth_Unit - 10
-            For Each kv As KeyValuePair(Of AssessItemKeys, WorkPageKeys()) In itemPages
+            For Each kv As KeyValuePair(Of AssessItemKeys, List(Of WorkPageKeys)) In itemPages
                 Dim cb As New ComboBoxItem(kv.Key, FixedDatas.AssessItemTypes(kv.Key).Text, _root.Commands.GetCommandFromWorkPageKey(kv.Value(0)))
                 _assessItemComboBox.Items.Add(cb)
                 If kv.Key = _assessItemKey Then _assessItemComboBox.SelectedItem = cb

@@ -75,4 +75,35 @@ Public Class UnitFormsTests
         End Using
     End Sub
 
+    ' 新しい設計内容の入力のまま項目を選ぶと、ページを開いた時に隠れていた欄が作業領域の幅で出る
+    <Theory>
+    <InlineData(WorkPageKeys.住戸_温熱環境_断熱性能, "等級４", "_blockAreaPanel")>
+    <InlineData(WorkPageKeys.住戸_維持管理, "等級３", "_blockOverRank2Panel")>
+    <InlineData(WorkPageKeys.住戸_高齢者_専用, "等級５", "_blockStairsPanel")>
+    <InlineData(WorkPageKeys.住戸_高齢者_共用, "等級５", "_blockElevatorPanel")>
+    <InlineData(WorkPageKeys.住棟_構造, "免震建築物", "_blockIsolationTopPanel")>
+    <InlineData(WorkPageKeys.住棟_維持管理, "等級３", "_blockRank3Panel")>
+    <InlineData(WorkPageKeys.住棟_更新対策, "等級３", "_blockRenewalPanel")>
+    <InlineData(WorkPageKeys.長期_耐震性, "免震建築物", "_blockIsolationTopPanel")>
+    <InlineData(WorkPageKeys.長期_省エネ, "6", "_blockCondensationPanel")>
+    Public Sub HiddenBlockShowsAtTheWorkAreaWidth(ByVal key As WorkPageKeys, ByVal item As String, ByVal blockName As String)
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim form As WorkPageFormBase = OpenPage(window, root, key)
+            ' 住戸のページと並んで出る分類図のウィンドウの通知を、閉じる前に処理しておく
+            Application.DoEvents()
+            ' 等級などのチェックボックスを、その表示名で探してチェックする
+            Dim all As New List(Of Control)({form})
+            Dim i As Integer = 0
+            Do While i < all.Count
+                all.AddRange(all(i).Controls.Cast(Of Control)())
+                i += 1
+            Loop
+            all.OfType(Of CheckBox)().First(Function(c) c.Text = item).Checked = True
+            Dim block As Panel = Find(Of Panel)(form, blockName)
+            Assert.True(block.Visible)
+            Assert.Equal(block.Parent.ClientSize.Width, block.Width)
+        End Using
+    End Sub
+
 End Class

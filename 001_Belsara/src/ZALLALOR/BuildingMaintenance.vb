@@ -308,6 +308,7 @@ Public Class BuildingMaintenance
             displayBlock.Visible = True
 
             displayBlock.Location = New Point(0, locationY + displayBlock.Margin.Top)
+            displayBlock.Width = _workAreaPanel.ClientSize.Width
             locationY = displayBlock.Bottom + displayBlock.Margin.Bottom
         Next
 

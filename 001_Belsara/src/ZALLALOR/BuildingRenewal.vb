@@ -406,6 +406,7 @@ Public Class BuildingRenewal
         For Each cnt In blocks
             cnt.Visible = True
             cnt.Location = New Point(0, bottom + cnt.Margin.Top)
+            cnt.Width = _workAreaPanel.ClientSize.Width
             bottom = cnt.Bottom + cnt.Margin.Bottom
         Next
 

@@ -367,6 +367,7 @@ Namespace ZALLALOR
             For Each eControl In eList
                 eControl.Visible = True
                 eControl.Location = New Point(0, eHeight + eControl.Margin.Top)
+                eControl.Width = _containerStructurePanel.ClientSize.Width
                 eHeight = eControl.Bottom + eControl.Margin.Bottom
             Next
 

@@ -322,6 +322,7 @@ Partial Public Class LongTermEarthquake
         For Each visiblePanel In visiblePanels
             visiblePanel.Visible = True
             visiblePanel.Location = New Point(0, top + visiblePanel.Margin.Top)
+            visiblePanel.Width = _workAreaPanel.ClientSize.Width
             top = visiblePanel.Bottom + visiblePanel.Margin.Bottom
         Next
 

@@ -845,6 +845,7 @@ Partial Public Class LongTermEcoThermal
         For Each containers In Me._visibleContainers
             containers.Visible = True
             containers.Location = New Point(0, workTop)
+            containers.Width = Me._workAreaPanel.ClientSize.Width
             workTop = containers.Bottom
         Next
         Me._workAreaPanel.Size = New Size(Me._workAreaPanel.Width, workTop + 10)

@@ -214,6 +214,7 @@ Public Class UnitMaintenance
         If wrank >= 2 Then
             _blockOverRank1Panel.Visible = True
             _blockOverRank1Panel.Location = New Point(0, nextTop)
+            _blockOverRank1Panel.Width = _workAreaPanel.Width
             nextTop = _blockOverRank1Panel.Bottom
 
         Else
@@ -225,6 +226,7 @@ Public Class UnitMaintenance
             ' Placed under the first panel's bottom, which is always visible here because grade 3
             ' also passes the grade 2 test.
             _blockOverRank2Panel.Location = New Point(0, nextTop)
+            _blockOverRank2Panel.Width = _workAreaPanel.Width
             nextTop = _blockOverRank2Panel.Bottom
         Else
             _blockOverRank2Panel.Visible = False

@@ -451,6 +451,7 @@ Partial Public Class UnitOldPersonCommon
         For Each ctl As Control In showControls
             ctl.Visible = True
             ctl.Location = New System.Drawing.Point(0, top)
+            ctl.Width = Me._workAreaPanel.Width
             top = ctl.Bottom
         Next
 

@@ -424,6 +424,7 @@ Partial Public Class UnitOldPersonExclusive
         For Each blockControl In blockControls
             blockControl.Visible = True
             blockControl.Location = New Point(0, displayHeight)
+            blockControl.Width = _workAreaPanel.Width
             displayHeight = blockControl.Bottom
         Next
 

@@ -363,6 +363,7 @@ ExitOfRefleshState:
             For Each c As Control In vCtrlList
                 c.Visible = True
                 c.Location = New Point(0, y)
+                c.Width = _workAreaPanel.Width
                 y = c.Bottom
             Next
             _workAreaPanel.Size = New Size(_workAreaPanel.Width, y + 10)

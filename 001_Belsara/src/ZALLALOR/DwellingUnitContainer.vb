@@ -250,6 +250,9 @@ Public Class DwellingUnitContainer
             _assessItemComboBox = New ToolStripComboBox
             _assessItemComboBox.DropDownStyle = ComboBoxStyle.DropDownList
             _assessItemComboBox.Width = _menuToolStripItemWidth_Unit - 10
+            ' 項目名が欄と一覧の行に収まるよう、フォームの文字の大きさにし、一覧の行を欄の高さにする
+            _assessItemComboBox.Font = Me.Font
+            _assessItemComboBox.ComboBox.ItemHeight = _assessItemComboBox.Height
             For Each kv As KeyValuePair(Of AssessItemKeys, List(Of WorkPageKeys)) In itemPages
                 Dim cb As New ComboBoxItem(kv.Key, FixedDatas.AssessItemTypes(kv.Key).Text, _root.Commands.GetCommandFromWorkPageKey(kv.Value(0)))
                 _assessItemComboBox.Items.Add(cb)

@@ -1035,6 +1035,8 @@ Public Class GroupDiagramForm
 
 
         If sortDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' 並べ替えた順でグループ番号を整理し直す（重量床・軽量床の一覧と色が使う）
+            CType(sortDlg.ActiveDocument, GroupDocumentBase).Grouping()
 
             If TypeOf _root.ActiveDocument.ActiveWorkPage.WorkPageForm Is UnitWorkPageFormBase Then
                 ' The renewal page rebuilds the whole page; other unit pages rebuild only their

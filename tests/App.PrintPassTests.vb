@@ -66,14 +66,31 @@ Public Class PrintPassTests
         End Using
     End Sub
 
-    ' 先頭の書類を PDF に出すと、その書類のシートだけが頁になり、テンプレートのキーだけの頁は付かない
+    ' poppler の道具 (pdftotext, pdfinfo, pdfimages) が出す文字
+    Private Shared Function Poppler(ByVal tool As String, ByVal arguments As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo(tool, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+
+    ' PDF の頁数と、最後の絵の紙の上の大きさ（インチ、pdfimages の幅÷x-ppi と高さ÷y-ppi、絵が無ければ空）
+    Private Shared Function PagesAndMap(ByVal pdf As String) As String()
+        Dim pages As String = Poppler("pdfinfo", """" & pdf & """").Split(ChrW(10)).First(Function(l) l.StartsWith("Pages:")).Substring(6).Trim()
+        Dim map As String() = (Poppler("pdfimages", "-list """ & pdf & """").Split(ChrW(10)).Where(Function(l) l.Contains(" image ")).LastOrDefault() & "").Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Return {pages, If(map.Length = 0, "", (CDbl(map(3)) / CDbl(map(12))).ToString("0.00") & "x" & (CDbl(map(4)) / CDbl(map(13))).ToString("0.00"))}
+    End Function
+
+    ' 先頭の書類に自己評価一覧表とタイプ分類図を添えて PDF に出すと、テンプレートのキーだけの頁は付かず、
+    ' 書類はそれぞれのプレビュー（作ったブックだけの PDF）と同じ頁数で一度ずつ入り、タイプ分類図の絵はプレビューの大きさで載る
     <Fact>
     Public Sub PdfHoldsNoTemplatePage()
         Dim root As New Root()
         Using window As New MainWindow(root)
             Dim pdf As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".pdf")
             Dim dialog As New Belsara.DialogObjects.OutPutPDFDialog(root) With {.PdfOutputPath = pdf, .MapPaperSize = "A4", .MapOrientation = "Landscape"}
-            dialog.PrintDocuments = PrintDocuments(window, root).Take(1).ToList()
+            Dim books As List(Of PrintDocumentBase) = PrintDocuments(window, root)
+            dialog.PrintDocuments = books.Take(1).Concat(books.Where(Function(b) TypeOf b Is PrintDocumentOfEvaluation OrElse TypeOf b Is PrintDocumentOfTypeMap)).ToList()
             Using Answer(Of Belsara.DialogObjects.OutPutPDFDialog)(Sub(d)
                                                                        Dim output As Button = CType(d.Controls.Find("_outputButton", True)(0), Button)
                                                                        CType(d.Controls.Find("_fileOpenCheckBox", True)(0), CheckBox).Checked = False
@@ -81,11 +98,23 @@ Public Class PrintPassTests
                                                                    End Sub)
                 dialog.ShowDialog()
             End Using
-            Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim text As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
+            Dim text As String = Poppler("pdftotext", """" & pdf & """ -")
             Assert.Contains("テスト邸", text)
             Assert.DoesNotContain("#100", text)
+            ' プレビューと同じく、書類ごとに作ったブックだけを PDF にする（最後はタイプ分類図）
+            Dim pages As Integer = 0
+            Dim previewMap As String = ""
+            For Each book As PrintDocumentBase In dialog.PrintDocuments
+                Dim xls As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
+                Assert.True(book.CreateFile(xls))
+                Dim preview As String = Path.ChangeExtension(xls, ".pdf")
+                Dim excel As New ExcelApplication.Application()
+                excel.Workbooks.Open(xls).ExportAsFixedFormat(0, preview, 0, False)
+                Dim figures As String() = PagesAndMap(preview)
+                pages += CInt(figures(0))
+                previewMap = figures(1)
+            Next
+            Assert.Equal({pages.ToString(), previewMap}, PagesAndMap(pdf))
         End Using
     End Sub
 

@@ -4,6 +4,9 @@ using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
 using System.Linq;
+using System.Reflection;
+using NPOI.HSSF.Record;
+using NPOI.HSSF.Record.Aggregates;
 using NPOI.HSSF.UserModel;
 using NPOI.SS.UserModel;
 using NPOI.SS.Util;
@@ -87,6 +90,9 @@ namespace ExcelApplication
                 for (int n = 2; dest.GetSheetIndex(name) >= 0; n++) name = Name + " (" + n + ")";
                 S.CopyTo(dest, name, true, true);
                 copy = (HSSFSheet)dest.GetSheet(name);
+                // CopyTo は既定の幅の列にも幅を付ける (既定より狭い) ので、列の幅の記録は元のシートのものにする
+                var columns = typeof(ColumnInfoRecordsAggregate).GetField("records", BindingFlags.NonPublic | BindingFlags.Instance);
+                columns.SetValue(copy.Sheet.ColumnInfos, columns.GetValue(S.Sheet.ColumnInfos.Clone()));
             }
             var sheet = new Worksheet(target.Book, copy);
             sheet.PageSetup.PrintTitleRows = PageSetup.PrintTitleRows;
@@ -177,7 +183,10 @@ namespace ExcelApplication
             get { var a = w.Book.Book.GetPrintArea(w.Index); return a == null ? "" : a.Substring(a.LastIndexOf('!') + 1); }
             set
             {
-                if (string.IsNullOrEmpty(value)) { w.Book.Book.RemovePrintArea(w.Index); return; }
+                // NPOI の RemovePrintArea は NAME レコードをブックに残し (並べ替えの後は別のシートの印刷範囲になる)、RemoveName はレコードごと外す
+                var names = w.Book.Book.Workbook;
+                var area = names.GetSpecificBuiltinRecord(NameRecord.BUILTIN_PRINT_AREA, w.Index + 1);
+                if (string.IsNullOrEmpty(value)) { if (area != null) names.RemoveName(Enumerable.Range(0, names.NumNames).First(i => names.GetNameRecord(i) == area)); return; }
                 var a = CellRangeAddress.ValueOf(value);
                 w.Book.Book.SetPrintArea(w.Index, a.FirstColumn, a.LastColumn, a.FirstRow, a.LastRow);
             }

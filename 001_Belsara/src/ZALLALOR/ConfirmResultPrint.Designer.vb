@@ -447,7 +447,6 @@ Partial Class ConfirmResultPrint
         Me._marginRight.Name = "_marginRight"
         Me._marginRight.Size = New System.Drawing.Size(38, 19)
         Me._marginRight.TabIndex = 7
-        Me._marginRight.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me._marginRight.Value = New Decimal(New Integer() {15, 0, 0, 0})
         '
         '_marginLeftH
@@ -467,7 +466,6 @@ Partial Class ConfirmResultPrint
         Me._marginLeft.Name = "_marginLeft"
         Me._marginLeft.Size = New System.Drawing.Size(38, 19)
         Me._marginLeft.TabIndex = 5
-        Me._marginLeft.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me._marginLeft.Value = New Decimal(New Integer() {15, 0, 0, 0})
         '
         '_marginBottomH
@@ -487,7 +485,6 @@ Partial Class ConfirmResultPrint
         Me._marginBottom.Name = "_marginBottom"
         Me._marginBottom.Size = New System.Drawing.Size(38, 19)
         Me._marginBottom.TabIndex = 3
-        Me._marginBottom.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me._marginBottom.Value = New Decimal(New Integer() {15, 0, 0, 0})
         '
         '_marginTopH
@@ -507,7 +504,6 @@ Partial Class ConfirmResultPrint
         Me._marginTop.Name = "_marginTop"
         Me._marginTop.Size = New System.Drawing.Size(38, 19)
         Me._marginTop.TabIndex = 1
-        Me._marginTop.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me._marginTop.Value = New Decimal(New Integer() {15, 0, 0, 0})
         '
         '_pdfOutputButton

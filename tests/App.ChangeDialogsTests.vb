@@ -6,7 +6,7 @@ Imports Belsara.DialogObjects
 Imports Belsara.DocumentObjects
 Imports Belsara.FixedDataObjects
 
-' 評価済みの物件から変更設計を始め、変更の概要で全住戸にした物件の変更表示事項の選択と、住戸番号、交付番号の入力
+' 評価済みの物件から変更設計を始め、一部住戸のまま、または変更の概要で全住戸にした物件の変更表示事項の選択と、住戸番号、交付番号の入力
 Public Class ChangeDialogsTests
 
     Private Shared Sub Invoke(ByVal target As Object, ByVal name As String)
@@ -22,8 +22,8 @@ Public Class ChangeDialogsTests
         End Using
     End Sub
 
-    ' 住戸が二つ（2-1 と 5-1 を評価）の評価済みの物件を保存し、変更設計を始めて、変更の概要で変更範囲を全住戸に切り替える
-    Private Shared Sub StartChangeOfAllUnits(ByVal window As MainWindow, ByVal root As Root, ByVal folder As String)
+    ' 住戸が二つ（2-1 と 5-1 を評価）の評価済みの物件を保存し、変更設計を始めて（変更範囲は一部住戸）、変更の概要を開く
+    Private Shared Sub StartChange(ByVal window As MainWindow, ByVal root As Root, ByVal folder As String)
         window.Show()
         window.OpenDocument("", True)
         For k As Integer = 1 To 2
@@ -38,6 +38,11 @@ Public Class ChangeDialogsTests
         root.ActiveDocument.TempFilePath = ""
         Invoke(window, "_modiryDesignButton_Click")
         root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.申請書_変更概要).Click()
+    End Sub
+
+    ' 変更設計を始め、変更の概要で変更範囲を全住戸に切り替える
+    Private Shared Sub StartChangeOfAllUnits(ByVal window As MainWindow, ByVal root As Root, ByVal folder As String)
+        StartChange(window, root, folder)
         Invoke(root.ActiveWorkPage.WorkPageForm, "_changeModifyRangeButton_Click")
     End Sub
 
@@ -82,6 +87,32 @@ Public Class ChangeDialogsTests
             End Using
             Assert.NotEqual("", high)
             Assert.Equal(high, first.DeliveryNumber_High)
+        End Using
+        Directory.Delete(folder, True)
+    End Sub
+
+    ' 一部住戸の「住戸番号、交付番号の入力」で「変更住戸を追加」した行に住戸番号と下５桁を打って OK すると、その住戸が変更住戸に入る
+    <Fact>
+    Public Sub AddedUnitJoinsTheChange()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            StartChange(window, root, folder)
+            Using dialog As New IssueNumberDialog(root)
+                dialog.Show()
+                Invoke(dialog, "_addRoomButton_Click")
+                Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(dialog.Controls.Find("_entrySheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
+                ' 利用者と同じく、足した行の欄で F2 を押して打ち、確定する
+                For Each typed As KeyValuePair(Of Integer, String) In New Dictionary(Of Integer, String) From {{0, "101"}, {2, "00003"}}
+                    sheet.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(typed.Key, 0)
+                    sheet.EditState = True
+                    sheet.Controls.OfType(Of TextBox)().Single().Text = typed.Value
+                    sheet.EditState = False
+                Next
+                Invoke(dialog, "_okButton_Click")
+                Assert.Equal(DialogResult.OK, dialog.DialogResult)
+            End Using
+            Assert.Contains("101", root.ActiveDocument.ModifyRooms.Cast(Of ModifyRoom)().Select(Function(m) m.PreviousRoom.BuildingNumberIncludedUnitNumber))
         End Using
         Directory.Delete(folder, True)
     End Sub

@@ -40,4 +40,30 @@ Public Class DiagramPassTests
             Assert.True(exitEnabled)
         End Using
     End Sub
+
+    ' 新規の 2 階建てで住戸構成図を開き、階の作成で地下階に 1 を打って OK すると、地下の階 B1F ができる
+    <Fact>
+    Public Sub TypedBasementCountBuildsTheBasementFloor()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
+            window.Show()
+            window.OpenDocument("", True)
+            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If TypeOf f Is DiagramBuildFloorsDialog Then
+                                               ' 利用者が打つのと同じく、地下階の欄の文字だけが 1 になる
+                                               f.Controls.Find("_undergroundFloorCountNumericUpDown", True)(0).Controls.OfType(Of TextBox)().First().Text = "1"
+                                               CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
+                                           ElseIf f.Modal Then
+                                               f.DialogResult = DialogResult.OK
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            Assert.Contains("B1F", root.ActiveDocument.DiagramRoot.Floors.Cast(Of DiagramFloor)().Select(Function(floor) floor.Text))
+        End Using
+    End Sub
 End Class

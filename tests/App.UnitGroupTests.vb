@@ -21,10 +21,24 @@ Public Class UnitGroupTests
         Next
     End Sub
 
-    ' 新規の物件を作り、住戸のページをそのコマンドで開く
-    Private Shared Function OpenUnitPage(ByVal window As MainWindow, ByVal root As Root, ByVal key As WorkPageKeys) As UnitWorkPageFormBase
+    ' 新規の物件を作り、住戸のページをそのコマンドで開く（units では最大化した画面の大きさで、先に住戸構成図に１階の 101, 102 を作る）
+    Private Shared Function OpenUnitPage(ByVal window As MainWindow, ByVal root As Root, ByVal key As WorkPageKeys, Optional ByVal units As Boolean = False) As UnitWorkPageFormBase
         window.Show()
         window.OpenDocument("", True)
+        If units Then
+            window.Size = New Size(1600, 1380)
+            With root.ActiveDocument.ApplicationBuilding
+                .SetValue(DocumentApplicationBuildingKeys.地上, "1")
+                .SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "2")
+                .SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            End With
+            root.ActiveDocument.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.火災2_1).Selected = True
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            root.ActiveDocument.WorkPages.ReturnMainMenu()
+            For Each room As DiagramRoom In root.ActiveDocument.DiagramRoot.Rooms.ToValidUnits()
+                room.UnitNumber = CStr(101 + room.IndexOf)
+            Next
+        End If
         root.Commands.GetCommandFromWorkPageKey(key).Click()
         ' 表示した分類図のウィンドウの通知を、ユーザの操作の前と同じく処理しておく
         Application.DoEvents()
@@ -43,25 +57,38 @@ Public Class UnitGroupTests
     End Function
 
     <Fact>
-    Public Sub TwoGroupsRegisteredOnAUnitPageAreReadBackAfterSaveAndOpen()
+    Public Sub TwoGroupsRegisteredAndAssignedOnAUnitPageAreReadBackAfterSaveAndOpen()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & Document.DefaultFileExtension)
         Dim root As New Root()
         Using window As New MainWindow(root), timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick, AddressOf AnswerDialogs
             timer.Start()
-            Dim form As UnitWorkPageFormBase = OpenUnitPage(window, root, WorkPageKeys.住戸_火災_感知警報_自住戸)
+            Dim form As UnitWorkPageFormBase = OpenUnitPage(window, root, WorkPageKeys.住戸_火災_感知警報_自住戸, True)
             Dim rank As Belsara.UserControlObjects.GroupCheckBox = CType(form.Controls.Find("_rankGroupCheckBox", True)(0), Belsara.UserControlObjects.GroupCheckBox)
             ' ページを開いた時の「新しい設計内容の登録」のまま、等級４と等級３の設計内容を登録する
             For i As Integer = 0 To 1
                 rank.Items(i).Checked = True
                 GetType(UnitWorkPageFormBase).GetMethod("RegistButtonClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
             Next
+            ' 分類図を隠して（ページが広がる）から「グループ割り当ての変更」にする。割り当てのボタンはページの中、「グループ割当を解除」の並びに出る
+            Dim strip As ToolStrip = CType(form.ContainerForm.Controls.Find("_mainToolStrip", True)(0), ToolStrip)
+            strip.Items("_showGroupDiagramButton").PerformClick()
+            strip.Items("_groupingToolStripButton").PerformClick()
+            Application.DoEvents()
+            Dim setGroup As Button = form.Controls.OfType(Of Button)().First(Function(b) b.Text = "選択したグループを住戸に割り当てる")
+            Dim remove As Button = form.Controls.OfType(Of Button)().First(Function(b) b.Text = "グループ割当を解除...")
+            Assert.True(setGroup.Visible AndAlso form.ClientRectangle.Contains(setGroup.Bounds) AndAlso setGroup.Top = remove.Top, setGroup.Bounds.ToString() & " " & form.ClientSize.ToString())
+            ' グループ２を選び、101 を選んで割り当てる
+            form.Controls.OfType(Of ComboBox)().Single().SelectedIndex = 1
+            form.ContainerForm.GroupDiagramForm.DiagramDrawingEditer.SelectItem(root.ActiveDocument.DiagramRoot.Rooms.ToValidUnits()(0).DrawingItems(0))
+            setGroup.PerformClick()
             root.ActiveDocument.FilePath = path
             root.Commands.Save.Click()
             root.ActiveDocument.TempFilePath = ""
             root.Commands.Close.Click()
             Assert.True(window.OpenDocument(path, False))
             Assert.Equal(New String() {"4", "3"}, root.ActiveDocument.UnitFireSensorAlarm.Groups.Cast(Of Group)().Select(Function(g) g.DataDictionary(CInt(DocumentUnitFireAlarmKeys.等級))).ToArray())
+            Assert.Equal(New String() {"", "101"}, root.ActiveDocument.UnitFireSensorAlarm.Groups.Cast(Of Group)().Select(Function(g) String.Join(",", g.UnitList.Cast(Of DiagramRoom)().Select(Function(r) r.UnitNumber))).ToArray())
             root.Commands.Close.Click()
         End Using
         File.Delete(path)

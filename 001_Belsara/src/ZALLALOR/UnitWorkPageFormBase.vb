@@ -507,6 +507,7 @@ Partial Public Class UnitWorkPageFormBase
                             Me._summaryTextBox.ReadOnly = True
                             Me._registButton.Visible = False
                             Me._cancelButton.Visible = False
+                            Me._setGroupButton.Location = New Point(Me.ClientSize.Width - Me._setGroupButton.Width - ZALLALORConstants.FormMarginLeft, Me.ClientSize.Height - Me._setGroupButton.Height - ZALLALORConstants.ControlMargin)
                             Me._setGroupButton.Visible = True
                             If Not Me._containerForm Is Nothing Then
                                 Me._containerForm.GroupDiagramForm.DiagramDrawingEditer.ActiveHighLightMode = DiagramDrawingEditer.ActiveHighLightModes.Always

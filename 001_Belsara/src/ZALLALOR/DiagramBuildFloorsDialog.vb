@@ -89,11 +89,9 @@ Public Class DiagramBuildFloorsDialog
     ''' On failure DialogResult is left unset, so the dialog stays open and the suffix is not saved.
     ''' </summary>
     Private Sub _okButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _okButton.Click
-        ' Mono の NumericUpDown は同じ文字で値を表示し直した後に最初に打たれた文字を Value に取り込まないので、表示の文字を入れ直して取り込ませる
+        ' 打たれた階数を Value に取り込ませる
         For Each box As NumericUpDown In New NumericUpDown() {Me._groundFloorCountNumericUpDown, Me._undergroundFloorCountNumericUpDown, Me._colCountPerFloorNumericUpDown}
-            Dim shownText As String = box.Text
-            box.Text = ""
-            box.Text = shownText
+            box.TakeTypedText()
         Next
         '最大階数の確認
         If Me.CanBuildFloors() Then

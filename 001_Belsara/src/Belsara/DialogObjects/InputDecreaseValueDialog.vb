@@ -28,10 +28,7 @@ Public Class InputDecreaseValueDialog
     End Property
 
     Private Sub _okButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _okButton.Click
-        ' Mono の NumericUpDown は同じ文字で値を表示し直した後に最初に打たれた文字を Value に取り込まないので、表示の文字を入れ直して取り込ませる
-        Dim shownText As String = Me._decreaseValueNumericUpDown.Text
-        Me._decreaseValueNumericUpDown.Text = ""
-        Me._decreaseValueNumericUpDown.Text = shownText
+        Me._decreaseValueNumericUpDown.TakeTypedText()
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -79,10 +79,7 @@ Public Class OptionDialog
         Root.AppConfig.ExcelAutoZoom = Me._excelZoomAutoRadioButton.Checked
         If Me._excelZoomManualRadioButton.Checked Then
             ' In auto mode the previously stored correction value is kept, not overwritten.
-            ' Mono の NumericUpDown は同じ文字で値を表示し直した後に最初に打たれた文字を Value に取り込まないので、表示の文字を入れ直して取り込ませる
-            Dim shownText As String = Me._excelZoomRevisionNumericUpDown.Text
-            Me._excelZoomRevisionNumericUpDown.Text = ""
-            Me._excelZoomRevisionNumericUpDown.Text = shownText
+            Me._excelZoomRevisionNumericUpDown.TakeTypedText()
             Root.AppConfig.ExcelZoomRivisionValue = Me._excelZoomRevisionNumericUpDown.Value
         End If
 

@@ -7,15 +7,20 @@ Imports ZALLALOR
 ' 住戸構成図のコマンドを通る（起動と同じ Root とメインウィンドウから）
 Public Class DiagramPassTests
 
+    ' 新規の物件を 2 階建てで作る
+    Private Shared Sub NewTwoStoreyProject(ByVal window As MainWindow, ByVal root As Root)
+        window.Show()
+        window.OpenDocument("", True)
+        root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+        root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+    End Sub
+
     ' 新規の 2 階建てで左端の列をメゾネットに結合し、住戸情報で上階の玄関階をチェックすると、その避難階が入力できるようになる
     <Fact>
     Public Sub MaisonetteDoorFloorEnablesItsExitFloor()
         Dim root As New Root()
         Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
-            window.Show()
-            window.OpenDocument("", True)
-            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
-            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            NewTwoStoreyProject(window, root)
             Dim exitEnabled As Boolean = False
             AddHandler timer.Tick, Sub()
                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
@@ -46,10 +51,7 @@ Public Class DiagramPassTests
     Public Sub TypedBasementCountBuildsTheBasementFloor()
         Dim root As New Root()
         Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
-            window.Show()
-            window.OpenDocument("", True)
-            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
-            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            NewTwoStoreyProject(window, root)
             AddHandler timer.Tick, Sub()
                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                            If TypeOf f Is DiagramBuildFloorsDialog Then

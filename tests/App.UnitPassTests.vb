@@ -6,14 +6,19 @@ Imports Belsara.DocumentObjects
 ' 住戸のページをユーザと同じく入力する：光・視環境の室名の欄に打った最初の文字が、そのまま値になる
 Public Class UnitPassTests
 
+    ' 新規の物件を作り、タイプ A の住戸を一つ置く
+    Private Shared Sub NewProjectWithAUnit(ByVal window As MainWindow, ByVal root As Root)
+        window.Show()
+        window.OpenDocument("", True)
+        root.ActiveDocument.DiagramRoot.Rooms.Add().PlanTypeName = "A"
+    End Sub
+
     <Fact>
     Public Sub TypedRoomNameKeepsItsFirstCharacter()
         Dim root As New Root()
         Using window As New MainWindow(root)
-            window.Show()
-            window.OpenDocument("", True)
+            NewProjectWithAUnit(window, root)
             root.ActiveDocument.Properties.UseOpenSectionListMode = UseOpenSectionListKeys.Use
-            root.ActiveDocument.DiagramRoot.Rooms.Add().PlanTypeName = "A"
             root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_光視環境).Click()
             Application.DoEvents()
             Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
@@ -57,9 +62,7 @@ Public Class UnitPassTests
     Public Sub AssessItemComboShowsItsNamesAndSwitchesItems()
         Dim root As New Root()
         Using window As New MainWindow(root)
-            window.Show()
-            window.OpenDocument("", True)
-            root.ActiveDocument.DiagramRoot.Rooms.Add().PlanTypeName = "A"
+            NewProjectWithAUnit(window, root)
             root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_音_重量床).Click()
             Application.DoEvents()
             Dim strip As ToolStrip = CType(CType(root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase).ContainerForm.Controls.Find("_workPagesToolStrip", True)(0), ToolStrip)
@@ -99,9 +102,7 @@ Public Class UnitPassTests
                                        Next
                                    End Sub
             timer.Start()
-            window.Show()
-            window.OpenDocument("", True)
-            root.ActiveDocument.DiagramRoot.Rooms.Add().PlanTypeName = "A"
+            NewProjectWithAUnit(window, root)
             root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_音_重量床).Click()
             Application.DoEvents()
             ' 下階界床該当なしだけが違う二つの設計内容を登録する

@@ -46,7 +46,8 @@ Public Class DiagramPassTests
         End Using
     End Sub
 
-    ' 新規の 2 階建てで住戸構成図を開き、階の作成で地下階に 1 を打って OK すると、地下の階 B1F ができる
+    ' 新規の 2 階建てで住戸構成図を開き、階の作成で地下階に 1 を打って OK すると、地下の階 B1F ができる。
+    ' 全住戸の選択から住戸番号の割り当てをすると、B1F の住戸は B101、1F の住戸は 101 になる
     <Fact>
     Public Sub TypedBasementCountBuildsTheBasementFloor()
         Dim root As New Root()
@@ -58,6 +59,8 @@ Public Class DiagramPassTests
                                                ' 利用者が打つのと同じく、地下階の欄の文字だけが 1 になる
                                                f.Controls.Find("_undergroundFloorCountNumericUpDown", True)(0).Controls.OfType(Of TextBox)().First().Text = "1"
                                                CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
+                                           ElseIf TypeOf f Is DiagramUnitNumberAssignmentDialog Then
+                                               CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
                                            ElseIf f.Modal Then
                                                f.DialogResult = DialogResult.OK
                                            End If
@@ -66,6 +69,13 @@ Public Class DiagramPassTests
             timer.Start()
             root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
             Assert.Contains("B1F", root.ActiveDocument.DiagramRoot.Floors.Cast(Of DiagramFloor)().Select(Function(floor) floor.Text))
+            Dim page As Form = root.ActiveWorkPage.WorkPageForm
+            Dim item = Function(name As String) CType(GetType(DiagramCreater).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(page), ToolStripItem)
+            item("_allUnitSelectToolButton").PerformClick()
+            item("_unitNumberAssignmentMenuItem").PerformClick()
+            Dim numbers = root.ActiveDocument.DiagramRoot.Rooms.Cast(Of DiagramRoom)().Select(Function(room) room.UnitNumber)
+            Assert.Contains("B101", numbers)
+            Assert.Contains("101", numbers)
         End Using
     End Sub
 End Class

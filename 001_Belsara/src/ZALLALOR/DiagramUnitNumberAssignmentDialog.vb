@@ -40,7 +40,8 @@ Public Class DiagramUnitNumberAssignmentDialog
         For Each floorRooms In _rooms.GroupBy(Function(room) room.Floor)
             Dim number As Integer = condition.StartNumber
             For Each room As DiagramRoom In floorRooms.OrderBy(Function(r) r.DrawingItemOfFloor.IndexOf)
-                room.UnitNumber = floorRooms.Key.Number & number.ToString("D" & condition.Digits)
+                ' 地下階（B1F など）の住戸は階の B を付ける（B101、B102）
+                room.UnitNumber = If(floorRooms.Key.Text.StartsWith("B"), "B", "") & floorRooms.Key.Number & number.ToString("D" & condition.Digits)
                 number += 1
             Next
         Next

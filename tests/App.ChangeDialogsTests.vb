@@ -91,7 +91,8 @@ Public Class ChangeDialogsTests
         Directory.Delete(folder, True)
     End Sub
 
-    ' 一部住戸の「住戸番号、交付番号の入力」で「変更住戸を追加」した行に住戸番号と下５桁を打って OK すると、その住戸が変更住戸に入る
+    ' 一部住戸の「住戸番号、交付番号の入力」で「変更住戸を追加」した行に住戸番号、評価書交付番号と下５桁を打ち、もう一行足すと、
+    ' 1 行目は残り、2 行目は 1 行目の評価書交付番号から始まる。OK すると二つの住戸が変更住戸に入る
     <Fact>
     Public Sub AddedUnitJoinsTheChange()
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
@@ -100,19 +101,27 @@ Public Class ChangeDialogsTests
             StartChange(window, root, folder)
             Using dialog As New IssueNumberDialog(root)
                 dialog.Show()
-                Invoke(dialog, "_addRoomButton_Click")
                 Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(dialog.Controls.Find("_entrySheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
-                ' 利用者と同じく、足した行の欄で F2 を押して打ち、確定する
-                For Each typed As KeyValuePair(Of Integer, String) In New Dictionary(Of Integer, String) From {{0, "101"}, {2, "00003"}}
-                    sheet.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(typed.Key, 0)
-                    sheet.EditState = True
-                    sheet.Controls.OfType(Of TextBox)().Single().Text = typed.Value
-                    sheet.EditState = False
-                Next
+                ' 利用者と同じく、欄で F2 を押して打ち、確定する
+                Dim type As Action(Of Integer, Integer, String) = Sub(c, r, text)
+                                                                     sheet.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(c, r)
+                                                                     sheet.EditState = True
+                                                                     sheet.Controls.OfType(Of TextBox)().Single().Text = text
+                                                                     sheet.EditState = False
+                                                                 End Sub
+                Invoke(dialog, "_addRoomButton_Click")
+                type(0, 0, "101")
+                type(1, 0, "000-05-0012")
+                Invoke(dialog, "_addRoomButton_Click")
+                Assert.Equal({"101", "000-05-0012"}, {sheet(0, 0).Text, sheet(1, 0).Text})
+                Assert.Equal("000-05-0012", sheet(1, 1).Text)
+                type(2, 0, "00003")
+                type(0, 1, "102")
+                type(2, 1, "00004")
                 Invoke(dialog, "_okButton_Click")
                 Assert.Equal(DialogResult.OK, dialog.DialogResult)
             End Using
-            Assert.Contains("101", root.ActiveDocument.ModifyRooms.Cast(Of ModifyRoom)().Select(Function(m) m.PreviousRoom.BuildingNumberIncludedUnitNumber))
+            Assert.Equal({"101", "102"}, root.ActiveDocument.ModifyRooms.Cast(Of ModifyRoom)().Select(Function(m) m.PreviousRoom.BuildingNumberIncludedUnitNumber))
         End Using
         Directory.Delete(folder, True)
     End Sub

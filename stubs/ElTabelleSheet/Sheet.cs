@@ -213,11 +213,11 @@ namespace GrapeCity.Win.ElTabelleSheet
             Changed();
         }
 
-        internal void SetValue(Cell c, object value)
+        internal void SetValue(Cell c, object value, bool byUser)
         {
             if (Equals(c.value, value)) return;
             Position p = c.Position;
-            if (ValueChanging != null)
+            if (byUser && ValueChanging != null)
             {
                 ValueChangingEventArgs e = new ValueChangingEventArgs(p, c.value, value);
                 ValueChanging(this, e);

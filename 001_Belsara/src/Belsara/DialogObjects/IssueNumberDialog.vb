@@ -41,10 +41,7 @@ Public Class IssueNumberDialog
             _organizerNumber = appRoot.AppConfig.EvaluationOrganizationNumber
         End If
 
-        ' 文書の交付番号は入力の検査を通さずに読み込む
-        RemoveHandler _entrySheet.ValueChanging, AddressOf _entrySheet_ValueChanging
         LoadData()
-        AddHandler _entrySheet.ValueChanging, AddressOf _entrySheet_ValueChanging
 
         appRoot.SetHelpTopic(Me, ZALLALOR.HelpTopicIDs.住戸番号_交付番号の入力)
 
@@ -166,8 +163,8 @@ Public Class IssueNumberDialog
     Private _organizerNumber As String = ""
 
     ''' <summary>
-    ''' Resets the row count to Quantity, which discards rows added with _addRoomButton. With
-    ''' Quantity 0 no rows remain, and _addRoomButton_Click then creates the first one.
+    ''' Run at Load: sets the row count to Quantity, the rows LoadData filled. With Quantity 0 no
+    ''' rows remain, and _addRoomButton_Click then creates the first one.
     ''' </summary>
     Private Sub issueNumberCreation()
         With _entrySheet
@@ -220,8 +217,8 @@ Public Class IssueNumberDialog
     End Sub
 
     ''' <summary>
-    ''' An edit of the row-0 base number also resets the rows through issueNumberCreation. A numeric
-    ''' value of the wrong length is first replaced with the organizer number plus a fixed suffix.
+    ''' A numeric row-0 base number of the wrong length is replaced with the organizer number plus a
+    ''' fixed suffix.
     ''' </summary>
     Private Sub _entrySheet_ValueChanged(ByVal sender As System.Object, ByVal e As GrapeCity.Win.ElTabelleSheet.ValueChangedEventArgs) Handles _entrySheet.ValueChanged
         If Root.ActiveDocument.Properties.ProjectFileMode <> Belsara.DocumentObjects.ProjectFileModeKeys.変更 Then
@@ -238,7 +235,6 @@ Public Class IssueNumberDialog
                                 Return
                             End If
                         End If
-                        issueNumberCreation()
                     End If
             End Select
         End With

@@ -6,11 +6,13 @@ Imports Belsara.DocumentObjects
 ' 申請書「建築物に関する事項」のページを、新規の物件で本物のフォームと文書のまま動かす
 Public Class FormsTests
 
-    Private Shared Function OpenBuildingPage(ByVal window As MainWindow, ByVal root As Root) As WorkPageFormBase
+    Private Shared Function OpenBuildingPage(ByVal window As MainWindow, ByVal root As Root, Optional ByVal longTerm As Boolean = False) As WorkPageFormBase
         window.Show()
         window.OpenDocument("", True)
         ' メニューの「申請書の作成」と同じく概要のページから入り、建築物のページへ移る
         root.Commands.Application_Summary.Click()
+        ' 概要の「６．長期使用構造等であることの確認の要否」を要にする
+        If longTerm Then CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_longTermRadioButton", True)(0), RadioButton).Checked = True
         root.Commands.Application_Building.Click()
         Return root.ActiveWorkPage.WorkPageForm
     End Function
@@ -53,6 +55,21 @@ Public Class FormsTests
             apartment.Checked = True
             terrace.Checked = True
             Assert.False(apartment.Checked)
+        End Using
+    End Sub
+
+    ' 長期 要では区分所有住宅の欄と備考が、フォームが文字に合わせて拡大した構造の行より下、１２．備考の下に立つ
+    <Fact>
+    Public Sub OwnedHousePanelAndMemoStandUnderTheirLabelWithLongTermUse()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim form As WorkPageFormBase = OpenBuildingPage(window, root, True)
+            Dim panel As Control = form.Controls.Find("_areaOwnedHousePanel", True)(0)
+            Dim memo As Control = form.Controls.Find("_memo", True)(0)
+            Assert.True(panel.Visible)
+            Assert.True(panel.Top > form.Controls.Find("_aPartOf", True)(0).Bottom)
+            Assert.True(memo.Top > form.Controls.Find("_HMemo", True)(0).Top)
+            Assert.True(memo.Top >= panel.Bottom)
         End Using
     End Sub
 

@@ -229,6 +229,10 @@ Namespace ZALLALOR
             _otherItem.Text = _document.ApplicationBuilding.GetValue(DocumentApplicationBuildingKeys.その他必要な事項)
             _memo.Text = _document.ApplicationBuilding.GetValue(DocumentApplicationBuildingKeys.備考)
 
+            ' The positions below are the designer's (AutoScaleDimensions 6x12). The form has scaled
+            ' its controls to its font, so they take the same factor: 1 with the designed font, 7/6
+            ' under Mono with DejaVu Sans, where they would otherwise stand some 120 pixels too high.
+            Dim factor As New SizeF(CurrentAutoScaleDimensions.Width / 6.0F, CurrentAutoScaleDimensions.Height / 12.0F)
             ' This condition must stay identical to the one in StorePage, or a shown choice would
             ' not be saved, or a hidden one would be saved.
             If _document.ApplicationSummary.DataDictionary.ContainsKey(1620) AndAlso _
@@ -239,13 +243,13 @@ Namespace ZALLALOR
                 ' AutoScrollPosition.Y is zero or negative once the panel is scrolled, so adding
                 ' it turns a fixed layout position into the current on-screen one. For example,
                 ' scrolled 100 pixels down, 731 becomes 631.
-                _areaOwnedHousePanel.Location = New Point(376, 731 + _workAreaPanel.AutoScrollPosition.Y)
+                _areaOwnedHousePanel.Location = New Point(CInt(376 * factor.Width), CInt(731 * factor.Height) + _workAreaPanel.AutoScrollPosition.Y)
                 ' The memo moves down 25 pixels and shrinks from 60 to 35 high to make room for
                 ' the owned-house panel; the else branch restores 736 and 60.
-                _memo.Location = New Point(376, 761 + _workAreaPanel.AutoScrollPosition.Y)
-                _memo.Size = New Size(319, 35)
+                _memo.Location = New Point(CInt(376 * factor.Width), CInt(761 * factor.Height) + _workAreaPanel.AutoScrollPosition.Y)
+                _memo.Size = New Size(CInt(319 * factor.Width), CInt(35 * factor.Height))
                 _areaOwnedHouseExplanationLabel.Visible = True
-                _areaOwnedHouseExplanationLabel.Location = New Point(708, 738 + _workAreaPanel.AutoScrollPosition.Y)
+                _areaOwnedHouseExplanationLabel.Location = New Point(CInt(708 * factor.Width), CInt(738 * factor.Height) + _workAreaPanel.AutoScrollPosition.Y)
 
                 ' Only the exact strings "True" and "False" select a box; any other value leaves
                 ' both as they were.
@@ -259,8 +263,8 @@ Namespace ZALLALOR
             Else
                 _areaOwnedHousePanel.Visible = False
                 _areaOwnedHouseExplanationLabel.Visible = False
-                _memo.Location = New Point(376, 736 + _workAreaPanel.AutoScrollPosition.Y)
-                _memo.Size = New Size(319, 60)
+                _memo.Location = New Point(CInt(376 * factor.Width), CInt(736 * factor.Height) + _workAreaPanel.AutoScrollPosition.Y)
+                _memo.Size = New Size(CInt(319 * factor.Width), CInt(60 * factor.Height))
             End If
 
             '変更の場合、入力不可とする

@@ -65,6 +65,12 @@ Public Class UnitGroupTests
             timer.Start()
             Dim form As UnitWorkPageFormBase = OpenUnitPage(window, root, WorkPageKeys.住戸_火災_感知警報_自住戸, True)
             Dim rank As Belsara.UserControlObjects.GroupCheckBox = CType(form.Controls.Find("_rankGroupCheckBox", True)(0), Belsara.UserControlObjects.GroupCheckBox)
+            ' 等級のボックスはどれも、その名前を縮めず（…にせず）に示せる幅がある（Mono では AutoSize のボックスだけがその幅を PreferredSize で示す）
+            For Each item As CheckBox In rank.Items
+                Using probe As New CheckBox With {.AutoSize = True, .Font = item.Font, .Text = item.Text}
+                    Assert.True(item.Width >= probe.PreferredSize.Width, item.Text & " " & item.Width & " < " & probe.PreferredSize.Width)
+                End Using
+            Next
             ' ページを開いた時の「新しい設計内容の登録」のまま、等級４と等級３の設計内容を登録する
             For i As Integer = 0 To 1
                 rank.Items(i).Checked = True

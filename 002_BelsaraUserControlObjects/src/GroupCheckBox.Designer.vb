@@ -70,7 +70,7 @@ Partial Class GroupCheckBox
         'GroupCheckBox
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 12!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.BackColor = System.Drawing.Color.Transparent
         Me.Controls.Add(Me._groupBox)
         Me.Name = "GroupCheckBox"

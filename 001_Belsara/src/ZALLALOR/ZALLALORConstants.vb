@@ -66,7 +66,7 @@ Public Module ZALLALORConstants
     Public ReadOnly FormMarginLeft As Integer = 10  '左下に表示するためのマージン
     Public ReadOnly GridRowHeight As Integer = 23 'データグリッドの行の高さ
     Public ReadOnly MaximumGroupCount As Integer = 700 '設計内容の最大個数
-    Public ReadOnly RankGroupComboBoxMaximumSpan As Integer = 56 '住戸とルームニュメラルコンボボックスのうちで長い方を探すときの幅
+    Public ReadOnly RankGroupComboBoxMaximumSpan As Integer = 72 '住戸とルームニュメラルコンボボックスのうちで長い方を探すときの幅
     Public ReadOnly RankGroupComboBoxItemSpace As Integer = 3 '住戸とルームニュメラルコンボボックスのうちで長い方を広げるときのマージン
 
     '履歴データの背景色(エリ分)

@@ -70,8 +70,14 @@ Public Class UnitGroupTests
                 rank.Items(i).Checked = True
                 GetType(UnitWorkPageFormBase).GetMethod("RegistButtonClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
             Next
-            ' 分類図を隠して（ページが広がる）から「グループ割り当ての変更」にする。割り当てのボタンはページの中、「グループ割当を解除」の並びに出る
+            ' 「設計内容の確認・変更」ではグループの並べ替えのボタンが出て、「新しい設計内容の登録」に戻ると隠れる
             Dim strip As ToolStrip = CType(form.ContainerForm.Controls.Find("_mainToolStrip", True)(0), ToolStrip)
+            Dim sort As ToolStripItem = CType(form.ContainerForm.GroupDiagramForm.Controls.Find("_groupingToolStrip", True)(0), ToolStrip).Items("_sortGroupToolStripButton")
+            strip.Items("_modifyPlanningToolStripButton").PerformClick()
+            Assert.True(sort.Available)
+            strip.Items("_addPlanningToolStripButton").PerformClick()
+            Assert.False(sort.Available)
+            ' 分類図を隠して（ページが広がる）から「グループ割り当ての変更」にする。割り当てのボタンはページの中、「グループ割当を解除」の並びに出る
             strip.Items("_showGroupDiagramButton").PerformClick()
             strip.Items("_groupingToolStripButton").PerformClick()
             Application.DoEvents()

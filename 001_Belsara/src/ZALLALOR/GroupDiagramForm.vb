@@ -829,7 +829,8 @@ Public Class GroupDiagramForm
 
         End If
 
-        RefreshSortButtonVisible()
+        ' ページはこの後で新しいモードを受け取るので、ボタンは newMode から決める
+        _sortGroupToolStripButton.Visible = newMode <> EditModeKeys.設計内容の入力
 
     End Sub
 

@@ -830,7 +830,7 @@ Public Class GroupDiagramForm
         End If
 
         ' ページはこの後で新しいモードを受け取るので、ボタンは newMode から決める
-        _sortGroupToolStripButton.Visible = newMode <> EditModeKeys.設計内容の入力
+        RefreshSortButtonVisible(newMode)
 
     End Sub
 
@@ -840,16 +840,19 @@ Public Class GroupDiagramForm
         If Me._root.ActiveDocument.ActiveWorkPage IsNot Nothing Then
             ' This requires the active work page form to be a UnitWorkPageFormBase. The sort
             ' button is hidden during design-content input and when no page is active.
-            If CType(Me._root.ActiveDocument.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase).EditMode = EditModeKeys.設計内容の入力 Then
-                _sortGroupToolStripButton.Visible = False
-            Else
-                _sortGroupToolStripButton.Visible = True
-            End If
+            RefreshSortButtonVisible(CType(Me._root.ActiveDocument.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase).EditMode)
         Else
             _sortGroupToolStripButton.Visible = False
         End If
 
 
+    End Sub
+
+    ''' <summary>
+    ''' 並べ替えのボタンは設計内容の入力の間は隠す
+    ''' </summary>
+    Private Sub RefreshSortButtonVisible(ByVal editMode As EditModeKeys)
+        _sortGroupToolStripButton.Visible = editMode <> EditModeKeys.設計内容の入力
     End Sub
 
     Private Sub _groupListView_DrawColumnHeader(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawListViewColumnHeaderEventArgs) Handles _groupListView.DrawColumnHeader

@@ -40,18 +40,21 @@ Public Class ChangeDialogsTests
         root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.申請書_変更概要).Click()
     End Sub
 
-    ' 変更設計を始め、変更の概要で変更範囲を全住戸に切り替える
-    Private Shared Sub StartChangeOfAllUnits(ByVal window As MainWindow, ByVal root As Root, ByVal folder As String)
-        StartChange(window, root, folder)
-        Invoke(root.ActiveWorkPage.WorkPageForm, "_changeModifyRangeButton_Click")
+    ' 一時のフォルダで変更設計を始め（allUnits では変更の概要で変更範囲を全住戸に切り替える）、body を行ってフォルダを消す
+    Private Shared Sub InChange(ByVal allUnits As Boolean, ByVal body As Action(Of Root))
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            StartChange(window, root, folder)
+            If allUnits Then Invoke(root.ActiveWorkPage.WorkPageForm, "_changeModifyRangeButton_Click")
+            body(root)
+        End Using
+        Directory.Delete(folder, True)
     End Sub
 
     <Fact>
     Public Sub FirstUnitItemTicksAndSaves()
-        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
-        Dim root As New Root()
-        Using window As New MainWindow(root)
-            StartChangeOfAllUnits(window, root, folder)
+        InChange(True, Sub(root)
             Using dialog As New SelectDisplayItemDialog(root)
                 dialog.Show()
                 Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(dialog.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
@@ -63,17 +66,13 @@ Public Class ChangeDialogsTests
                 Assert.Contains(WorkPageKeys.住戸_火災_感知警報_自住戸, modifyRoom.ModifyItems)
                 Assert.True(modifyRoom.CurrentRoom.EvaluationItemSelectedStates(EvaluationItemTypeKeys.火災2_1).Selected)
             End Using
-        End Using
-        Directory.Delete(folder, True)
+        End Sub)
     End Sub
 
     ' 「住戸番号、交付番号の入力」を OK で閉じても、最初の住戸の評価書交付番号が残る
     <Fact>
     Public Sub FirstUnitKeepsIssueNumber()
-        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
-        Dim root As New Root()
-        Using window As New MainWindow(root)
-            StartChangeOfAllUnits(window, root, folder)
+        InChange(True, Sub(root)
             Dim first As ModifyRoom = root.ActiveDocument.ModifyRooms.Cast(Of ModifyRoom)().First()
             Dim high As String = first.DeliveryNumber_High
             For Each m As ModifyRoom In root.ActiveDocument.ModifyRooms
@@ -87,18 +86,14 @@ Public Class ChangeDialogsTests
             End Using
             Assert.NotEqual("", high)
             Assert.Equal(high, first.DeliveryNumber_High)
-        End Using
-        Directory.Delete(folder, True)
+        End Sub)
     End Sub
 
     ' 一部住戸の「住戸番号、交付番号の入力」で「変更住戸を追加」した行に住戸番号、評価書交付番号と下５桁を打ち、もう一行足すと、
     ' 1 行目は残り、2 行目は 1 行目の評価書交付番号から始まる。OK すると二つの住戸が変更住戸に入る
     <Fact>
     Public Sub AddedUnitJoinsTheChange()
-        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
-        Dim root As New Root()
-        Using window As New MainWindow(root)
-            StartChange(window, root, folder)
+        InChange(False, Sub(root)
             Using dialog As New IssueNumberDialog(root)
                 dialog.Show()
                 Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(dialog.Controls.Find("_entrySheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
@@ -122,8 +117,7 @@ Public Class ChangeDialogsTests
                 Assert.Equal(DialogResult.OK, dialog.DialogResult)
             End Using
             Assert.Equal({"101", "102"}, root.ActiveDocument.ModifyRooms.Cast(Of ModifyRoom)().Select(Function(m) m.PreviousRoom.BuildingNumberIncludedUnitNumber))
-        End Using
-        Directory.Delete(folder, True)
+        End Sub)
     End Sub
 
 End Class

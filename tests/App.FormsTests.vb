@@ -2,6 +2,7 @@ Imports System.Reflection
 Imports Xunit
 Imports ZALLALOR
 Imports Belsara.DocumentObjects
+Imports Belsara.FixedDataObjects
 
 ' 申請書「建築物に関する事項」のページを、新規の物件で本物のフォームと文書のまま動かす
 Public Class FormsTests
@@ -70,6 +71,20 @@ Public Class FormsTests
             Assert.True(panel.Top > form.Controls.Find("_aPartOf", True)(0).Bottom)
             Assert.True(memo.Top > form.Controls.Find("_HMemo", True)(0).Top)
             Assert.True(memo.Top >= panel.Bottom)
+        End Using
+    End Sub
+
+    ' 2-5 と 2-6 を共に選ぶと、住棟の耐火等級で 2-6 の欄が、フォームが文字に合わせて拡大した 2-5 の欄の下に立つ
+    <Fact>
+    Public Sub NotOpeningBlockStandsUnderTheScaledOpeningBlock()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            OpenBuildingPage(window, root)
+            root.ActiveDocument.EvaluationItemSelectedStates(EvaluationItemTypeKeys.火災2_5).Selected = True
+            root.ActiveDocument.EvaluationItemSelectedStates(EvaluationItemTypeKeys.火災2_6).Selected = True
+            root.Commands.Building_Fire.Click()
+            Dim form As WorkPageFormBase = root.ActiveWorkPage.WorkPageForm
+            Assert.True(form.Controls.Find("_blockNotOpeningPanel", True)(0).Top >= form.Controls.Find("_blockOpeningPanel", True)(0).Bottom)
         End Using
     End Sub
 

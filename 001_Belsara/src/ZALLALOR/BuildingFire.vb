@@ -137,8 +137,10 @@ Partial Public Class BuildingFire
             If _document.EvaluationItemSelectedStates(EvaluationItemTypeKeys.火災2_5).Selected Then
                 Me._blockOpeningPanel.Visible = True
                 ' 240 places this block under the opening block: that panel's height of 230 plus a
-                ' 10 pixel gap. When 2-5 is not selected, the block moves to the top instead.
-                Me._blockNotOpeningPanel.Location = New Point(0, 240)
+                ' 10 pixel gap, in the designer's units (AutoScaleDimensions 6x12): the form has scaled
+                ' that panel to its font (7/6 under Mono), so 240 takes the same factor. When 2-5 is
+                ' not selected, the block moves to the top instead.
+                Me._blockNotOpeningPanel.Location = New Point(0, CInt(240 * CurrentAutoScaleDimensions.Height / 12.0F))
 
                 If (.GetBoolValue(DocumentBuildingFireKeys.開口部_該当なし)) Then
                     Me._notApplicableCheckBox1.Checked = True

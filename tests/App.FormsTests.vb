@@ -73,4 +73,18 @@ Public Class FormsTests
         End Using
     End Sub
 
+    ' 長期の認定申請書 第４項 第二面：二行の【12．】の行は、その無・有の箱まで表の中に見える高さを持つ
+    <Fact>
+    Public Sub ApartmentManageBoxesStandInsideTheTableOfLongTermApplication()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            OpenBuildingPage(window, root, True)
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.長期_認定申請書).Click()
+            Dim box As Control = root.ActiveWorkPage.WorkPageForm.Controls.Find("_4apartmentManageCheckbox", True)(0)
+            Dim row As Control = box.Parent.Parent
+            Assert.True(row.Height >= box.Parent.Bottom)
+            Assert.True(row.Bottom <= row.Parent.ClientSize.Height)
+        End Using
+    End Sub
+
 End Class

@@ -448,7 +448,7 @@ Namespace ZALLALOR
             Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle())
             Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle())
             Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle())
-            Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+            Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle())
             Me.TableLayoutPanel7.Size = New System.Drawing.Size(586, 498)
             Me.TableLayoutPanel7.TabIndex = 5
             '

@@ -4,7 +4,7 @@ Imports ZALLALOR
 Imports Belsara.DocumentObjects
 Imports Belsara.FixedDataObjects
 
-' 申請書「建築物に関する事項」のページを、新規の物件で本物のフォームと文書のまま動かす
+' 申請書「建築物に関する事項」のページから入り、新規の物件で本物のフォームと文書のまま動かす
 Public Class FormsTests
 
     Private Shared Function OpenBuildingPage(ByVal window As MainWindow, ByVal root As Root, Optional ByVal longTerm As Boolean = False) As WorkPageFormBase
@@ -85,6 +85,20 @@ Public Class FormsTests
             root.Commands.Building_Fire.Click()
             Dim form As WorkPageFormBase = root.ActiveWorkPage.WorkPageForm
             Assert.True(form.Controls.Find("_blockNotOpeningPanel", True)(0).Top >= form.Controls.Find("_blockOpeningPanel", True)(0).Bottom)
+        End Using
+    End Sub
+
+    ' 長期の認定申請書 第４項 第二面：二行の【12．】の行は、その無・有の箱まで表の中に見える高さを持つ
+    <Fact>
+    Public Sub ApartmentManageBoxesStandInsideTheTableOfLongTermApplication()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            OpenBuildingPage(window, root, True)
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.長期_認定申請書).Click()
+            Dim box As Control = root.ActiveWorkPage.WorkPageForm.Controls.Find("_4apartmentManageCheckbox", True)(0)
+            Dim row As Control = box.Parent.Parent
+            Assert.True(row.Height >= box.Parent.Bottom)
+            Assert.True(row.Bottom <= row.Parent.ClientSize.Height)
         End Using
     End Sub
 

@@ -14,6 +14,12 @@ Public Class PagesPassTests
             window.Show()
             root.Commands.NewCom.Click()
             root.Commands.LongTerm_Variability.Click()
+            ' 設計内容の入力の入力中の行：選択(1)と階高(5)は入力でき、設計値(10)は計算値で入力できない
+            Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
+            Assert.Equal("入力中", sheet(0, 0).Text)
+            Assert.True(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 1, 0))
+            Assert.True(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 5, 0))
+            Assert.False(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 10, 0))
             CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_notApplicableCheckBox", True)(0), CheckBox).Checked = True
             ' 長期のページは離れるときに文書へ入る
             root.Commands.LongTerm_Earthquake.Click()

@@ -438,20 +438,20 @@ Public Class LongTermVariability
                 Me._mainSheet(ColumnKeys.層数, topRow).Text = floorCount.ToString()
                 Me._mainSheet(ColumnKeys.層数, topRow).Value = floorCount.ToString()
 
-                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, topRow, ColumnKeys.層NO, topRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, topRow, ColumnKeys.層数, topRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, topRow, ColumnKeys.層NO, topRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, topRow, ColumnKeys.層数, topRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
-                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.階高, topRow, ColumnKeys.max, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, True)
+                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.階高, topRow, ColumnKeys.max, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, True)
                 '計算値セルは入力を許可しない
-                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.躯体天井高_設計値, topRow, ColumnKeys.躯体天井高_設計値, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.躯体天井高_設計値, topRow, ColumnKeys.躯体天井高_設計値, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
-                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.躯体天井高_表示値, topRow, ColumnKeys.躯体天井高_表示値, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.躯体天井高_表示値, topRow, ColumnKeys.躯体天井高_表示値, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
-                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.最低部_内法高さ_設計値, topRow, ColumnKeys.最低部_内法高さ_設計値, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.最低部_内法高さ_設計値, topRow, ColumnKeys.最低部_内法高さ_設計値, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
-                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.最低部_内法高さ_表示値, topRow, ColumnKeys.最低部_内法高さ_表示値, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.最低部_内法高さ_表示値, topRow, ColumnKeys.最低部_内法高さ_表示値, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
-                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計内容の要約, topRow, ColumnKeys.設計内容の要約, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+                Me._mainSheet.SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計内容の要約, topRow, ColumnKeys.設計内容の要約, topRow + floorCount - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
                 Dim gp As Group = Me._inputGroups.Add()
 
@@ -2243,17 +2243,17 @@ Public Class LongTermVariability
 
             ' The whole range is set one way, then the computed and label columns are set back
             ' individually.
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸選択ボタン, row, ColumnKeys.max - 1, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, True)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸選択ボタン, row, ColumnKeys.max - 1, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, True)
 
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, row, ColumnKeys.設計タイプ, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.層NO, row, ColumnKeys.層NO, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.層数, row, ColumnKeys.層数, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, row, ColumnKeys.設計タイプ, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.躯体天井高_設計値, row, ColumnKeys.躯体天井高_設計値, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.躯体天井高_表示値, row, ColumnKeys.躯体天井高_表示値, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.最低部_内法高さ_設計値, row, ColumnKeys.最低部_内法高さ_設計値, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.最低部_内法高さ_表示値, row, ColumnKeys.最低部_内法高さ_表示値, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計内容の要約, row, ColumnKeys.設計内容の要約, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, row, ColumnKeys.設計タイプ, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.層NO, row, ColumnKeys.層NO, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.層数, row, ColumnKeys.層数, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, row, ColumnKeys.設計タイプ, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.躯体天井高_設計値, row, ColumnKeys.躯体天井高_設計値, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.躯体天井高_表示値, row, ColumnKeys.躯体天井高_表示値, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.最低部_内法高さ_設計値, row, ColumnKeys.最低部_内法高さ_設計値, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.最低部_内法高さ_表示値, row, ColumnKeys.最低部_内法高さ_表示値, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計内容の要約, row, ColumnKeys.設計内容の要約, bottomRow), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
             .Redraw = redraw
         End With

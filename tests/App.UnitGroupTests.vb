@@ -18,6 +18,12 @@ Public Class UnitGroupTests
                 Next
                 CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
             End If
+            ' 変更内容の保存の確認には「はい」、変更理由には「設計変更」で答える
+            If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Yes
+            If TypeOf f Is GroupModifyReasonDialog AndAlso f.Visible Then
+                CType(f.Controls.Find("_modifyReasonRadioButton2", True)(0), RadioButton).Checked = True
+                CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
+            End If
         Next
     End Sub
 
@@ -41,6 +47,27 @@ Public Class UnitGroupTests
         End If
         root.Commands.GetCommandFromWorkPageKey(key).Click()
         ' 表示した分類図のウィンドウの通知を、ユーザの操作の前と同じく処理しておく
+        Application.DoEvents()
+        Return CType(root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase)
+    End Function
+
+    ' 受付番号のある新規の物件に住戸 101, 102 と、更新対策（住戸）の設計内容を一つずつ（階高 2900 と 3000、上階床厚 200 と 250）入れ、
+    ' 更新対策を開く（グループがまだなければ「新しい設計内容の登録」で、二つのグループができる）
+    Private Shared Function OpenRenewalWithTwoGroups(ByVal window As MainWindow, ByVal root As Root) As UnitWorkPageFormBase
+        window.Show()
+        window.OpenDocument("", True)
+        root.ActiveDocument.Properties.ReceiptNumber = "R-0001"
+        Dim doc As DocumentUnitRenewal = root.ActiveDocument.UnitRenewal
+        doc.SetValue(DocumentUnitRenewalKeys.設計内容数, "2")
+        For i As Integer = 0 To 1
+            Dim room As DiagramRoom = root.ActiveDocument.DiagramRoot.Rooms.Add()
+            room.UnitNumber = CStr(101 + i)
+            doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.住戸Key), room.Key.ToString)
+            doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.層数), "1")
+            doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.設計内容数), CStr(2900 + 100 * i))
+            doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.躯体天井高_上階床厚), CStr(200 + 50 * i))
+        Next
+        root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_更新対策).Click()
         Application.DoEvents()
         Return CType(root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase)
     End Function
@@ -102,6 +129,52 @@ Public Class UnitGroupTests
             Assert.Equal(New String() {"4", "3"}, root.ActiveDocument.UnitFireSensorAlarm.Groups.Cast(Of Group)().Select(Function(g) g.DataDictionary(CInt(DocumentUnitFireAlarmKeys.等級))).ToArray())
             Assert.Equal(New String() {"", "101"}, root.ActiveDocument.UnitFireSensorAlarm.Groups.Cast(Of Group)().Select(Function(g) String.Join(",", g.UnitList.Cast(Of DiagramRoom)().Select(Function(r) r.UnitNumber))).ToArray())
             root.Commands.Close.Click()
+        End Using
+        File.Delete(path)
+    End Sub
+
+    ' 更新対策（住戸）の「設計内容の確認・変更」で、グループ１の階高をコピーしてグループ２の階高に貼り付け、変更内容を保存すると、グループ２が変更理由を得る
+    <Fact>
+    Public Sub RenewalGroupWithAPastedChangeGetsTheReason()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, AddressOf AnswerDialogs
+            timer.Start()
+            Dim form As UnitWorkPageFormBase = OpenRenewalWithTwoGroups(window, root)
+            form.ContainerForm.EditMode = EditModeKeys.設計内容の変更
+            Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(form.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
+            ' 利用者と同じく、セルをクリックして 編集 > コピー、貼り付け
+            For Each row As Integer In {0, 1}
+                Dim r As Rectangle = sheet.PositionToRectangle(New GrapeCity.Win.ElTabelleSheet.Position(5, row))
+                GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sheet, New Object() {New MouseEventArgs(MouseButtons.Left, 1, r.X + 2, r.Y + 2, 0)})
+                If row = 0 Then root.Commands.Copy.Click() Else root.Commands.Paste.Click()
+            Next
+            Assert.Equal("2900", sheet(5, 1).Text)
+            form.Controls.OfType(Of Button)().First(Function(b) b.Text = "変更内容を保存...").PerformClick()
+            ' 保存の後の通知を、次の操作の前と同じく処理しておく（残すと次のテストの分類図の選択にずれ込む）
+            Application.DoEvents()
+            Assert.Equal(GroupModifyReasonKeys.設計変更, root.ActiveDocument.UnitRenewal.Groups.ItemAt(1).ModifyReasons.Cast(Of GroupModifyReason)().Single().ModifyReason)
+        End Using
+    End Sub
+
+    ' 更新対策（住戸）のグループに変更理由のある物件を開き直し、更新対策を開いて（「設計内容の確認・変更」から始まる）保存しても、その理由が残る
+    <Fact>
+    Public Sub RenewalGroupKeepsItsReasonWhenThePageIsOpenedAgain()
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & Document.DefaultFileExtension)
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            OpenRenewalWithTwoGroups(window, root)
+            root.ActiveDocument.UnitRenewal.Groups.ItemAt(0).ModifyReasons.Add().ModifyReason = GroupModifyReasonKeys.設計変更
+            root.ActiveDocument.FilePath = path
+            root.Commands.Save.Click()
+            root.ActiveDocument.TempFilePath = ""
+            root.Commands.Close.Click()
+            Assert.True(window.OpenDocument(path, False))
+            ' 開き直した物件で初めて開く更新対策（ページの読み込みより先に「設計内容の確認・変更」のモードが来る）
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_更新対策).Click()
+            Application.DoEvents()
+            root.Commands.Save.Click()
+            Assert.Equal(1, root.ActiveDocument.UnitRenewal.Groups.ItemAt(0).ModifyReasons.Count)
         End Using
         File.Delete(path)
     End Sub

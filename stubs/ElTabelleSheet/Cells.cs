@@ -41,10 +41,9 @@ namespace GrapeCity.Win.ElTabelleSheet
         internal Position Position { get { return new Position(col, row.Index); } }
 
         // チェックボックスのセルは、真偽値を入れても状態の番号 (0/1) で返す
-        public object Value { get { return Editor is CheckBoxEditor && value is bool ? (object)(int)CheckBoxEditor.State(value) : value; } set { SetValue(value, false); } }
-        public string Text { get { return Editor.Format(value); } set { sheet.SetValue(this, Editor.Parse(value ?? ""), false); } }
-        // 利用者の入力 (byUser) だけが ValueChanging を起こす。プログラムの Value/Text への代入は起こさない
-        internal void SetValue(object value, bool byUser) { sheet.SetValue(this, Editor is ComboBoxEditor ? ComboBoxEditor.Index(value) : value, byUser); }
+        public object Value { get { return Editor is CheckBoxEditor && value is bool ? (object)(int)CheckBoxEditor.State(value) : value; } set { sheet.SetValue(this, Editor is ComboBoxEditor ? ComboBoxEditor.Index(value) : value); } }
+        public string Text { get { return Editor.Format(value); } set { sheet.SetValue(this, Editor.Parse(value ?? "")); } }
+        // 値の変更はどれも (利用者の入力も、プログラムの Value/Text への代入も) ValueChanging を起こす
         public object Tag { get; set; }
         public Color BackColor { get { return back ?? row.back ?? Col.back ?? sheet.BackColor; } set { back = value; Changed(); } }
         public Color ForeColor { get { return fore ?? row.fore ?? Col.fore ?? sheet.ForeColor; } set { fore = value; Changed(); } }

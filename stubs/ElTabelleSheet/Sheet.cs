@@ -213,11 +213,11 @@ namespace GrapeCity.Win.ElTabelleSheet
             Changed();
         }
 
-        internal void SetValue(Cell c, object value, bool byUser)
+        internal void SetValue(Cell c, object value)
         {
             if (Equals(c.value, value)) return;
             Position p = c.Position;
-            if (byUser && ValueChanging != null)
+            if (ValueChanging != null)
             {
                 ValueChangingEventArgs e = new ValueChangingEventArgs(p, c.value, value);
                 ValueChanging(this, e);

@@ -147,6 +147,8 @@ Public Class UnitRenewal
             Return MyBase.EditMode
         End Get
         Set(ByVal value As EditModeKeys)
+            ' A page just made (still without a mode) holds no rows yet: RefreshPage loads them.
+            Dim hasRows As Boolean = MyBase.EditMode <> EditModeKeys.None
             MyBase.EditMode = value
             Select Case value
                 Case EditModeKeys.設計内容の入力
@@ -173,8 +175,7 @@ Public Class UnitRenewal
                     End If
                 Case EditModeKeys.設計内容の変更
                     ' Change mode does not reload. It works on the current sheet contents.
-                    RefreshPlanContentsItems()
-                    RefreshGrouping()
+                    If hasRows Then RefreshPlanContentsItems() : RefreshGrouping()
                     ActivateRegisteredRow()
                     SaveControlValues()
                     _mainSheet.Focus()

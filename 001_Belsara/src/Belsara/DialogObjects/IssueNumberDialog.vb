@@ -41,7 +41,10 @@ Public Class IssueNumberDialog
             _organizerNumber = appRoot.AppConfig.EvaluationOrganizationNumber
         End If
 
+        ' 文書の交付番号は入力の検査を通さずに読み込む
+        RemoveHandler _entrySheet.ValueChanging, AddressOf _entrySheet_ValueChanging
         LoadData()
+        AddHandler _entrySheet.ValueChanging, AddressOf _entrySheet_ValueChanging
 
         appRoot.SetHelpTopic(Me, ZALLALOR.HelpTopicIDs.住戸番号_交付番号の入力)
 
@@ -318,7 +321,9 @@ Public Class IssueNumberDialog
                 ' row 0.
                 If Root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更 AndAlso _
                         .Item(1, r + 1).Text.Length = 0 Then
+                    RemoveHandler _entrySheet.ValueChanging, AddressOf _entrySheet_ValueChanging
                     .Item(1, r + 1).Text = .Item(1, 0).Text
+                    AddHandler _entrySheet.ValueChanging, AddressOf _entrySheet_ValueChanging
                 End If
                 .ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(0, .MaxRows - 1)
             End If

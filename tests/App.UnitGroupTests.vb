@@ -27,8 +27,9 @@ Public Class UnitGroupTests
         Next
     End Sub
 
-    ' 新規の物件を作り、住戸のページをそのコマンドで開く（units では最大化した画面の大きさで、先に住戸構成図に１階の 101, 102 を作る）
-    Private Shared Function OpenUnitPage(ByVal window As MainWindow, ByVal root As Root, ByVal key As WorkPageKeys, Optional ByVal units As Boolean = False) As UnitWorkPageFormBase
+    ' 新規の物件を作り、住戸のページをそのコマンドで開く（units では最大化した画面の大きさで、先に住戸構成図に１階の 101, 102 を作る。
+    ' prepare は開く前に物件に入れる）
+    Private Shared Function OpenUnitPage(ByVal window As MainWindow, ByVal root As Root, ByVal key As WorkPageKeys, Optional ByVal units As Boolean = False, Optional ByVal prepare As Action = Nothing) As UnitWorkPageFormBase
         window.Show()
         window.OpenDocument("", True)
         If units Then
@@ -45,6 +46,7 @@ Public Class UnitGroupTests
                 room.UnitNumber = CStr(101 + room.IndexOf)
             Next
         End If
+        If prepare IsNot Nothing Then prepare()
         root.Commands.GetCommandFromWorkPageKey(key).Click()
         ' 表示した分類図のウィンドウの通知を、ユーザの操作の前と同じく処理しておく
         Application.DoEvents()
@@ -54,22 +56,20 @@ Public Class UnitGroupTests
     ' 受付番号のある新規の物件に住戸 101, 102 と、更新対策（住戸）の設計内容を一つずつ（階高 2900 と 3000、上階床厚 200 と 250）入れ、
     ' 更新対策を開く（グループがまだなければ「新しい設計内容の登録」で、二つのグループができる）
     Private Shared Function OpenRenewalWithTwoGroups(ByVal window As MainWindow, ByVal root As Root) As UnitWorkPageFormBase
-        window.Show()
-        window.OpenDocument("", True)
-        root.ActiveDocument.Properties.ReceiptNumber = "R-0001"
-        Dim doc As DocumentUnitRenewal = root.ActiveDocument.UnitRenewal
-        doc.SetValue(DocumentUnitRenewalKeys.設計内容数, "2")
-        For i As Integer = 0 To 1
-            Dim room As DiagramRoom = root.ActiveDocument.DiagramRoot.Rooms.Add()
-            room.UnitNumber = CStr(101 + i)
-            doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.住戸Key), room.Key.ToString)
-            doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.層数), "1")
-            doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.設計内容数), CStr(2900 + 100 * i))
-            doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.躯体天井高_上階床厚), CStr(200 + 50 * i))
-        Next
-        root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_更新対策).Click()
-        Application.DoEvents()
-        Return CType(root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase)
+        Return OpenUnitPage(window, root, WorkPageKeys.住戸_更新対策, prepare:=Sub()
+            root.ActiveDocument.Properties.ReceiptNumber = "R-0001"
+            Dim doc As DocumentUnitRenewal = root.ActiveDocument.UnitRenewal
+            doc.SetValue(DocumentUnitRenewalKeys.設計内容数, "2")
+            For i As Integer = 0 To 1
+                Dim room As DiagramRoom = root.ActiveDocument.DiagramRoot.Rooms.Add()
+                room.UnitNumber = CStr(101 + i)
+                doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.住戸Key), room.Key.ToString)
+                doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.層数), "1")
+                ' 階高は層ごとの 設計内容数 のキーに入る
+                doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.設計内容数), CStr(2900 + 100 * i))
+                doc.SetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.躯体天井高_上階床厚), CStr(200 + 50 * i))
+            Next
+        End Sub)
     End Function
 
     Private Shared Function MenuItem(ByVal window As MainWindow, ByVal name As String) As ToolStripItem
@@ -151,7 +151,7 @@ Public Class UnitGroupTests
             Next
             Assert.Equal("2900", sheet(5, 1).Text)
             form.Controls.OfType(Of Button)().First(Function(b) b.Text = "変更内容を保存...").PerformClick()
-            ' 保存の後の通知を、次の操作の前と同じく処理しておく（残すと次のテストの分類図の選択にずれ込む）
+            ' 保存の後の通知を、次の操作の前と同じく処理しておく（残すと次のテストの操作にずれ込む）
             Application.DoEvents()
             Assert.Equal(GroupModifyReasonKeys.設計変更, root.ActiveDocument.UnitRenewal.Groups.ItemAt(1).ModifyReasons.Cast(Of GroupModifyReason)().Single().ModifyReason)
         End Using

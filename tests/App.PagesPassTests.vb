@@ -10,9 +10,31 @@ Public Class PagesPassTests
     Public Sub J11VariabilityNotApplicableComesBackAfterSaveAndReopen()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & Document.DefaultFileExtension)
         Dim root As New Root()
-        Using window As New MainWindow(root)
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 100}
+            ' 階の作成は OK で、住戸の選択は最初の住戸を選んで OK で閉じる
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If TypeOf f Is DiagramBuildFloorsDialog Then CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
+                                           If TypeOf f Is LongTermGroupConfirmDialog AndAlso f.Visible Then
+                                               CType(f, LongTermGroupConfirmDialog).DiagramDrawingEditer.SelectedItems.Add(root.ActiveDocument.DiagramRoot.Rooms.ToValidUnits()(0).DrawingItems(0))
+                                               f.DialogResult = DialogResult.OK
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
             window.Show()
             root.Commands.NewCom.Click()
+            ' 住戸構成図に１階の住戸 101, 102 を作る
+            With root.ActiveDocument.ApplicationBuilding
+                .SetValue(DocumentApplicationBuildingKeys.地上, "1")
+                .SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "2")
+                .SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            End With
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            For Each room As DiagramRoom In root.ActiveDocument.DiagramRoot.Rooms.ToValidUnits()
+                room.UnitNumber = CStr(101 + room.IndexOf)
+            Next
+            root.ActiveDocument.WorkPages.ReturnMainMenu()
             root.Commands.LongTerm_Variability.Click()
             ' 設計内容の入力の入力中の行：選択(1)と階高(5)は入力でき、設計値(10)は計算値で入力できない
             Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
@@ -20,6 +42,13 @@ Public Class PagesPassTests
             Assert.True(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 1, 0))
             Assert.True(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 5, 0))
             Assert.False(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 10, 0))
+            ' 入力中の行を登録すると、入力でき住戸選択が開くのは次の入力中の行だけになる（登録した行と、その下の空き行は閉じる）
+            GetType(LongTermVariability).GetMethod("RegistButtonClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(root.ActiveWorkPage.WorkPageForm, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal("入力中", sheet(0, 1).Text)
+            Assert.True(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 1, 1))
+            Assert.True(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 5, 1))
+            Assert.False(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 5, 0))
+            Assert.False(Belsara.ElTabelle.ElTabelleTools.IsCellEditEnabled(sheet, 1, 2))
             CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_notApplicableCheckBox", True)(0), CheckBox).Checked = True
             ' 長期のページは離れるときに文書へ入る
             root.Commands.LongTerm_Earthquake.Click()

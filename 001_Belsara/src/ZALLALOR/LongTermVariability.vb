@@ -2177,7 +2177,7 @@ Public Class LongTermVariability
 
             .Redraw = False
 
-            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸選択ボタン, 0, ColumnKeys.max, .Rows.Count - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+            .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸選択ボタン, 0, ColumnKeys.max, .Rows.Count - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
             Me._currentRow = -1
 
@@ -2288,7 +2288,7 @@ Public Class LongTermVariability
 
                 Dim clearRange As New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.グループ, lastBottomRow + 1, ColumnKeys.max, .MaxRows - 1)
                 .Clear(clearRange, GrapeCity.Win.ElTabelleSheet.DataTransferMode.Values)
-                .SetCellInfo(clearRange, GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+                .SetCellInfo(clearRange, GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
                 .SetCellInfo(clearRange, GrapeCity.Win.ElTabelleSheet.CellInfo.BackColor, Color.Empty)
                 .SetCellInfo(clearRange, GrapeCity.Win.ElTabelleSheet.CellInfo.ForeColor, Color.Black)
@@ -2883,7 +2883,7 @@ Public Class LongTermVariability
                         flCount = CInt(.Cell(ColumnKeys.層数, e.Position.Row).Text)
                         With Me._mainSheet
                             If Me.EditMode = EditModeKeys.設計内容の入力 Then
-                                .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, 0, ColumnKeys.max, .Rows.Count - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Locked, False)
+                                .SetCellInfo(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, 0, ColumnKeys.max, .Rows.Count - 1), GrapeCity.Win.ElTabelleSheet.CellInfo.Enabled, False)
 
                                 Me._currentRow = e.Position.Row
                                 Me.SetCellLock(Me._currentRow, Me._currentRow + flCount - 1)

@@ -24,17 +24,7 @@ Public Class PagesPassTests
             timer.Start()
             window.Show()
             root.Commands.NewCom.Click()
-            ' 住戸構成図に１階の住戸 101, 102 を作る
-            With root.ActiveDocument.ApplicationBuilding
-                .SetValue(DocumentApplicationBuildingKeys.地上, "1")
-                .SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "2")
-                .SetValue(DocumentApplicationBuildingKeys.構造, "1")
-            End With
-            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
-            For Each room As DiagramRoom In root.ActiveDocument.DiagramRoot.Rooms.ToValidUnits()
-                room.UnitNumber = CStr(101 + room.IndexOf)
-            Next
-            root.ActiveDocument.WorkPages.ReturnMainMenu()
+            UnitGroupTests.AddFirstFloorUnits(root)
             root.Commands.LongTerm_Variability.Click()
             ' 設計内容の入力の入力中の行：選択(1)と階高(5)は入力でき、設計値(10)は計算値で入力できない
             Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)

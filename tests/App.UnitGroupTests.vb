@@ -34,17 +34,8 @@ Public Class UnitGroupTests
         window.OpenDocument("", True)
         If units Then
             window.Size = New Size(1600, 1380)
-            With root.ActiveDocument.ApplicationBuilding
-                .SetValue(DocumentApplicationBuildingKeys.地上, "1")
-                .SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "2")
-                .SetValue(DocumentApplicationBuildingKeys.構造, "1")
-            End With
             root.ActiveDocument.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.火災2_1).Selected = True
-            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
-            root.ActiveDocument.WorkPages.ReturnMainMenu()
-            For Each room As DiagramRoom In root.ActiveDocument.DiagramRoot.Rooms.ToValidUnits()
-                room.UnitNumber = CStr(101 + room.IndexOf)
-            Next
+            AddFirstFloorUnits(root)
         End If
         If prepare IsNot Nothing Then prepare()
         root.Commands.GetCommandFromWorkPageKey(key).Click()
@@ -52,6 +43,20 @@ Public Class UnitGroupTests
         Application.DoEvents()
         Return CType(root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase)
     End Function
+
+    ' 開いた物件の住戸構成図に１階の住戸 101, 102 を作り（階の作成は OK で閉じる）、メインメニューへ戻る
+    Friend Shared Sub AddFirstFloorUnits(ByVal root As Root)
+        With root.ActiveDocument.ApplicationBuilding
+            .SetValue(DocumentApplicationBuildingKeys.地上, "1")
+            .SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "2")
+            .SetValue(DocumentApplicationBuildingKeys.構造, "1")
+        End With
+        root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+        For Each room As DiagramRoom In root.ActiveDocument.DiagramRoot.Rooms.ToValidUnits()
+            room.UnitNumber = CStr(101 + room.IndexOf)
+        Next
+        root.ActiveDocument.WorkPages.ReturnMainMenu()
+    End Sub
 
     ' 受付番号のある新規の物件に住戸 101, 102 と、更新対策（住戸）の設計内容を一つずつ（階高 2900 と 3000、上階床厚 200 と 250）入れ、
     ' 更新対策を開く（グループがまだなければ「新しい設計内容の登録」で、二つのグループができる）

@@ -113,7 +113,11 @@ namespace Belsara.BaseCollections
             }
             set
             {
-                // Only the value map changes here; key order in _items stays as it is.
+                // A new key is appended to _items; an existing key keeps its place in the order.
+                if (!this._keyItems.ContainsKey(key))
+                {
+                    this._items.Add(key);
+                }
                 this._keyItems[key] = value;
             }
         }

@@ -244,7 +244,12 @@ namespace Belsara.BaseCollections
             // A missing target means "before nothing", so the item goes to the end. For 3 items
             // the index is 3.
             int index = Count;
-            if (afterItem != null) { index = IndexOf(afterItem); }
+            if (afterItem != null)
+            {
+                index = IndexOf(afterItem);
+                int current = IndexOf(item);
+                if (current >= 0 && current < index) { index -= 1; }
+            }
             SetIndex(item, index);
         }
         public virtual void MovePositionAfter(TItem item, TKey beforeKey)
@@ -261,9 +266,14 @@ namespace Belsara.BaseCollections
         public virtual void MovePositionAfter(TItem item, TItem beforeItem)
         {
             int index = 0;
-            // Index 0 when there is no target item. Otherwise the slot right after it: a target at
-            // 1 gives 2, read before the moving item is taken out.
-            if (beforeItem != null) { index = IndexOf(beforeItem) + 1; }
+            // Index 0 when there is no target item. Otherwise the slot right after it, counted as
+            // if the moving item were already taken out.
+            if (beforeItem != null)
+            {
+                index = IndexOf(beforeItem) + 1;
+                int current = IndexOf(item);
+                if (current >= 0 && current < index) { index -= 1; }
+            }
             SetIndex(item, index);
         }
 

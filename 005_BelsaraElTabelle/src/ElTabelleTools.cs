@@ -900,6 +900,7 @@ namespace Belsara.ElTabelle
                 try
                 {
                     sourceSheet.Save(memStream);
+                    memStream.Position = 0;
                     destSheet.Load(memStream);
                 }
                 catch (Exception ex)
@@ -942,6 +943,7 @@ namespace Belsara.ElTabelle
                 try
                 {
                     sourceWorkBook.Save(memStream);
+                    memStream.Position = 0;
                     // Failures are returned as the result instead of thrown, the same as
                     // CopySheet.
                     destWorkBook.Load(memStream);

@@ -361,7 +361,7 @@ namespace GrapeCity.Win.ElTabelleSheet
 
         public SheetData Data { get { return SheetData.From(this); } set { value.ApplyTo(this); } }
         public void Save(Stream stream) { SheetData.From(this).Write(stream); }
-        /// <summary>Save で書いたシートを読む (書き終えた位置のままのストリームは先頭から)。</summary>
+        /// <summary>Save で書いたシートを読む。</summary>
         public void Load(Stream stream) { SheetData.Read(stream).ApplyTo(this); }
 
         public void BeginInit() { }
@@ -382,7 +382,6 @@ namespace GrapeCity.Win.ElTabelleSheet
         }
         public void Load(Stream stream)
         {
-            if (stream.CanSeek && stream.Position == stream.Length) stream.Position = 0;
             BinaryReader r = new BinaryReader(stream);
             int n = r.ReadInt32();
             Sheet[] sheets = Sheets;

@@ -57,7 +57,6 @@ namespace GrapeCity.Win.ElTabelleSheet
         internal void Write(Stream stream) { BinaryWriter w = new BinaryWriter(stream); w.Write(text); w.Flush(); }
         internal static SheetData Read(Stream stream)
         {
-            if (stream.CanSeek && stream.Position == stream.Length) stream.Position = 0;
             return new SheetData(new BinaryReader(stream).ReadString());
         }
 

@@ -122,15 +122,8 @@ namespace Belsara.ExcelLateBinding
             // The three Missing.Value entries hold positions five to seven open so that
             // openAfterPublish lands eighth.
             object[] args = { type, fileName, quality, includeDocProperties, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, openAfterPublish };
-            // Any failure is swallowed and a failed export returns normally. Only the output file
-            // shows whether it worked.
-            try
-            {
-                _excelObject.GetType().InvokeMember("ExportAsFixedFormat", BindingFlags.InvokeMethod, null, _excelObject, args);
-            }
-            catch
-            {
-            }
+            // Any failure is passed on to the caller, so a failed export does not return normally.
+            _excelObject.GetType().InvokeMember("ExportAsFixedFormat", BindingFlags.InvokeMethod, null, _excelObject, args);
         }
     }
 }

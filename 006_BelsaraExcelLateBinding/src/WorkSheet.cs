@@ -128,13 +128,7 @@ namespace Belsara.ExcelLateBinding
                 parameters = null;
             }
 
-            try
-            {
-                _excelObject.GetType().InvokeMember("PrintOut", System.Reflection.BindingFlags.InvokeMethod, null, _excelObject, parameters);
-            }
-            catch
-            {
-            }
+            _excelObject.GetType().InvokeMember("PrintOut", System.Reflection.BindingFlags.InvokeMethod, null, _excelObject, parameters);
         }
 
 		/// <summary>
@@ -290,8 +284,8 @@ namespace Belsara.ExcelLateBinding
 		/// <returns>Column in a WorkSheet</returns>
 		public Range Columns(int columnIndex)
 		{
-			Object [] paramArray = new Object[2];
-			paramArray[1] = columnIndex;
+			Object [] paramArray = new Object[1];
+			paramArray[0] = columnIndex;
 			object rangeObj = _excelObject.GetType().InvokeMember("Columns",System.Reflection.BindingFlags.GetProperty,null,_excelObject,paramArray);
 			return new Range(rangeObj);
 		}

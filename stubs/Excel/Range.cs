@@ -47,8 +47,6 @@ namespace ExcelApplication
 
         [IndexerName("Columns")]
         public Range this[int column] => new Range(Sheet, R1, C1 + column - 1, R2, C1 + column - 1, 'k');
-        [IndexerName("Columns")]
-        public Range this[object row, int column] => this[column];
     }
 
     public class AreaAll : AreaColumns

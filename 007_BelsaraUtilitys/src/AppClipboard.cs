@@ -200,9 +200,12 @@ namespace Belsara.Utilitys
             AppClipboardDataInfo dataInfo = new AppClipboardDataInfo(workType, sheetDataType, null);
 
             DataObject dataObject = new DataObject();
-            // Plain text is always stored, so other applications can paste it; a null text is
-            // passed through as is.
-            dataObject.SetData(text);//プレーンテキスト
+            // Plain text is stored when given, so other applications can paste it; a null text is
+            // left out.
+            if (text != null)
+            {
+                dataObject.SetData(text);//プレーンテキスト
+            }
 
             if (data != null)
             {

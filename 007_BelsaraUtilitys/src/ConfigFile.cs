@@ -370,12 +370,9 @@ namespace Belsara.Utilitys
                 XmlElement target = GetKey(_xmlRoot, keyName);
                 if (target != null)
                 {
-                    // Counts every child node. foreach casts each one to XmlElement, so the
-                    // section must hold only elements; a comment or text node would throw.
-                    foreach (XmlElement element in target.ChildNodes)
-                    {
-                        result++;
-                    }
+                    // Counts every child node, including comments and text, to match the
+                    // index-based methods.
+                    result = target.ChildNodes.Count;
                 }
             }
 

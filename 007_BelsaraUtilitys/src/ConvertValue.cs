@@ -173,17 +173,23 @@ namespace Belsara.Utilitys
     public static Byte[] ToBytes(string hexText)
     {
       Byte[] bytes = new Byte[0];
-      // An odd length throws in Substring on the last single character, and a null string throws
-      // before this check.
-      if (hexText.Length >= 2)
+      // An odd length gives an empty array, and a null string throws before this check.
+      if (hexText.Length >= 2 && hexText.Length % 2 == 0)
       {
         bytes = new Byte[hexText.Length / 2];
         int stepCount = 0;
-        for (int index = 0; index <= hexText.Length - 1; index += 2)
+        try
         {
-          // Base-16 parsing accepts either letter case; a non-hex pair throws FormatException.
-          bytes[stepCount] = Convert.ToByte(hexText.Substring(index, 2), 16);
-          stepCount += 1;
+          for (int index = 0; index <= hexText.Length - 1; index += 2)
+          {
+            // Base-16 parsing accepts either letter case; a non-hex pair gives an empty array.
+            bytes[stepCount] = Convert.ToByte(hexText.Substring(index, 2), 16);
+            stepCount += 1;
+          }
+        }
+        catch (FormatException)
+        {
+          bytes = new Byte[0];
         }
       }
       return bytes;
@@ -326,15 +332,19 @@ namespace Belsara.Utilitys
       int Sat = 0;
       int Lum = 0;
 
-      int max, min, diff;
+      double max, min, diff;
+      double rf = r / 255.0;
+      double gf = g / 255.0;
+      double bf = b / 255.0;
+      double h = 0, s = 0;
 
       // 最大値（最大輝度）、最小値（最小輝度）の算出、明度(Luminance)の算出
-      max = Math.Max(r, g);
-      max = Math.Max(max, b);
-      min = Math.Min(r, g);
-      min = Math.Min(min, b);
-      // All arithmetic is integer on 0..255 channels, so the division results are truncated.
-      Lum = ((max + min) / 2);
+      max = Math.Max(rf, gf);
+      max = Math.Max(max, bf);
+      min = Math.Min(rf, gf);
+      min = Math.Min(min, bf);
+      // Channels are scaled to 0..1, and each part is scaled to Excel's 0..240 range.
+      Lum = (int)Math.Round(((max + min) / 2) * 240);
 
       diff = max - min;
       if (diff != 0)
@@ -342,34 +352,35 @@ namespace Belsara.Utilitys
         // 彩度(Saturation)の算出
         if ((max + min) <= 1)
         {
-          Sat = diff / (max + min);
+          s = diff / (max + min);
         }
         else
         {
-          Sat = diff / (2 - (max + min));
+          s = diff / (2 - (max + min));
         }
+        Sat = (int)Math.Round(s * 240);
 
         // 色相(Hue)の算出
-        if (r == max)
+        if (rf == max)
         {
-          Hue = (g - b) / diff;
+          h = (gf - bf) / diff;
         }
-        else if (g == max)
+        else if (gf == max)
         {
-          Hue = 2 + ((b - r) / diff);
+          h = 2 + ((bf - rf) / diff);
         }
-        else if (b == max)
+        else if (bf == max)
         {
-          Hue = 4 + ((r - g) / diff);
+          h = 4 + ((rf - gf) / diff);
         }
-        Hue *= 60;
-        if (Hue < 0)
+        h *= 60;
+        if (h < 0)
         {
-          Hue += 360;
+          h += 360;
         }
 
         // Excel流HSLなら（0～240　⇒　360°（冗長なら0～255 ⇒　360°へ変更））
-        Hue = Hue * 360 / 256;
+        Hue = (int)(h * 240 / 360);
       }
       // Each part is masked to one byte before being packed as Lum*65536 + Sat*256 + Hue.
       Hue &= 0xff;

@@ -90,9 +90,9 @@ namespace Belsara.Utilitys
             }
             finally
             {
-                // The stream is closed even on success, while the Image built from it may still
-                // read from it later.
-                if (ms != null)
+                // The stream is closed only when no Image was created, because the Image built
+                // from it may still read from it later.
+                if (ms != null && image == null)
                 {
                     ms.Close();
                     ms.Dispose();

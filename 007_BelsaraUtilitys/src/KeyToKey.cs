@@ -62,10 +62,18 @@ namespace Belsara.Utilitys
     /// <param name="key2">指定Key2的值。</param>
     public void Add(TKey1 key1, TKey2 key2)
     {
-      // Adding to key1s first means a duplicate key1 throws before anything changes; a duplicate
-      // key2 throws only after key1s has already taken the pair, leaving the two maps out of step.
+      // Adding to key1s first means a duplicate key1 throws before anything changes; if key2s then
+      // throws, key1s gives the pair back so the two maps stay in step.
       this.key1s.Add(key1, key2);
-      this.key2s.Add(key2, key1);
+      try
+      {
+        this.key2s.Add(key2, key1);
+      }
+      catch
+      {
+        this.key1s.Remove(key1);
+        throw;
+      }
     }
     /// <summary>由Key2的值取得Key1的值。</summary>
     /// <param name="key2">指定Key2的值。</param>

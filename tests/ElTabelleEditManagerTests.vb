@@ -30,6 +30,19 @@ Public Class ElTabelleEditManagerTests
     End Sub
 
     <Fact>
+    Public Sub RowsOfMultiLineCellsPasteBack()
+        Using em As New EditManager()
+            Dim s = NewSheet(em)
+            s(0, 0).Text = "x" & vbLf & "y" : s(0, 1).Text = "p" & vbLf & "q"
+            s.UIReSelection(New Range(0, 0, 0, 1))
+            Assert.True(em.Copy(AppClipboardWorkTypes.Copy))
+            s.ActivePosition = New Position(2, 3)
+            Assert.True(em.Paste(False))
+            Assert.Equal({s(0, 0).Text, s(0, 1).Text}, {s(2, 3).Text, s(2, 4).Text})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CutEmptiesTheBlockThatPasteThenFills()
         Using em As New EditManager()
             Dim s = NewSheet(em)

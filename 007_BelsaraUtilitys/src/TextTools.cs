@@ -18,7 +18,7 @@ namespace Belsara.Utilitys
       int currentIndex = 0;
       while (currentIndex < text.Length) {
         int wIndex = text.IndexOf(find, currentIndex);
-        if (wIndex < 0) {
+        if (wIndex < 0 || find.Length == 0) {
           break;
         }
         wCount++;
@@ -490,7 +490,7 @@ namespace Belsara.Utilitys
                   posEnd = clipboardText.IndexOf("\"\r\n", i + 1);
                   if (posEnd < 0) {
                     posEnd = clipboardText.LastIndexOf("\"\n", clipboardText.Length - 1);
-                    if (posEnd < 0) {
+                    if (posEnd < i) {
                       posEnd = clipboardText.LastIndexOf('"', clipboardText.Length - 1);
                     }
                   }

@@ -2031,12 +2031,12 @@ namespace Belsara.Utilitys {
 		public static XmlElement AppendElement(XmlElement parent, string name, Image value, bool alwaysAppend) {
 			XmlElement element = null;
 
-			// With alwaysAppend and a null image, ImageToXmlText still receives null.
+			// With alwaysAppend and a null image, an empty element is written.
 			if (value != null || alwaysAppend) {
 				element = AppendElement(parent, name);
 				// The image is stored as the hex text of its encoded bytes, which can be large for
 				// big images.
-				element.InnerText = ImageToXmlText(value);
+				element.InnerText = (value != null) ? ImageToXmlText(value) : "";
 			}
 
 			return element;

@@ -120,9 +120,28 @@ namespace Belsara.VirtualExcel
 			{
 				if (this.IsBookOpened())
 				{
+					string backupName = null;
 					if (File.Exists(saveBookName))
+					{
+						backupName = Path.GetTempFileName();
+						File.Copy(saveBookName, backupName, true);
 						File.Delete(saveBookName);
-					_xlbook.CloseBook(true);
+					}
+					try
+					{
+						_xlbook.CloseBook(true);
+					}
+					catch
+					{
+						if (backupName != null)
+						{
+							File.Copy(backupName, saveBookName, true);
+							File.Delete(backupName);
+						}
+						throw;
+					}
+					if (backupName != null)
+						File.Delete(backupName);
 					result = true;
 				}
         // Runs whether or not a book was opened, so the object is unusable after any Close.

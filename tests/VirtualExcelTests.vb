@@ -22,10 +22,11 @@ Public Class VirtualExcelTests
         Assert.True(book.Open(bookPath))
         Dim sheet As ExcelSheet = book.Sheets("見本")
         sheet.SetValue(1, "値")
-        sheet.SetValue(2, 12.5)
         sheet.JointCell(1, 2, 2, 2)
         sheet.InsertRow(3, 1)
         Dim copy As ExcelSheet = book.Sheets.Copy(sheet, "写し")
+        '写しを名付けた後も、アクティブな見本へ書く
+        sheet.SetValue(2, 12.5)
         copy.SetValue(1, "二枚目")
         Assert.True(book.Close())
 

@@ -136,6 +136,11 @@ namespace Belsara.VirtualExcel
 						// SheetName renames whichever sheet is current.
 						this.XlBook.SheetNo = this.IndexOf;
 						this.XlBook.SheetName = value;
+						// SheetNo is set back to the active sheet, so later writes still reach it.
+						if (_ownerCollection.ActiveItem != null)
+						{
+							this.XlBook.SheetNo = _ownerCollection.ActiveItem.IndexOf;
+						}
 					}
 					else
 					{

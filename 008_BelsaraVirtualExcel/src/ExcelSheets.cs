@@ -102,11 +102,11 @@ namespace Belsara.VirtualExcel
 
 			if (insertAfterSheet != null)
 			{
-				index = XlBook.SheetNo2(insertAfterSheet.Text);
+				index = XlBook.SheetNo2(insertAfterSheet.Text) + 1;
 			}
 			else if (insertBeforeSheet != null)
 			{
-				index = XlBook.SheetNo2(insertBeforeSheet.Text) + 1;
+				index = XlBook.SheetNo2(insertBeforeSheet.Text);
 			}
 			XlBook.CopySheet(XlBook.SheetNo2(sourceSheet.Text), index, newSheetName);
 			// The wrapper is added after CopySheet, and SetIndex then moves it to match the

@@ -4,7 +4,7 @@ Imports GrapeCity.Win.ElTabelleSheet
 Imports Xunit
 
 ''' <summary>
-''' グリッド編集 (J21): EditManager でシートのセルを切り取り・コピー・貼り付け・行挿入貼り付け・クリアする。
+''' グリッド編集: EditManager でシートのセルを切り取り・コピー・貼り付け・行挿入貼り付け・クリアする。
 ''' EditManager のアクティブコントロールとクリップボードは共有なので、1 クラスで順に実行する。
 ''' </summary>
 Public Class ElTabelleEditManagerTests

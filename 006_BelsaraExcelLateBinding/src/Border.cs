@@ -47,14 +47,14 @@ namespace Belsara.ExcelLateBinding
         {
             get
             {
-                object Result = (object)_excelObject.GetType().InvokeMember("Weight", BindingFlags.GetProperty, null, _excelObject, null);
+                object Result = _excelObject.GetType().InvokeMember("Weight", BindingFlags.GetProperty, null, _excelObject, null);
                 // This unboxing cast throws InvalidCastException unless the boxed value has the
                 // enum's underlying integer type.
                 return (XlBorderWeight)Result;
             }
             set
             {
-                object[] parameters = new object[] { (object)value };
+                object[] parameters = new object[] { value };
                 _excelObject.GetType().InvokeMember("Weight", BindingFlags.SetProperty, null, _excelObject, parameters);
             }
         }
@@ -63,12 +63,12 @@ namespace Belsara.ExcelLateBinding
         {
             get
             {
-                object Result = (object)_excelObject.GetType().InvokeMember("LineStyle", BindingFlags.GetProperty, null, _excelObject, null);
+                object Result = _excelObject.GetType().InvokeMember("LineStyle", BindingFlags.GetProperty, null, _excelObject, null);
                 return (XlLineStyle)Result;
             }
             set
             {
-                object[] parameters = new object[] { (object)value };
+                object[] parameters = new object[] { value };
                 _excelObject.GetType().InvokeMember("LineStyle", BindingFlags.SetProperty, null, _excelObject, parameters);
             }
         }
@@ -77,13 +77,13 @@ namespace Belsara.ExcelLateBinding
         {
             get
             {
-                object Result = (object)_excelObject.GetType().InvokeMember("Color", BindingFlags.GetProperty, null, _excelObject, null);
+                object Result = _excelObject.GetType().InvokeMember("Color", BindingFlags.GetProperty, null, _excelObject, null);
                 // Returned exactly as the automation object supplies it.
                 return Result;
             }
             set
             {
-                object[] parameters = new object[] { (object)value };
+                object[] parameters = new object[] { value };
                 _excelObject.GetType().InvokeMember("Color", BindingFlags.SetProperty, null, _excelObject, parameters);
             }
         }

@@ -69,12 +69,11 @@ namespace Belsara.ExcelLateBinding
         {
             get
             {
-                int ret = (int)_excelObject.GetType().InvokeMember("Count",
+                return (int)_excelObject.GetType().InvokeMember("Count",
                     System.Reflection.BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null);
-                return ret;
             }
         }
         #endregion
@@ -107,8 +106,7 @@ namespace Belsara.ExcelLateBinding
             // The intermediate chart object is released here because only its Chart is kept. The
             // returned wrapper owns chart2, and the caller must dispose it.
             ComObject.Release(chartObj);
-            Chart ret = new Chart(chart2);
-            return ret;
+            return new Chart(chart2);
         }
         #endregion
     }

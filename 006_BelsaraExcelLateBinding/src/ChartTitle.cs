@@ -75,8 +75,7 @@ namespace Belsara.ExcelLateBinding
 					null,
 					_excelObject,
 					null);
-			Characters ret = new Characters(chars);
-			return ret;
+			return new Characters(chars);
 		}
 		#endregion
 	}

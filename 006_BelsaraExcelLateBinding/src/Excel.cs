@@ -104,8 +104,7 @@ namespace Belsara.ExcelLateBinding
         public object ExecuteExcel4Macro(string text)
         {
             object[] args = { text };
-            var obj = _excelObject.GetType().InvokeMember("ExecuteExcel4Macro", BindingFlags.InvokeMethod, null, _excelObject, args);
-            return obj;
+            return _excelObject.GetType().InvokeMember("ExecuteExcel4Macro", BindingFlags.InvokeMethod, null, _excelObject, args);
         }
 
         public string Version

@@ -144,13 +144,11 @@ namespace Belsara.ExcelLateBinding
 			get 
             {
                 // Returned untyped; the caller interprets whatever numeric type Excel returns.
-                object ret =
-				_excelObject.GetType().InvokeMember("Color",
+                return _excelObject.GetType().InvokeMember("Color",
 					System.Reflection.BindingFlags.GetProperty,
 					null,
 					_excelObject,
 					null);
-                return ret;
             }
 			set 
             {

@@ -220,8 +220,7 @@ namespace Belsara.ExcelLateBinding {
         public object NumberFormat {
             // Passed through as object, with no conversion in either direction.
             get {
-                var res = _excelObject.GetType().InvokeMember("NumberFormat", BindingFlags.GetProperty, null, _excelObject, null);
-                return res;
+                return _excelObject.GetType().InvokeMember("NumberFormat", BindingFlags.GetProperty, null, _excelObject, null);
             }
             set {
                 object[] args = { value };
@@ -233,8 +232,7 @@ namespace Belsara.ExcelLateBinding {
         /// </summary>
         public object StopIfTrue {
             get {
-                var res = _excelObject.GetType().InvokeMember("StopIfTrue", BindingFlags.GetProperty, null, _excelObject, null);
-                return res;
+                return _excelObject.GetType().InvokeMember("StopIfTrue", BindingFlags.GetProperty, null, _excelObject, null);
             }
             set {
                 object[] args = { value };

@@ -92,8 +92,7 @@ namespace Belsara.ExcelLateBinding
 			{
 				// The unboxing cast requires Count to come back as a boxed Int32, and any other
 				// numeric type throws.
-				Int32 count = (Int32)_excelObject.GetType().InvokeMember("Count",System.Reflection.BindingFlags.GetProperty,null,_excelObject,null);
-				return count;
+				return (Int32)_excelObject.GetType().InvokeMember("Count",System.Reflection.BindingFlags.GetProperty,null,_excelObject,null);
 			}
 		}
 
@@ -110,8 +109,7 @@ namespace Belsara.ExcelLateBinding
 			// Item is invoked as a method here, with the shifted index as its only argument.
 			object formatConditionObj = _excelObject.GetType().InvokeMember("Item",System.Reflection.BindingFlags.InvokeMethod,null,_excelObject,paramArray);
 		
-			FormatCondition formatCondition = new FormatCondition(formatConditionObj);
-			return formatCondition;
+			return new FormatCondition(formatConditionObj);
 		}
 
 		/// <summary>

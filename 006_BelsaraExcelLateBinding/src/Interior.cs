@@ -86,13 +86,11 @@ namespace Belsara.ExcelLateBinding
             {
                 // Returned untyped; the caller converts whatever numeric type Excel uses for the
                 // fill colour.
-                object ret =
-                _excelObject.GetType().InvokeMember("Color",
+                return _excelObject.GetType().InvokeMember("Color",
                     System.Reflection.BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null);
-                return ret;
             }
             set
             {
@@ -147,13 +145,11 @@ namespace Belsara.ExcelLateBinding
             get
             {
                 // Untyped like Color, with no conversion in either direction.
-                object ret =
-                _excelObject.GetType().InvokeMember("PatternColor",
+                return _excelObject.GetType().InvokeMember("PatternColor",
                     System.Reflection.BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null);
-                return ret;
             }
             set
             {

@@ -103,12 +103,11 @@ namespace Belsara.ExcelLateBinding
             get
             {
                 // Unboxes directly, so Excel must return an Int32 for the cell count.
-                int count = (int)_excelObject.GetType().InvokeMember("Count",
+                return (int)_excelObject.GetType().InvokeMember("Count",
                     System.Reflection.BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null);
-                return count;
             }
         }
 
@@ -242,12 +241,11 @@ namespace Belsara.ExcelLateBinding
             get
             {
                 // Row and Column both unbox directly, so Excel must return Int32 values.
-                int row = (int)_excelObject.GetType().InvokeMember("Row",
+                return (int)_excelObject.GetType().InvokeMember("Row",
                     System.Reflection.BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null);
-                return row;
             }
         }
 
@@ -258,12 +256,11 @@ namespace Belsara.ExcelLateBinding
         {
             get
             {
-                int column = (int)_excelObject.GetType().InvokeMember("Column",
+                return (int)_excelObject.GetType().InvokeMember("Column",
                     System.Reflection.BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null);
-                return column;
             }
         }
 
@@ -317,12 +314,11 @@ namespace Belsara.ExcelLateBinding
             {
                 // For a single cell this is the cell's value. For several cells Excel returns a
                 // two-dimensional array, and an empty cell reads as null.
-                object text = _excelObject.GetType().InvokeMember("Value",
+                return _excelObject.GetType().InvokeMember("Value",
                     System.Reflection.BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null);
-                return text;
             }
             set
             {
@@ -677,9 +673,7 @@ namespace Belsara.ExcelLateBinding
 
                 // The cast unboxes, so it succeeds only when Excel returns a boxed Int32. Other
                 // numeric types throw InvalidCastException, unlike the Convert-based getters.
-                Range.XlPageBreak XlPageBreakObj = (Range.XlPageBreak)PageBreakObj;
-
-                return XlPageBreakObj;
+                return (Range.XlPageBreak)PageBreakObj;
             }
             set
             {

@@ -89,12 +89,11 @@ namespace Belsara.ExcelLateBinding
         {
             get
             {
-                int ret = (int)_excelObject.GetType().InvokeMember("Count",
+                return (int)_excelObject.GetType().InvokeMember("Count",
                     System.Reflection.BindingFlags.GetProperty,
                     null,
                     _excelObject,
                     null);
-                return ret;
             }
         }
         #endregion
@@ -119,8 +118,7 @@ namespace Belsara.ExcelLateBinding
                 _excelObject,
                 parameters);
 
-            Shape ret = new Shape(shapeObj);
-            return ret;
+            return new Shape(shapeObj);
         }
 
         /// <summary>

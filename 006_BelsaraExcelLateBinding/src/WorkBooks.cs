@@ -63,8 +63,7 @@ namespace Belsara.ExcelLateBinding
 			{
 				// The unboxing cast requires Count to come back as a boxed Int32, and any other
 				// numeric type throws.
-				Int32 count = (Int32)_excelObject.GetType().InvokeMember("Count",System.Reflection.BindingFlags.GetProperty,null,_excelObject,null);
-				return count;
+				return (Int32)_excelObject.GetType().InvokeMember("Count",System.Reflection.BindingFlags.GetProperty,null,_excelObject,null);
 			}
 		}
 

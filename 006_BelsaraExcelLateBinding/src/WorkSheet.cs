@@ -362,8 +362,7 @@ namespace Belsara.ExcelLateBinding
             {
                 object nameObj=_excelObject.GetType().InvokeMember("Name",System.Reflection.BindingFlags.GetProperty,null,_excelObject,null);
                 // The cast throws if Name does not come back as a string.
-                string name= (string)nameObj;         
-                return name;
+                return (string)nameObj;
             }
             set
             {

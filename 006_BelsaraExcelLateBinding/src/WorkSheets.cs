@@ -49,8 +49,7 @@ namespace Belsara.ExcelLateBinding
             get
             {
                 // Unboxing cast, so the application must return a boxed Int32.
-                int count = (int)_excelObject.GetType().InvokeMember("Count", BindingFlags.GetProperty, null, _excelObject, null);
-                return count;
+                return (int)_excelObject.GetType().InvokeMember("Count", BindingFlags.GetProperty, null, _excelObject, null);
             }
         }
 

@@ -318,10 +318,8 @@ namespace Belsara.ElTabelle
             // them.
             if ((sheet != null) && (sheet.ViewMode != GrapeCity.Win.ElTabelleSheet.ViewMode.Display))
             {
-                // event1Enable decides whether SheetMouseDownRightButton is raised. event2Enable
-                // decides whether the active cell moves to the clicked cell.
-                bool event1Enable = true;
-                bool event2Enable = true;
+                bool raiseRightButtonEvent = true;
+                bool moveActiveCell = true;
                 int x = e.X;
                 int y = e.Y;
                 Range hitCellRange = new Range();
@@ -345,7 +343,7 @@ namespace Belsara.ElTabelle
                             {
                                 if (selectedRange.Contains(hitCellRange))
                                 {
-                                    event2Enable = false;
+                                    moveActiveCell = false;
                                     break;
                                 }
                             }
@@ -354,8 +352,8 @@ namespace Belsara.ElTabelle
                         {
                             if (hitCellRange.Contains(sheet.ActivePosition))
                             {
-                                event1Enable = false;
-                                event2Enable = false;
+                                raiseRightButtonEvent = false;
+                                moveActiveCell = false;
                             }
                         }
                         break;
@@ -379,9 +377,9 @@ namespace Belsara.ElTabelle
                         }
                         else
                         {
-                            event1Enable = false;
+                            raiseRightButtonEvent = false;
                         }
-                        event2Enable = false;
+                        moveActiveCell = false;
                         break;
                     case SheetArea.RowHeader:
                     case SheetArea.RowHeaderToCells:
@@ -401,9 +399,9 @@ namespace Belsara.ElTabelle
                         }
                         else
                         {
-                            event1Enable = false;
+                            raiseRightButtonEvent = false;
                         }
-                        event2Enable = false;
+                        moveActiveCell = false;
                         break;
                     case SheetArea.Cells2:
                         if (sheet.SelectableArea == SelectableArea.Cells)
@@ -418,14 +416,14 @@ namespace Belsara.ElTabelle
                         }
                         else
                         {
-                            event1Enable = false;
+                            raiseRightButtonEvent = false;
                         }
-                        event2Enable = false;
+                        moveActiveCell = false;
                         break;
                 }
                 // A hit range with a negative column or row leaves the active cell where it is.
                 // Only the first group of areas and areas matched by no case can move it.
-                if (event2Enable && (hitCellRange.LeftColumn >= 0) && (hitCellRange.TopRow >= 0))
+                if (moveActiveCell && (hitCellRange.LeftColumn >= 0) && (hitCellRange.TopRow >= 0))
                 {
                     sheet.ActivePosition = new GrapeCity.Win.ElTabelleSheet.Position(
                         hitCellRange.LeftColumn, hitCellRange.TopRow
@@ -436,7 +434,7 @@ namespace Belsara.ElTabelle
                 // selection.
                 OnSheetCellSelectionChanged(new EventArgs());
 
-                if (event1Enable && (SheetMouseDownRightButton != null))
+                if (raiseRightButtonEvent && (SheetMouseDownRightButton != null))
                 {
                     SheetMouseDownRightButton(this, e);
                 }
@@ -1585,11 +1583,11 @@ namespace Belsara.ElTabelle
                                 sheet.InsertRow(selectedRange.TopRow, selectedRange.RowCount, true);
 
                                 // 挿入した行の高さを設定
-                                for (int td = selectedRange.TopRow; td <= selectedRange.BottomRow; td++)
+                                for (int row = selectedRange.TopRow; row <= selectedRange.BottomRow; row++)
                                 {
                                     // The new rows take the height of the row that was at TopRow
                                     // before insertion, which now sits below them.
-                                    sheet.Rows[td].Height = tempHeight;
+                                    sheet.Rows[row].Height = tempHeight;
                                 }
 
                                 // 挿入したセルの選択
@@ -1803,9 +1801,9 @@ namespace Belsara.ElTabelle
 
                                 // 行を削除する場合、回り込みで選択範囲のインデックスが変わってしまう。
                                 // それを防ぐために逆順で削除する。
-                                for (int td = eventDelete.Rows.Count - 1; td >= 0; td--)
+                                for (int index = eventDelete.Rows.Count - 1; index >= 0; index--)
                                 {
-                                    int row = eventDelete.Rows[td];
+                                    int row = eventDelete.Rows[index];
 
                                     // 既存のデータの削除（シートの高さを維持したまま）
                                     int tempHeight = sheet.Rows[row].Height;

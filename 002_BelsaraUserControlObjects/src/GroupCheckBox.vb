@@ -306,8 +306,6 @@ Partial Public Class GroupCheckBox
 
 
     Public Sub Clear()
-        Dim idx As Integer = 0
-
         ' Always removes index 0, because RemoveItem shrinks the list and a For Each over it would
         ' fail.
         While _checkBoxes.Count > 0

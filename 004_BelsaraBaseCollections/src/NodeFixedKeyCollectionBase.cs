@@ -13,8 +13,7 @@ namespace Belsara.BaseCollections
             // should use that key.
             if (parentItem == null)
             {
-                TKey tempKey = new TKey();
-                item.ParentItemKey = tempKey;
+                item.ParentItemKey = new TKey();
             }
             else
             {
@@ -31,8 +30,7 @@ namespace Belsara.BaseCollections
             TItem item = base.Add(key, image);
             if (parentItem == null)
             {
-                TKey tempKey = new TKey();
-                item.ParentItemKey = tempKey;
+                item.ParentItemKey = new TKey();
             }
             else
             {

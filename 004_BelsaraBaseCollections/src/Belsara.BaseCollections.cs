@@ -616,7 +616,7 @@ namespace Belsara.BaseCollections
 			// parent.
 			if (parentItem == null)
 			{
-				item.ParentItemKey = 0;
+				item.ParentItemKey = (int)ObjectItemKey.None;
 			}
 			else
 			{
@@ -642,7 +642,7 @@ namespace Belsara.BaseCollections
 			TItem item = base.Add(key, image);
 			if (parentItem == null)
 			{
-				item.ParentItemKey = 0;
+				item.ParentItemKey = (int)ObjectItemKey.None;
 			}
 			else
 			{
@@ -1179,7 +1179,7 @@ namespace Belsara.BaseCollections
 		{
 			// The general creation path always makes a file with the default file prefix and never
 			// a folder.
-			return CreateItem(key, TemporaryType.File, (TemporaryFile)null, _defaultFileNamePrefix, (string)null);
+			return CreateItem(key, TemporaryType.File, null, _defaultFileNamePrefix, null);
 		}
 
 		/// <summary>

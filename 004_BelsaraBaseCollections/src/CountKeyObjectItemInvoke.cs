@@ -17,13 +17,13 @@ namespace Belsara.BaseCollections
         {
             // Calls the item constructor with a null owner and the key. The item stays detached
             // until a collection takes it.
-            return itemType.InvokeMember(null, System.Reflection.BindingFlags.CreateInstance, null, null, new object[] { null, (int)key });
+            return itemType.InvokeMember(null, System.Reflection.BindingFlags.CreateInstance, null, null, new object[] { null, key });
         }
 
         public object Item { get { return _item; } }
         public int Key { get { return (int)_itemType.InvokeMember("Key", System.Reflection.BindingFlags.GetProperty, null, _item, null); } }
         public int IndexOf { get { return (int)_itemType.InvokeMember("IndexOf", System.Reflection.BindingFlags.GetProperty, null, _item, null); } }
-        public void SetIndex(int index) { _itemType.InvokeMember("SetIndex", System.Reflection.BindingFlags.InvokeMethod, null, _item, new object[] { (int)index }); }
+        public void SetIndex(int index) { _itemType.InvokeMember("SetIndex", System.Reflection.BindingFlags.InvokeMethod, null, _item, new object[] { index }); }
 
         public void Import(object item) { _itemType.InvokeMember("Import", System.Reflection.BindingFlags.InvokeMethod, null, _item, new object[] { item }); }
 

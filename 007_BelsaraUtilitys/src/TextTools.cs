@@ -64,9 +64,7 @@ namespace Belsara.Utilitys
       string result = null;
       if (text != null) {
         result = "";
-        char wChar;
-        foreach (var wChar_loopVariable in text) {
-          wChar = wChar_loopVariable;
+        foreach (char wChar in text) {
           // Every char from U+0000 to U+001F counts as a control character, including tab, CR and
           // LF; DEL is kept.
           if (wChar >= '\0' && wChar <= '\u001f') {

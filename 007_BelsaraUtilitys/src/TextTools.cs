@@ -618,9 +618,9 @@ namespace Belsara.Utilitys
         Length = length;
       }
       /// <summary>
-      /// This returns true when Length is nonzero.
+      /// True when a number was found, i.e. Length is nonzero.
       /// </summary>
-      public bool IsEmpty {
+      public bool HasNumber {
         get{
           if (this.Length == 0) {
             return false;

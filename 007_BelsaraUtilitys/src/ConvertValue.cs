@@ -250,12 +250,10 @@ namespace Belsara.Utilitys
               // digits, so only the low six digits are not what gets read.
               hexColor = "000000";
             }
-            int RedColor = Convert.ToInt32(hexColor.Substring(0, 2), 16);
+            int BlueColor = Convert.ToInt32(hexColor.Substring(0, 2), 16);
             int GreenColor = Convert.ToInt32(hexColor.Substring(2, 2), 16);
-            int BlueColor = Convert.ToInt32(hexColor.Substring(4, 2), 16);
-            // The three-argument FromArgb is (red, green, blue), so passing the parts reversed
-            // undoes the VB6 byte order.
-            ret = Color.FromArgb(BlueColor, GreenColor, RedColor);
+            int RedColor = Convert.ToInt32(hexColor.Substring(4, 2), 16);
+            ret = Color.FromArgb(RedColor, GreenColor, BlueColor);
           }
         }
       }

@@ -387,8 +387,7 @@ namespace Belsara.Utilitys
       // Build
       // *** Value = Lum * 65536 + Sat * 256 + Hue
       // *** VB6 = B色 + G色 * 256 + R色 * 65536
-      int newColor = Lum * 65536 + Sat * 256 + Hue;
-      return newColor;
+      return Lum * 65536 + Sat * 256 + Hue;
     }
   }
 }

@@ -7,7 +7,7 @@ Namespace Belsara.PrintDocumentObjects
         Inherits PrintDocumentExportBase
 
 #Region " シート統合メソッド "
-        '20220208：【対応_No.992】①合成範囲の拡張
+        '合成範囲の拡張
         ''' <summary>
         ''' シート統合処理（住戸シート部）
         ''' </summary>
@@ -18,7 +18,7 @@ Namespace Belsara.PrintDocumentObjects
         Private Function MakeSheet_7(ByVal tempWorkSheets As WorkSheets, ByVal sheetName As String) As Boolean
 
             '縦方向最大サイズ(A4縦 - マージン縦幅) × ズーム率 - ヘッダー
-            'fm変更「A4サイズ, 4辺とも0」のため、マージンは0とする　2010/12/06　【対応_No.0000672】
+            'fm変更「A4サイズ, 4辺とも0」のため、マージンは0とする
             Const PAPERY_MAX As Single = 864
 
             'コードテーブル取得
@@ -152,7 +152,7 @@ Namespace Belsara.PrintDocumentObjects
             Dim tmpValue(,) As Object = Nothing
             Dim base_height As Single = 0
             Dim print_notice_height As Single = 0
-            Dim judgement_height As Single = 0 '2010/11/30　【対応_No.0000629】
+            Dim judgement_height As Single = 0
             Dim pageHeight As Single = 0
             Dim heightRange As Range = Nothing
             Dim sepratetedPage As Boolean = False
@@ -336,7 +336,6 @@ Namespace Belsara.PrintDocumentObjects
                         tempRange.Copy(DestRange)
                         DestRange.Dispose()
 
-                        '2022/03/31【対応_No.2668 】
                         DestRange = temp_ts.Range(startRow, 1, startRow + copyRows, allcatTotoalRow)
 
                         '条件付き書式をコピーする
@@ -364,7 +363,6 @@ Namespace Belsara.PrintDocumentObjects
             End If
 
             '竣工_住戸表示事項４の場合-------------------------------------------------------------
-            '2010/11/30　【対応_No.0000629】
             '氏名プレートの高さを求める。
             judgement_height = 0
             ' The 表示事項４ block is printed for every dwelling, whatever is selected. Its title and
@@ -403,7 +401,6 @@ Namespace Belsara.PrintDocumentObjects
                     End If
                 End If
             Next
-            '2010/11/30　【対応_No.00630】
             '名前プレートの行の高さを変数に取得する（定数固定を廃止）
             heightRange = tc.Rows(1, copyRows)
             judgement_height += heightRange.Height
@@ -494,7 +491,6 @@ Namespace Belsara.PrintDocumentObjects
             tempRange.Copy(DestRange) '物理コピー
             DestRange.Dispose()
 
-            '2022/03/31【対応_No.2668 】
             DestRange = temp_ts.Range(startRow, 1, startRow + copyRows, allcatTotoalRow)
 
             '条件付き書式をコピーする
@@ -617,7 +613,6 @@ Namespace Belsara.PrintDocumentObjects
                 tempRange.Copy(DestRange) '物理コピー
                 DestRange.Dispose()
 
-                '2022/03/31【対応_No.2668 】
                 DestRange = temp_ts.Range(startRow, 1, startRow + copyRows, allcatTotoalRow)
 
                 '条件付き書式をコピーする
@@ -887,7 +882,6 @@ Namespace Belsara.PrintDocumentObjects
                     tempRange.Copy(DestRange) '物理コピー
                     DestRange.Dispose()
 
-                    '2022/03/31【対応_No.2668 】
                     DestRange = temp_ts.Range(startRow, 1, startRow + copyRows, allcatTotoalRow)
 
                     '条件付き書式をコピーする
@@ -911,7 +905,6 @@ Namespace Belsara.PrintDocumentObjects
 
                     ' The title height is added only when 6_2 opens the group itself.
                     If (Not Document.CheckEvaluationItemSelected(EvaluationItemTypeKeys.空気6_1)) Then
-                        '[11/04/26] 竣工住戸表示事項が1&2のチェックで改頁される不具合【対応_No.246】
                         'ヘッダー部の高さ
                         If sheetIDTable.ContainsKey(SheetID.竣工_住戸表示事項６) Then
                             localSheetIndex = sheetIDTable.Item(SheetID.竣工_住戸表示事項６)
@@ -1021,7 +1014,6 @@ Namespace Belsara.PrintDocumentObjects
                     tempRange.Copy(DestRange) '物理コピー
                     DestRange.Dispose()
 
-                    '2022/03/31【対応_No.2668 】
                     DestRange = temp_ts.Range(startRow, 1, startRow + copyRows, allcatTotoalRow)
 
                     '条件付き書式をコピーする
@@ -1164,7 +1156,6 @@ Namespace Belsara.PrintDocumentObjects
                     tempRange.Copy(DestRange) '物理コピー
                     DestRange.Dispose()
 
-                    '2022/03/31【対応_No.2668 】
                     DestRange = temp_ts.Range(startRow, 1, startRow + copyRows, allcatTotoalRow)
 
                     '条件付き書式をコピーする
@@ -1345,7 +1336,6 @@ Namespace Belsara.PrintDocumentObjects
                 Dim Jcount, jcount1 As Integer
                 Jcount = 0
                 jcount1 = 0
-                '2021/11/01 【対応_No.1641】竣工_住戸8_2の③イ・ロの出力タイミングが誤ったタイミングで出力されてしまう
                 For JLoop8 As SheetID = SheetID.竣工_住戸8_2イ To SheetID.竣工_住戸8_2ロ
                     If sheetIDTable.ContainsKey(JLoop8) Then
                         localSheetIndex = sheetIDTable.Item(JLoop8)

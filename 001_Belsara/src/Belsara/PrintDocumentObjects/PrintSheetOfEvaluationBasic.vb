@@ -1906,7 +1906,6 @@ Namespace Belsara.PrintDocumentObjects
 
                             End If
 
-                            '2008/10/15 ISSUE6
                             rowOffset += (rowOfThisUnit - 1)
                             ' This step adds only the extra floor rows, and testW below adds the
                             ' first row, or two rows when the long-text row was inserted. Example:
@@ -1921,14 +1920,13 @@ Namespace Belsara.PrintDocumentObjects
                         rowOffset += testW
                         wRowCounter += testW
 
-                        '2008/10/21 ISSUE6 ナンバー増加
+                        'ナンバー増加
                         unitCount += 1
                     End If
                 End If
             Next
 
             '   /// 区画追加対応 12.39.1 <-
-            '2008/10/15 ISSUE6
             exSheet.XlBook.Pos(recordRowLast, rowBase + rowOffset - 2, bdColumn, rowBase + rowOffset - 2).Attr.LineBottom = xlLineStyle.LineBottomThin
 
             ' The closing thin line drawn just above uses Pos row rowBase + rowOffset - 2, the

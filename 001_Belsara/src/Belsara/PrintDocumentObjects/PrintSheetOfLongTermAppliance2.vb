@@ -144,7 +144,6 @@ Namespace Belsara.PrintDocumentObjects
                 exSheet.SetValue(CellKeys.建築物_地上階, .GetValue(DocumentApplicationBuildingKeys.地上))
 
                 '<2009/02/24>
-                '<bug no="0013" name="長期用の概要書入力で地下が全く入れられない">
                 'NOTE:通常木造、準用木造の時、地下は0扱いになっている
                 If .DataDictionary.ContainsKey(DocumentApplicationBuildingKeys.地下) Then
                     exSheet.SetValue(CellKeys.建築物_地下階, .GetValue(DocumentApplicationBuildingKeys.地下))
@@ -152,7 +151,6 @@ Namespace Belsara.PrintDocumentObjects
                     ' A missing basement key prints 0 rather than leaving the cell blank.
                     exSheet.SetValue(CellKeys.建築物_地下階, "0")
                 End If
-                '</bug>
 
                 Dim constructionValueText As String = .GetValue(DocumentApplicationBuildingKeys.構造)
                 ' The structure cell is written only when the stored text is numeric and a defined
@@ -180,7 +178,6 @@ Namespace Belsara.PrintDocumentObjects
             With _document.LongTermApplication
 
                 '<2009/02/24>
-                '<bug no="0135" name="第四面二に｢別添設計内容説明書による」が反映されない。">
                 If Me._document.Properties.TimingOfApplication >= TimingOfApplicationKeys.新築時_平成22年10月以降 Then
                     ' The 適用除外 key decides whether 法律の適用 is read at all; without the key the
                     ' design-description text is used.
@@ -194,7 +191,6 @@ Namespace Belsara.PrintDocumentObjects
                         exSheet.SetValue(CellKeys.別添設計内容説明書による, "別添設計内容説明書による")
                     End If
                 End If
-                '</bug>
 
                 If .DataDictionary.ContainsKey(DocumentLongTermApplicationKeys.確認の特例済) Then
                     ' Both boxes of each pair are always written, so exactly one shows checked.

@@ -392,7 +392,6 @@ Public Class PrintSheetOfUnitThermalPrimaryEnergy
 		' record carried pagingFlag.
 		For row As Integer = 0 To index - 1
 			If row > 0 Then
-				'<!--No.267-->
 				If tmpudata(row - 1).pagingFlag Then
 					tmpClear = True
 				End If

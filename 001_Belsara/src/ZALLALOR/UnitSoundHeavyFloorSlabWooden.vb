@@ -605,8 +605,8 @@ Public Class UnitSoundHeavyFloorSlabWooden
             .FixedColumnPitch = True
             ' The tags are the rank values stored in the document. A positive tag unlocks the
             ' detail sections, and -1 marks "他".
-            Me._inputControls.Add(.AddItem("11cm以上", DirectCast(11, Int32)))
-            Me._inputControls.Add(.AddItem("他", DirectCast(-1, Int32)))
+            Me._inputControls.Add(.AddItem("11cm以上", 11))
+            Me._inputControls.Add(.AddItem("他", -1))
             ' Every item goes in one row, so the rank choice shows as a single horizontal line.
             .MaxColumns = .Items.Count
             .MaximumColumnSpan = 80

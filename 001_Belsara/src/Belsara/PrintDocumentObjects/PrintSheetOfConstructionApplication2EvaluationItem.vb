@@ -14,8 +14,8 @@ Namespace Belsara.PrintDocumentObjects
         ''' <summary>
         ''' Values double as template cell keys for GetRow/GetCol and are cast straight to
         ''' EvaluationItemTypeKeys, so each evaluation-item value must equal its
-        ''' EvaluationItemTypeKeys number. The raw numbers 20, 91 and 100 used below also resolve to
-        ''' 火災2_1, 高齢9_2 and 防犯10_1, so renumbering moves the unit table.
+        ''' EvaluationItemTypeKeys number. 火災2_1 and 防犯10_1 also mark the unit table's first row
+        ''' and its first and last columns, so renumbering moves the unit table.
         ''' </summary>
         Private Enum CellKey
             構造1_2 = 11
@@ -235,12 +235,12 @@ Namespace Belsara.PrintDocumentObjects
             Next
             Dim unitCount As Integer = unitRooms.Count             '住戸数
             '記入開始行位置
-            Me._startRow = exSheet.GetRow(20)
+            Me._startRow = exSheet.GetRow(CellKey.火災2_1)
 
             '記入開始列位置
-            Me._unitStartCol = exSheet.GetCol(20)
+            Me._unitStartCol = exSheet.GetCol(CellKey.火災2_1)
             '記入終了列位置
-            Me._unitEndCol = exSheet.GetCol(100)
+            Me._unitEndCol = exSheet.GetCol(CellKey.防犯10_1)
             '全行数
             Dim allrows As Integer = exSheet.GetRow(CellKey.PageEnd) - Me._startRow + 1
             '最終行
@@ -302,7 +302,7 @@ Namespace Belsara.PrintDocumentObjects
                     finishCount_atPage = 0
 
                     ' Close the last unit row of the page with a bottom border before the footer.
-                    For colIdx As Integer = 0 To exSheet.GetCol(100)
+                    For colIdx As Integer = 0 To exSheet.GetCol(CellKey.防犯10_1)
                         exSheet.Cell(Me._startRow + row - 1, colIdx).Attr.LineBottom = 33554432
                     Next
                     ' The first break reuses the template's own footer rows and records where they
@@ -357,7 +357,7 @@ Namespace Belsara.PrintDocumentObjects
                 writeUnitCount += 1
                 finishCount_atPage += 1
                 If writeUnitCount = unitCount Then
-                    For ip As Integer = 0 To exSheet.GetCol(100)
+                    For ip As Integer = 0 To exSheet.GetCol(CellKey.防犯10_1)
                         exSheet.Cell(Me._startRow + row - 1, ip).Attr.LineBottom = 33554432
                     Next
 
@@ -378,14 +378,14 @@ Namespace Belsara.PrintDocumentObjects
                         exSheet.Cell(Me._startRow + row, exSheet.GetCol(CellKey.通しNo)).Attr.LineBottom = 0
                         exSheet.Cell(Me._startRow + row, exSheet.GetCol(CellKey.通しNo)).Attr.LineRight = 0
 
-                        exSheet.SetValue(100, row, 0, "")
-                        exSheet.Cell(Me._startRow + row, exSheet.GetCol(100)).Attr.LineBottom = 0
-                        exSheet.Cell(Me._startRow + row, exSheet.GetCol(100)).Attr.LineLeft = 0
-                        exSheet.Cell(Me._startRow + row, exSheet.GetCol(91)).Attr.LineRight = 0
+                        exSheet.SetValue(CellKey.防犯10_1, row, 0, "")
+                        exSheet.Cell(Me._startRow + row, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineBottom = 0
+                        exSheet.Cell(Me._startRow + row, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineLeft = 0
+                        exSheet.Cell(Me._startRow + row, exSheet.GetCol(CellKey.高齢9_2)).Attr.LineRight = 0
                     End If
                     exSheet.SetValue(CellKey.通しNo, row, 0, _liquefyTitleText)
                     Dim jointTopCol As Integer = exSheet.GetCol(CellKey.通しNo)
-                    Dim jointBottomCol As Integer = exSheet.GetCol(100)
+                    Dim jointBottomCol As Integer = exSheet.GetCol(CellKey.防犯10_1)
 
                     ' The title spans from the serial-number column to the last item column.
                     exSheet.JointCell(jointTopCol, Me._startRow + row, jointBottomCol, Me._startRow + row)
@@ -396,12 +396,12 @@ Namespace Belsara.PrintDocumentObjects
                     Next
                     ' Bottom border under the block's last row, with the same value used for the
                     ' unit rows.
-                    For ip As Integer = 0 To exSheet.GetCol(100)
+                    For ip As Integer = 0 To exSheet.GetCol(CellKey.防犯10_1)
                         exSheet.Cell(Me._startRow + row + liquefyRowCount - 1, ip).Attr.LineBottom = 33554432
                     Next
                     For ip As Integer = 0 To liquefyRowCount - 1
                         exSheet.Cell(Me._startRow + row + ip, exSheet.GetCol(CellKey.通しNo)).Attr.LineLeft = 33554432
-                        exSheet.Cell(Me._startRow + row + ip, exSheet.GetCol(100)).Attr.LineRight = 33554432
+                        exSheet.Cell(Me._startRow + row + ip, exSheet.GetCol(CellKey.防犯10_1)).Attr.LineRight = 33554432
                     Next
                     exSheet.Cell(Me._startRow + row, jointTopCol).Attr.PosHorz = 22
                     exSheet.Cell(Me._startRow + row, jointTopCol).Attr.FontPoint = 10

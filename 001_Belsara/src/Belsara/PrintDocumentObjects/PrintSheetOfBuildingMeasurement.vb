@@ -863,14 +863,12 @@ Namespace Belsara.PrintDocumentObjects
                         End If
                 End Select
 
-                ' 3100, 3101 and 3102 are the values of CellKeys.劣化_構造, 劣化_マーク and 劣化_認定番号,
-                ' written here as bare integers. Changing those enum values does not update these
-                ' calls. 劣化_劣化対策等級_構造躯体等 also has the value 3101, so it addresses the same cell as
+                ' 劣化_劣化対策等級_構造躯体等 also has the value 3101, so it addresses the same cell as
                 ' 劣化_マーク.
-                exSheet.SetValue(3100, rowmargin, 0, bkFlg)
-                exSheet.SetValue(3100, rowmargin, 1, constructHead)
-                exSheet.SetValue(3101, rowmargin, 0, cardFlg.Item(rowmargin))
-                exSheet.SetValue(3102, rowmargin, 0, cardNum.Item(rowmargin))
+                exSheet.SetValue(CellKeys.劣化_構造, rowmargin, 0, bkFlg)
+                exSheet.SetValue(CellKeys.劣化_構造, rowmargin, 1, constructHead)
+                exSheet.SetValue(CellKeys.劣化_マーク, rowmargin, 0, cardFlg.Item(rowmargin))
+                exSheet.SetValue(CellKeys.劣化_認定番号, rowmargin, 0, cardNum.Item(rowmargin))
                 If flg26 Then
                     exSheet.XlBook.Pos(1, rowNumber + rowmargin - 2, 20, rowNumber + rowmargin - 2).Attr.LineBottom = 0
                     exSheet.XlBook.Pos(1, rowNumber + rowmargin - 1, 20, rowNumber + rowmargin - 1).Attr.LineTop = 0

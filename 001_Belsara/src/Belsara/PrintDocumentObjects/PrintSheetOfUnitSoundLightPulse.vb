@@ -411,28 +411,28 @@ Namespace Belsara.PrintDocumentObjects
                     End Select
                     If j = 0 Then
                         'ベースユニットタイプ記入
-                        exSheet.SetValue(1000, isData.TypeAlls)
-                        exSheet.SetValue(1001, isData.GroupNumber)
-                        exSheet.SetValue(1002, isData.RoomAlls)
+                        exSheet.SetValue(CellKeys.タイプ名, isData.TypeAlls)
+                        exSheet.SetValue(CellKeys.グループカウント, isData.GroupNumber)
+                        exSheet.SetValue(CellKeys.住戸番号, isData.RoomAlls)
                         'cboFloorNotApplicable1          ☑該当なし
-                        exSheet.SetValue(1100, (If(isData.record(j).該当なし, "■", "□")))
+                        exSheet.SetValue(CellKeys.該当なし, (If(isData.record(j).該当なし, "■", "□")))
                     ElseIf j = 2 Then
                         ' 1300 is the 該当なし cell of row 2, the lower floor; no 該当なし cell is written
                         ' for rows 1 and 3.
-                        exSheet.SetValue(1100 + 200, (If(isData.record(j).該当なし, "■", "□")))
+                        exSheet.SetValue(CellKeys.該当なし + 200, (If(isData.record(j).該当なし, "■", "□")))
                     End If
                     'txtGrade1                       等級　1～5
                     Select Case isData.record(j).等級
                         ' Only grades 1 to 5 are printed; any other value, 0 included, leaves the
                         ' cell blank.
                         Case 1, 2, 3, 4, 5
-                            exSheet.SetValue(1110 + intAdd, isData.record(j).等級.ToString())
+                            exSheet.SetValue(CellKeys.等級5 + intAdd, isData.record(j).等級.ToString())
                         Case Else
-                            exSheet.SetValue(1110 + intAdd, "")
+                            exSheet.SetValue(CellKeys.等級5 + intAdd, "")
                     End Select
 
                     'txtBedroom                      受音室名
-                    exSheet.SetValue(1120 + intAdd, isData.record(j).受音室名)
+                    exSheet.SetValue(CellKeys.受音室名 + intAdd, isData.record(j).受音室名)
                     'cboSpecial1                             ☑特認
                     exSheet.SetValue(CellKeys.特認 + intAdd, (If(isData.record(j).特認, "■", "□")))
                     'cboConstrctionDiv11                     ☑床構造区分 1

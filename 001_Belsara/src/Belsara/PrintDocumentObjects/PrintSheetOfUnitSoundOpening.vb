@@ -176,32 +176,32 @@ Namespace Belsara.PrintDocumentObjects
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.仕上表) Then
                                 ' A checkbox item counts as checked only when its stored string
                                 ' equals Boolean.TrueString. Checked items fill consecutive slots
-                                ' under cell key 100, so an unchecked item leaves no gap. The
+                                ' under CellKeys.記載図書, so an unchecked item leaves no gap. The
                                 ' order of these checks is the order printed.
                                 ckFlag = (dic(DocumentObjects.DescriptionItemKeys.仕上表).ToString = Boolean.TrueString)
                                 If ckFlag Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.仕上表.ToString)
+                                    exSheet.SetValue(CellKeys.記載図書, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.仕上表.ToString)
                                     cellRowTitle += 1
                                 End If
                             End If
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.平面図) Then
                                 ckFlag = (dic(DocumentObjects.DescriptionItemKeys.平面図).ToString = Boolean.TrueString)
                                 If ckFlag Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, DocumentObjects.DescriptionItemKeys.平面図.ToString)
+                                    exSheet.SetValue(CellKeys.記載図書, cellRowTitle, 0, DocumentObjects.DescriptionItemKeys.平面図.ToString)
                                     cellRowTitle += 1
                                 End If
                             End If
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.建具表) Then
                                 ckFlag = (dic(DocumentObjects.DescriptionItemKeys.建具表).ToString = Boolean.TrueString)
                                 If ckFlag Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.建具表.ToString)
+                                    exSheet.SetValue(CellKeys.記載図書, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.建具表.ToString)
                                     cellRowTitle += 1
                                 End If
                             End If
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.試験成績書) Then
                                 ckFlag = (dic(DocumentObjects.DescriptionItemKeys.試験成績書).ToString() = Boolean.TrueString)
                                 If ckFlag Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.試験成績書.ToString)
+                                    exSheet.SetValue(CellKeys.記載図書, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.試験成績書.ToString)
                                     cellRowTitle += 1
                                 End If
                             End If
@@ -212,7 +212,7 @@ Namespace Belsara.PrintDocumentObjects
                                 ' seven entries per page.
                                 strProbDes = dic(DocumentObjects.DescriptionItemKeys.その他).ToString().Trim()
                                 If strProbDes.Length > 0 Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, strProbDes)
+                                    exSheet.SetValue(CellKeys.記載図書, cellRowTitle, 0, strProbDes)
                                     cellRowTitle += 1
                                 End If
                             End If
@@ -220,7 +220,7 @@ Namespace Belsara.PrintDocumentObjects
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.その他2) Then
                                 strProbDes = dic(DocumentObjects.DescriptionItemKeys.その他2).ToString().Trim()
                                 If strProbDes.Length > 0 Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, strProbDes)
+                                    exSheet.SetValue(CellKeys.記載図書, cellRowTitle, 0, strProbDes)
                                     cellRowTitle += 1
                                 End If
                             End If
@@ -228,7 +228,7 @@ Namespace Belsara.PrintDocumentObjects
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.その他3) Then
                                 strProbDes = dic(DocumentObjects.DescriptionItemKeys.その他3).ToString().Trim()
                                 If strProbDes.Length > 0 Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, strProbDes)
+                                    exSheet.SetValue(CellKeys.記載図書, cellRowTitle, 0, strProbDes)
                                     cellRowTitle += 1
                                 End If
                             End If
@@ -503,7 +503,7 @@ Namespace Belsara.PrintDocumentObjects
                             myGrp = Belsara.DocumentObjects.DescriptionGroupKeys.グループ1
                             ' The drawing list is filled only when a page starts, from the first
                             ' printed group on that page. Checked items and non-blank trimmed free
-                            ' text take consecutive slots under key 100. At most six entries are
+                            ' text take consecutive slots under 記載図書1. At most six entries are
                             ' written.
                             cellRowTitle = 0
                             dic = unitSndWall(myGrp)
@@ -513,21 +513,21 @@ Namespace Belsara.PrintDocumentObjects
                                 ' list.
                                 ckFlag = (dic(DocumentObjects.DescriptionItemKeys.仕上表).ToString = Boolean.TrueString)
                                 If ckFlag Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.仕上表.ToString)
+                                    exSheet.SetValue(CellKeys.記載図書1, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.仕上表.ToString)
                                     cellRowTitle += 1
                                 End If
                             End If
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.平面図) Then
                                 ckFlag = (dic(DocumentObjects.DescriptionItemKeys.平面図).ToString = Boolean.TrueString)
                                 If ckFlag Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.平面図.ToString)
+                                    exSheet.SetValue(CellKeys.記載図書1, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.平面図.ToString)
                                     cellRowTitle += 1
                                 End If
                             End If
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.設備図) Then
                                 ckFlag = (dic(DocumentObjects.DescriptionItemKeys.設備図).ToString = Boolean.TrueString)
                                 If ckFlag Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.設備図.ToString)
+                                    exSheet.SetValue(CellKeys.記載図書1, cellRowTitle, 0, Belsara.DocumentObjects.DescriptionItemKeys.設備図.ToString)
                                     cellRowTitle += 1
                                 End If
                             End If
@@ -535,7 +535,7 @@ Namespace Belsara.PrintDocumentObjects
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.その他) Then
                                 strProbDes = dic(DocumentObjects.DescriptionItemKeys.その他).ToString().Trim()
                                 If strProbDes.Length > 0 Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, strProbDes)
+                                    exSheet.SetValue(CellKeys.記載図書1, cellRowTitle, 0, strProbDes)
                                     cellRowTitle += 1
                                 End If
                             End If
@@ -543,7 +543,7 @@ Namespace Belsara.PrintDocumentObjects
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.その他2) Then
                                 strProbDes = dic(DocumentObjects.DescriptionItemKeys.その他2).ToString().Trim()
                                 If strProbDes.Length > 0 Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, strProbDes)
+                                    exSheet.SetValue(CellKeys.記載図書1, cellRowTitle, 0, strProbDes)
                                     cellRowTitle += 1
                                 End If
                             End If
@@ -551,7 +551,7 @@ Namespace Belsara.PrintDocumentObjects
                             If dic.ContainsKey(DocumentObjects.DescriptionItemKeys.その他3) Then
                                 strProbDes = dic(DocumentObjects.DescriptionItemKeys.その他3).ToString().Trim()
                                 If strProbDes.Length > 0 Then
-                                    exSheet.SetValue(100, cellRowTitle, 0, strProbDes)
+                                    exSheet.SetValue(CellKeys.記載図書1, cellRowTitle, 0, strProbDes)
                                     cellRowTitle += 1
                                 End If
                             End If

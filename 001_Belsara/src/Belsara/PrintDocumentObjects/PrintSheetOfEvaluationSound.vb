@@ -17,8 +17,7 @@ Namespace Belsara.PrintDocumentObjects
         ''' <remarks></remarks>
         Private Enum CellKeys
             ''' <summary>
-            ''' GetRow and GetCol resolve these numbers to template positions. 8403 is also used as
-            ''' a literal below, so renumbering 音_透過損失等級_西 moves the right border edge.
+            ''' GetRow and GetCol resolve these numbers to template positions.
             ''' </summary>
             tailOfPage = 999                            '次頁
 
@@ -158,9 +157,9 @@ Namespace Belsara.PrintDocumentObjects
             ' XlBook positions are one less than the ExcelSheet row or column of the same cell.
             ' This is why the border and copy calls subtract 1 and SetValueByAddress does not.
             borderLeft = exSheet.GetCol(CellKeys.ナンバー) - 1                          'ナンバー欄の列番号
-            ' 8403 is the value of CellKeys.音_透過損失等級_西, the rightmost column. borderLeft to
-            ' borderRight is the span of every border change below.
-            borderRight = exSheet.GetCol(8403) - 1                                      '音/透過損失等級(西)の列番号
+            ' 音_透過損失等級_西 is the rightmost column. borderLeft to borderRight is the span of
+            ' every border change below.
+            borderRight = exSheet.GetCol(CellKeys.音_透過損失等級_西) - 1               '音/透過損失等級(西)の列番号
             writeCount = 0                                                              '現在の頁に書き込んだ行数
             nextPageBreakPoint = New List(Of Integer)                                   '一覧表改行した位置を記録するためのList(Of Integer)
             ' tailOfPage marks the end of the usable area of page 1 in the template. Its distance

@@ -701,14 +701,14 @@ Namespace Belsara.PrintDocumentObjects
                 ' has no text.
                 If o2 = 6 Then
                   exSheet.SetValue(CInt(CellKeys.記載図書 + o2), If(result.Item(o2).Length > 0, "■", ""))
-                  exSheet.SetValue(1990, o2, 2, result.Item(o2))
+                  exSheet.SetValue(CellKeys.記載図書, o2, 2, result.Item(o2))
 
                 Else
                   exSheet.SetValue(CInt(CellKeys.記載図書 + o2), If(result.Item(o2).Length > 0, "■", "□"))
                   ' Indexes 4 and up are free-text entries, so their text is written besides the
                   ' mark.
                   If o2 > 3 Then
-                    exSheet.SetValue(1990, o2, 2, result.Item(o2))
+                    exSheet.SetValue(CellKeys.記載図書, o2, 2, result.Item(o2))
                   End If
 
                 End If

@@ -40,8 +40,7 @@ Public Class ConfirmResultSelfEvaluationUnit
         ''' <summary>
         ''' Each ColumnKeys value doubles as the sheet column index, so the order of members must
         ''' match the column layout of the sheet data. タイプ is column 0, 住戸番号 column 1, 防犯_開口部区分_c
-        ''' column 71 and 長期_適否 column 72. The literals 71 and 72 further down depend on this order,
-        ''' so inserting a member shifts them.
+        ''' column 71 and 長期_適否 column 72.
         ''' </summary>
         None = -2
         No = -1
@@ -404,8 +403,8 @@ Public Class ConfirmResultSelfEvaluationUnit
                 If i + (currentUnitRoom.Floors.Count - 1) > targetSheet.MaxRows - 1 Then
                     targetSheet.MaxRows = i + (currentUnitRoom.Floors.Count - 1) + 1
                 End If
-                targetSheet(0, i).Text = currentUnitRoom.DerivedPlanTypeName
-                targetSheet(1, i).Text = currentUnitRoom.Text
+                targetSheet(ColumnKeys.タイプ, i).Text = currentUnitRoom.DerivedPlanTypeName
+                targetSheet(ColumnKeys.住戸番号, i).Text = currentUnitRoom.Text
                 ' Row numbers count listed units only, so invalid units leave no gaps. Multi-floor
                 ' units share one merged row header.
                 targetSheet.RowHeaders(0, i).Value = current.ToString
@@ -425,13 +424,12 @@ Public Class ConfirmResultSelfEvaluationUnit
                     Next
                 End If
 
-                ' Column 71 is 防犯_開口部区分_c and column 72 is 長期_適否. The outline therefore reaches
-                ' the long-term column only when that column is visible.
-                Dim borderRangeSelf As Range = New Range(0, i, 71, i + (currentUnitRoom.Floors.Count - 1))
+                ' The outline reaches the long-term column only when that column is visible.
+                Dim borderRangeSelf As Range = New Range(0, i, ColumnKeys.防犯_開口部区分_c, i + (currentUnitRoom.Floors.Count - 1))
                 If _canLongTerm Then
-                    borderRangeSelf = New Range(0, i, 72, i + (currentUnitRoom.Floors.Count - 1))
+                    borderRangeSelf = New Range(0, i, ColumnKeys.長期_適否, i + (currentUnitRoom.Floors.Count - 1))
                 End If
-                targetSheet.Columns(72).Hidden = Not _canLongTerm
+                targetSheet.Columns(ColumnKeys.長期_適否).Hidden = Not _canLongTerm
                 targetSheet.SetBorder(borderRangeSelf, New BorderLine(SystemColors.ControlDarkDark, BorderLineStyle.Medium), Borders.Outline)
 
                 Dim baseHeight As Integer = 2
@@ -602,8 +600,8 @@ Public Class ConfirmResultSelfEvaluationUnit
                 If i + (currentUnitRoom.Floors.Count - 1) > targetSheet.MaxRows - 1 Then
                     targetSheet.MaxRows = i + (currentUnitRoom.Floors.Count - 1) + 1
                 End If
-                targetSheet(0, i).Text = currentUnitRoom.DerivedPlanTypeName
-                targetSheet(1, i).Text = currentUnitRoom.Text
+                targetSheet(ColumnKeys.タイプ, i).Text = currentUnitRoom.DerivedPlanTypeName
+                targetSheet(ColumnKeys.住戸番号, i).Text = currentUnitRoom.Text
 
                 If currentUnitRoom.Floors.Count > 1 Then
                     targetSheet.RowHeaders.Merge(New Range(0, i, 0, i + (currentUnitRoom.Floors.Count - 1)))
@@ -618,7 +616,7 @@ Public Class ConfirmResultSelfEvaluationUnit
                 End If
 
                 ' 長期
-                targetSheet.Columns(72).Hidden = Not _canLongTerm
+                targetSheet.Columns(ColumnKeys.長期_適否).Hidden = Not _canLongTerm
 
                 Dim baseHeight As Integer = 2
                 Dim currentSelfEvaluationTable As SelfEvaluationTable = _document.SelfEvaluationTables.Find(currentUnitRoom)

@@ -1532,13 +1532,13 @@ Public Class LongTermVariability
                     Dim rowValue As String = Me.GetRowValue(planContentsItem.TopRow)
 
                     index += 1
-                    .Cell(0, planContentsItem.TopRow).Text = index.ToString()
+                    .Cell(ColumnKeys.グループ, planContentsItem.TopRow).Text = index.ToString()
                     ' Group numbers start at 1, and the colour table is indexed by that number
                     ' directly.
-                    .Cell(0, planContentsItem.TopRow).BackColor = MyBase._root.AppConfig.GroupColorInformations.Item(index).DisplayColor
-                    .Cell(0, planContentsItem.TopRow).ForeColor = If(ZALLALORConstants.IsDark(.Cell(0, planContentsItem.TopRow).BackColor), Color.White, Color.Black)
-                    .Cell(0, planContentsItem.TopRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thin), GrapeCity.Win.ElTabelleSheet.Borders.All)
-                    .Cell(0, planContentsItem.TopRow).Enabled = True
+                    .Cell(ColumnKeys.グループ, planContentsItem.TopRow).BackColor = MyBase._root.AppConfig.GroupColorInformations.Item(index).DisplayColor
+                    .Cell(ColumnKeys.グループ, planContentsItem.TopRow).ForeColor = If(ZALLALORConstants.IsDark(.Cell(ColumnKeys.グループ, planContentsItem.TopRow).BackColor), Color.White, Color.Black)
+                    .Cell(ColumnKeys.グループ, planContentsItem.TopRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thin), GrapeCity.Win.ElTabelleSheet.Borders.All)
+                    .Cell(ColumnKeys.グループ, planContentsItem.TopRow).Enabled = True
 
                     docGroup = Nothing
                     ' Document groups are reused by position to keep their identity and state. New
@@ -1565,11 +1565,11 @@ Public Class LongTermVariability
                     For Each pci As PlanContentsItem In Me._planContentsItems
                         If pci Is planContentsItem = False AndAlso newPlanContentsItems.Contains(pci) = False Then
                             If Me.GetRowValue(pci.TopRow) = rowValue Then
-                                .Cell(0, pci.TopRow).Text = index.ToString()
-                                .Cell(0, pci.TopRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thin), GrapeCity.Win.ElTabelleSheet.Borders.All)
-                                .Cell(0, pci.TopRow).BackColor = MyBase._root.AppConfig.GroupColorInformations.Item(index).DisplayColor
-                                .Cell(0, pci.TopRow).ForeColor = If(ZALLALORConstants.IsDark(.Cell(0, pci.TopRow).BackColor), Color.White, Color.Black)
-                                .Cell(0, pci.TopRow).Enabled = True
+                                .Cell(ColumnKeys.グループ, pci.TopRow).Text = index.ToString()
+                                .Cell(ColumnKeys.グループ, pci.TopRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thin), GrapeCity.Win.ElTabelleSheet.Borders.All)
+                                .Cell(ColumnKeys.グループ, pci.TopRow).BackColor = MyBase._root.AppConfig.GroupColorInformations.Item(index).DisplayColor
+                                .Cell(ColumnKeys.グループ, pci.TopRow).ForeColor = If(ZALLALORConstants.IsDark(.Cell(ColumnKeys.グループ, pci.TopRow).BackColor), Color.White, Color.Black)
+                                .Cell(ColumnKeys.グループ, pci.TopRow).Enabled = True
                                 newPlanContentsItems.Add(pci)
                                 pci.InputGroup.ArrangedGroupNumber = index
                                 For Each unit As DiagramRoom In pci.InputGroup.UnitList

@@ -461,7 +461,7 @@ Public Class UnitRenewal
         ' All borders are reset to thin first, so that a block's thick outline does not stay
         ' behind after rows move.
         s.SetBorder(New GrapeCity.Win.ElTabelleSheet.Range(0, 0, ColumnKeys.max, s.MaxRows - 1), New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Empty, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thin), GrapeCity.Win.ElTabelleSheet.Borders.All)
-        s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(0, 0, 0, s.MaxRows - 1))
+        s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.グループ, 0, ColumnKeys.グループ, s.MaxRows - 1))
         Dim gp As Belsara.DocumentObjects.Group
         Dim rowCount As Integer
         ' A tagged row's 層数 must be at least 1. With 0 the index would not advance, and blank text
@@ -473,20 +473,20 @@ Public Class UnitRenewal
                 _planContentsItems.Add(New PlanContentsItem(rowIndex, rowCount, CType(s.Rows(rowIndex).Tag, Belsara.DocumentObjects.Group)))
                 ' Columns 0, 1, 2 and 4 (グループ, 住戸選択ボタン, 設計タイプ, 層数) and the three per-plan columns
                 ' are merged across the block. 層No and the height columns stay one cell per layer.
-                s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(0, rowIndex, 0, rowIndex + rowCount - 1))
-                s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(1, rowIndex, 1, rowIndex + rowCount - 1))
-                s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(2, rowIndex, 2, rowIndex + rowCount - 1))
-                s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(4, rowIndex, 4, rowIndex + rowCount - 1))
+                s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.グループ, rowIndex, ColumnKeys.グループ, rowIndex + rowCount - 1))
+                s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸選択ボタン, rowIndex, ColumnKeys.住戸選択ボタン, rowIndex + rowCount - 1))
+                s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, rowIndex, ColumnKeys.設計タイプ, rowIndex + rowCount - 1))
+                s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.層数, rowIndex, ColumnKeys.層数, rowIndex + rowCount - 1))
                 s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸専用部壁の有無, rowIndex, ColumnKeys.住戸専用部壁の有無, rowIndex + rowCount - 1))
                 s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸専用部柱の有無, rowIndex, ColumnKeys.住戸専用部柱の有無, rowIndex + rowCount - 1))
                 s.Merge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計内容の要約, rowIndex, ColumnKeys.設計内容の要約, rowIndex + rowCount - 1))
                 s.SetBorder(New GrapeCity.Win.ElTabelleSheet.Range(0, rowIndex, ColumnKeys.max, rowIndex + rowCount - 1), New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thick), GrapeCity.Win.ElTabelleSheet.Borders.Left Or GrapeCity.Win.ElTabelleSheet.Borders.Right)
                 rowIndex += rowCount
             Else
-                s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(0, rowIndex, 0, rowIndex))
-                s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(1, rowIndex, 1, rowIndex))
-                s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(2, rowIndex, 2, rowIndex))
-                s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(4, rowIndex, 4, rowIndex))
+                s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.グループ, rowIndex, ColumnKeys.グループ, rowIndex))
+                s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸選択ボタン, rowIndex, ColumnKeys.住戸選択ボタン, rowIndex))
+                s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計タイプ, rowIndex, ColumnKeys.設計タイプ, rowIndex))
+                s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.層数, rowIndex, ColumnKeys.層数, rowIndex))
                 s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸専用部壁の有無, rowIndex, ColumnKeys.住戸専用部壁の有無, rowIndex))
                 s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.住戸専用部柱の有無, rowIndex, ColumnKeys.住戸専用部柱の有無, rowIndex))
                 s.UnMerge(New GrapeCity.Win.ElTabelleSheet.Range(ColumnKeys.設計内容の要約, rowIndex, ColumnKeys.設計内容の要約, rowIndex))
@@ -522,13 +522,13 @@ Public Class UnitRenewal
                 checkedIndexList.Add(item)
                 Dim val As String = GetRowValue(item.TopRow)
                 groupCount += 1
-                s(0, item.TopRow).Text = groupCount.ToString
+                s(ColumnKeys.グループ, item.TopRow).Text = groupCount.ToString
                 ' GroupColorInformations is indexed by the group number starting at 1. It needs an
                 ' entry for every number that is handed out.
-                s(0, item.TopRow).BackColor = Me._root.AppConfig.GroupColorInformations.Item(groupCount).DisplayColor
-                s(0, item.TopRow).ForeColor = If(ZALLALORConstants.IsDark(s(0, item.TopRow).BackColor) = True, Color.White, Color.Black)
-                s(0, item.TopRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thick), GrapeCity.Win.ElTabelleSheet.Borders.All)
-                s(0, item.TopRow).Enabled = True
+                s(ColumnKeys.グループ, item.TopRow).BackColor = Me._root.AppConfig.GroupColorInformations.Item(groupCount).DisplayColor
+                s(ColumnKeys.グループ, item.TopRow).ForeColor = If(ZALLALORConstants.IsDark(s(ColumnKeys.グループ, item.TopRow).BackColor) = True, Color.White, Color.Black)
+                s(ColumnKeys.グループ, item.TopRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thick), GrapeCity.Win.ElTabelleSheet.Borders.All)
+                s(ColumnKeys.グループ, item.TopRow).Enabled = True
                 Dim gp As Belsara.DocumentObjects.Group = Nothing
                 ' Document Groups are reused by position. A group is added only when the count
                 ' grows, and only a new group gets SetActiveStatus.
@@ -557,11 +557,11 @@ Public Class UnitRenewal
                     If planItem IsNot item AndAlso _
                         checkedIndexList.Contains(planItem) = False AndAlso _
                         GetRowValue(planItem.TopRow) = val Then
-                        s(0, planItem.TopRow).Text = groupCount.ToString
-                        s(0, planItem.TopRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thick), GrapeCity.Win.ElTabelleSheet.Borders.All)
-                        s(0, planItem.TopRow).BackColor = Me._root.AppConfig.GroupColorInformations.Item(groupCount).DisplayColor
-                        s(0, planItem.TopRow).ForeColor = If(ZALLALORConstants.IsDark(s(0, planItem.TopRow).BackColor) = True, Color.White, Color.Black)
-                        s(0, planItem.TopRow).Enabled = True
+                        s(ColumnKeys.グループ, planItem.TopRow).Text = groupCount.ToString
+                        s(ColumnKeys.グループ, planItem.TopRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Color.Black, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thick), GrapeCity.Win.ElTabelleSheet.Borders.All)
+                        s(ColumnKeys.グループ, planItem.TopRow).BackColor = Me._root.AppConfig.GroupColorInformations.Item(groupCount).DisplayColor
+                        s(ColumnKeys.グループ, planItem.TopRow).ForeColor = If(ZALLALORConstants.IsDark(s(ColumnKeys.グループ, planItem.TopRow).BackColor) = True, Color.White, Color.Black)
+                        s(ColumnKeys.グループ, planItem.TopRow).Enabled = True
                         checkedIndexList.Add(planItem)
                         planItem.InputGroup.ArrangedGroupNumber = groupCount
                         For Each rm As DiagramRoom In planItem.InputGroup.UnitList
@@ -832,16 +832,16 @@ Public Class UnitRenewal
                 If isFree And _currentRow = -1 Then
                     _currentRow = row
                 Else
-                    s(0, row).Enabled = False
+                    s(ColumnKeys.グループ, row).Enabled = False
                 End If
             End If
         Next
         SetCellLock(_currentRow, -1)
-        s(0, _currentRow).Text = "入力中"
-        s(0, _currentRow).SetBorder(New BorderLine(s.GridLine.Color, BorderLineStyle.Thick), Borders.All)
-        s(0, _currentRow).BackColor = SystemColors.ControlDarkDark
-        s(0, _currentRow).ForeColor = Color.White
-        s(0, _currentRow).Enabled = True
+        s(ColumnKeys.グループ, _currentRow).Text = "入力中"
+        s(ColumnKeys.グループ, _currentRow).SetBorder(New BorderLine(s.GridLine.Color, BorderLineStyle.Thick), Borders.All)
+        s(ColumnKeys.グループ, _currentRow).BackColor = SystemColors.ControlDarkDark
+        s(ColumnKeys.グループ, _currentRow).ForeColor = Color.White
+        s(ColumnKeys.グループ, _currentRow).Enabled = True
         decreaseValue = 0
         ' A 低減値 that is blank or not an integer counts as 0 and leaves the cells untouched.
         Integer.TryParse(_decreaseValueTextBox.Text, decreaseValue)
@@ -945,7 +945,7 @@ Public Class UnitRenewal
         Dim isTarget As Boolean
         Dim s As GrapeCity.Win.ElTabelleSheet.Sheet = _mainSheet
         For row = 0 To s.MaxRows - 1
-            If s(0, row).Text.Length <= 0 Then
+            If s(ColumnKeys.グループ, row).Text.Length <= 0 Then
                 Exit For
             End If
             isTarget = False
@@ -981,7 +981,7 @@ Public Class UnitRenewal
         Dim isTarget As Boolean
         Dim s As GrapeCity.Win.ElTabelleSheet.Sheet = _mainSheet
         For row = 0 To s.MaxRows - 1
-            If s(0, row).Text.Length > 0 Then
+            If s(ColumnKeys.グループ, row).Text.Length > 0 Then
                 isTarget = False
                 Select Case ContainerForm.EditMode
                     Case EditModeKeys.設計内容の入力
@@ -1013,7 +1013,7 @@ Public Class UnitRenewal
         Dim col As Integer
         Dim s As GrapeCity.Win.ElTabelleSheet.Sheet = _mainSheet
         For row = 0 To s.MaxRows - 1
-            If s(0, row).Text.Length <= 0 Then
+            If s(ColumnKeys.グループ, row).Text.Length <= 0 Then
                 Exit For
             End If
             isTarget = False
@@ -1355,7 +1355,7 @@ Public Class UnitRenewal
                         doc.SetValue(doc.GetDataKey(planIndex, Belsara.DocumentObjects.DocumentUnitRenewalKeys.住戸Key, 0), roomKeyText)
                         ' The column 0 group number is stored as 最終グループ番号, and SetData reads it
                         ' back into the group's Tag.
-                        doc.SetValue(doc.GetDataKey(planIndex, Belsara.DocumentObjects.DocumentUnitRenewalKeys.最終グループ番号, 0), _mainSheet(0, row).Text)
+                        doc.SetValue(doc.GetDataKey(planIndex, Belsara.DocumentObjects.DocumentUnitRenewalKeys.最終グループ番号, 0), _mainSheet(ColumnKeys.グループ, row).Text)
                         typeNames = New List(Of String)
                         typeNameText = ""
                         Try
@@ -1761,13 +1761,13 @@ Public Class UnitRenewal
                 ' RefreshGrouping gives it a number to show. Cancelling undoes the Tag and the
                 ' group and restores the "入力中" cell.
                 Dim newGroup As Belsara.DocumentObjects.Group = _inputGroups.Add
-                newGroup.Tag = _mainSheet(0, _currentRow).Value.ToString
+                newGroup.Tag = _mainSheet(ColumnKeys.グループ, _currentRow).Value.ToString
                 _mainSheet.Rows(_currentRow).Tag = newGroup
                 newGroup.SetActiveStatus()
                 RefreshPlanContentsItems()
                 RefreshGrouping()
                 Dim groupNumber As Integer = 0
-                Integer.TryParse(_mainSheet(0, _currentRow).Text, groupNumber)
+                Integer.TryParse(_mainSheet(ColumnKeys.グループ, _currentRow).Text, groupNumber)
                 gcd.GroupNumber = groupNumber
                 gcd.Summary = _mainSheet(ColumnKeys.設計内容の要約, _currentRow).Text
                 gcd.DiagramDrawingEditer.ActiveItem = Nothing
@@ -1801,11 +1801,11 @@ Public Class UnitRenewal
                 Else
                     _mainSheet.Rows(_currentRow).Tag = Nothing
                     _inputGroups.Remove(newGroup)
-                    _mainSheet(0, _currentRow).Text = "入力中"
-                    _mainSheet(0, _currentRow).SetBorder(New BorderLine(_mainSheet.GridLine.Color, BorderLineStyle.Thick), Borders.All)
-                    _mainSheet(0, _currentRow).BackColor = SystemColors.ControlDarkDark
-                    _mainSheet(0, _currentRow).ForeColor = Color.White
-                    _mainSheet(0, _currentRow).Enabled = True
+                    _mainSheet(ColumnKeys.グループ, _currentRow).Text = "入力中"
+                    _mainSheet(ColumnKeys.グループ, _currentRow).SetBorder(New BorderLine(_mainSheet.GridLine.Color, BorderLineStyle.Thick), Borders.All)
+                    _mainSheet(ColumnKeys.グループ, _currentRow).BackColor = SystemColors.ControlDarkDark
+                    _mainSheet(ColumnKeys.グループ, _currentRow).ForeColor = Color.White
+                    _mainSheet(ColumnKeys.グループ, _currentRow).Enabled = True
                 End If
                 RemoveHandler gcd.OkButton_Clicked, AddressOf OnGroupConfirmDialog_OKButtonClicked
                 RemoveHandler gcd.InitializeRoomSelection, AddressOf OnInitializeRoomSelection
@@ -2303,8 +2303,8 @@ Public Class UnitRenewal
             Dim newValue, oldValue As String
             'グルーピング変更された住戸リスト
             '新しい値と古い値を比較して異ならなければChgGrpListに追加しない
-            If _mainSheet(0, e.Position.Row).Text.Length > 0 Then
-                If Integer.TryParse(_mainSheet(0, e.Position.Row).Text, planNumber) Then
+            If _mainSheet(ColumnKeys.グループ, e.Position.Row).Text.Length > 0 Then
+                If Integer.TryParse(_mainSheet(ColumnKeys.グループ, e.Position.Row).Text, planNumber) Then
                     newValue = If(e.Value Is Nothing, "", e.Value.ToString)
                     oldValue = If(e.OldValue Is Nothing, "", e.OldValue.ToString)
                     If newValue <> oldValue AndAlso _chgGrpList.Contains(planNumber) = False AndAlso planNumber > 0 Then

@@ -455,15 +455,13 @@ Public Class SelectDisplayItemDialog
                 Dim rng1 As New GrapeCity.Win.ElTabelleSheet.Range(CInt(ColKeys.長期_要否), CInt(HeaderRowKey.top), CInt(ColKeys.長期_変更), CInt(HeaderRowKey.middle))
                 .ColumnHeaders.Merge(rng1)
                 .ColumnHeaders(CInt(ColKeys.長期_要否), CInt(HeaderRowKey.top)).Caption = _headerCaptionList.Item(ColKeys.長期_変更)
-                ' 66, 67 and 68 are 長期_要否, 長期_不適 and 長期_変更 written as numbers. They must follow
-                ' ColKeys if the columns move.
-                .ColumnHeaders(66, CInt(HeaderRowKey.bottom)).AlignHorizontal = GrapeCity.Win.ElTabelleSheet.AlignHorizontal.Center
-                .ColumnHeaders(66, CInt(HeaderRowKey.bottom)).Caption = _headerCaptionList.Item(ColKeys.長期_要否)
-                .ColumnHeaders(67, CInt(HeaderRowKey.bottom)).AlignHorizontal = GrapeCity.Win.ElTabelleSheet.AlignHorizontal.Center
-                .ColumnHeaders(67, CInt(HeaderRowKey.bottom)).Caption = _headerCaptionList.Item(ColKeys.長期_不適)
-                .ColumnHeaders(68, CInt(HeaderRowKey.bottom)).AlignHorizontal = GrapeCity.Win.ElTabelleSheet.AlignHorizontal.Center
-                .ColumnHeaders(68, CInt(HeaderRowKey.bottom)).AlignVertical = GrapeCity.Win.ElTabelleSheet.AlignVertical.Center
-                .ColumnHeaders(68, CInt(HeaderRowKey.bottom)).Caption = Caption_変更
+                .ColumnHeaders(CInt(ColKeys.長期_要否), CInt(HeaderRowKey.bottom)).AlignHorizontal = GrapeCity.Win.ElTabelleSheet.AlignHorizontal.Center
+                .ColumnHeaders(CInt(ColKeys.長期_要否), CInt(HeaderRowKey.bottom)).Caption = _headerCaptionList.Item(ColKeys.長期_要否)
+                .ColumnHeaders(CInt(ColKeys.長期_不適), CInt(HeaderRowKey.bottom)).AlignHorizontal = GrapeCity.Win.ElTabelleSheet.AlignHorizontal.Center
+                .ColumnHeaders(CInt(ColKeys.長期_不適), CInt(HeaderRowKey.bottom)).Caption = _headerCaptionList.Item(ColKeys.長期_不適)
+                .ColumnHeaders(CInt(ColKeys.長期_変更), CInt(HeaderRowKey.bottom)).AlignHorizontal = GrapeCity.Win.ElTabelleSheet.AlignHorizontal.Center
+                .ColumnHeaders(CInt(ColKeys.長期_変更), CInt(HeaderRowKey.bottom)).AlignVertical = GrapeCity.Win.ElTabelleSheet.AlignVertical.Center
+                .ColumnHeaders(CInt(ColKeys.長期_変更), CInt(HeaderRowKey.bottom)).Caption = Caption_変更
             Else
                 Dim rng As New GrapeCity.Win.ElTabelleSheet.Range(CInt(ColKeys.長期_変更), CInt(HeaderRowKey.top), CInt(ColKeys.長期_変更), CInt(HeaderRowKey.bottom))
                 .ColumnHeaders.Merge(rng)

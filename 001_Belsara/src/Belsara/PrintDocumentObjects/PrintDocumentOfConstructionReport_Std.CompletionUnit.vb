@@ -905,6 +905,7 @@ Namespace Belsara.PrintDocumentObjects
 
                     ' The title height is added only when 6_2 opens the group itself.
                     If (Not Document.CheckEvaluationItemSelected(EvaluationItemTypeKeys.空気6_1)) Then
+                        '竣工住戸表示事項が1&2のチェックで改頁される不具合
                         'ヘッダー部の高さ
                         If sheetIDTable.ContainsKey(SheetID.竣工_住戸表示事項６) Then
                             localSheetIndex = sheetIDTable.Item(SheetID.竣工_住戸表示事項６)
@@ -1336,6 +1337,7 @@ Namespace Belsara.PrintDocumentObjects
                 Dim Jcount, jcount1 As Integer
                 Jcount = 0
                 jcount1 = 0
+                '竣工_住戸8_2の③イ・ロの出力タイミングが誤ったタイミングで出力されてしまう
                 For JLoop8 As SheetID = SheetID.竣工_住戸8_2イ To SheetID.竣工_住戸8_2ロ
                     If sheetIDTable.ContainsKey(JLoop8) Then
                         localSheetIndex = sheetIDTable.Item(JLoop8)

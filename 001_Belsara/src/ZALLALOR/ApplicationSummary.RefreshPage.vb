@@ -345,7 +345,6 @@ Partial Public Class ApplicationSummary
 
         '地盤の液状化に関する情報提供フィールドがある場合は反映
         If (_document.ApplicationSummary.DataDictionary.ContainsKey(20)) Then
-            ' 06/30 No.17 追加対応
             If (_document.ApplicationSummary.GetBoolValue(DocumentApplicationSummaryKeys.地盤の液状化に関する情報提供)) Then
                 Me._liqueInfoOfferRadioButton.Checked = True
             Else
@@ -475,7 +474,6 @@ Partial Public Class ApplicationSummary
         End If
         Me._inputDateTimePicker.Value = dtToday
 
-        '02/02/17 No.6 追加分
         RefreshSpecifiedSubstanceEnabled()
 
         ' These run last so that focus handling sees the fully loaded values. Nothing is passed as

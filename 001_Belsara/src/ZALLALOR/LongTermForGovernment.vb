@@ -62,7 +62,7 @@ Public Class LongTermForGovernment
     ''' tab must be handled before _lastSelectedTab is overwritten at the end.
     ''' </summary>
     Private Sub _mainTab_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _mainTab.SelectedIndexChanged
-        '2006/03/16 No.127 タブコントロールのアクティビティを制御
+        'タブコントロールのアクティビティを制御
         If Me._lastSelectedTab IsNot Nothing AndAlso TypeOf Me._lastSelectedTab.Tag Is WorkPageFormBase Then
             With CType(Me._lastSelectedTab.Tag, WorkPageFormBase)
                 .WorkPageClosing()
@@ -94,7 +94,7 @@ Public Class LongTermForGovernment
             ' The Tag type was checked above, so this cast cannot fail.
             RaiseEvent TabPageClicked(CType(Me._mainTab.SelectedTab.Tag, LongTermWorkPageFormBase))
         End If
-        '2006/03/16 No.127 タブコントロールのアクティビティを制御
+        'タブコントロールのアクティビティを制御
         Me._lastSelectedTab = Me._mainTab.SelectedTab
     End Sub
 
@@ -125,9 +125,9 @@ Public Class LongTermForGovernment
                 CType(TabPage1.Tag, WorkPageFormBase).RefreshPage()
             End If
         Next
-        '2006/04/28 No.130 フォーカスが設定されない
+        'フォーカスが設定されない
         Me._mainTab_SelectedIndexChanged(Me._mainTab, New EventArgs())
-        '2006/03/16 No.127 タブコントロールのアクティビティを制御
+        'タブコントロールのアクティビティを制御
         Me._lastSelectedTab = Me._mainTab.SelectedTab
     End Sub
 

@@ -105,7 +105,7 @@ Namespace Belsara.DialogObjects
                     ' Each tab shows 4 sets of 4 columns (No, symbol, width, height) with 50 rows
                     ' each. For example, itemR = 3 gives colStart 9, which uses columns 8 to 11
                     ' for items offset+101 to offset+150.
-                    colStart = 1 + (itemR - 1) * CInt(_itemCols)
+                    colStart = 1 + (itemR - 1) * _itemCols
                     Dim r As Integer
                     For r = 1 To _itemRows
                         itemIdx += 1
@@ -146,7 +146,7 @@ Namespace Belsara.DialogObjects
         Public Sub SaveData()
             ' Only the tab shown is stored here. Other tabs were stored when the user left them.
             If _lastTabPageKey <> TabPageKeys.None Then
-                StoreOpenings(CType(_lastTabPageKey, TabPageKeys))
+                StoreOpenings(_lastTabPageKey)
             End If
         End Sub
 
@@ -173,7 +173,7 @@ Namespace Belsara.DialogObjects
             With _openingSheet
                 Dim itemR As Integer
                 For itemR = 1 To _itemSetCols
-                    colStart = 1 + (itemR - 1) * CInt(_itemCols)
+                    colStart = 1 + (itemR - 1) * _itemCols
                     Dim r As Integer
                     For r = 1 To _itemRows
                         itemIdx += 1
@@ -232,7 +232,7 @@ Namespace Belsara.DialogObjects
             With _openingSheet
                 Dim itemR As Integer
                 For itemR = 1 To _itemSetCols
-                    colStart = 1 + (itemR - 1) * CInt(_itemCols)
+                    colStart = 1 + (itemR - 1) * _itemCols
                     Dim r As Integer
                     For r = 1 To _itemRows
                         itemIdx += 1
@@ -312,7 +312,7 @@ Namespace Belsara.DialogObjects
                 End If
                 ' The old tab is stored before the new one is loaded. Without this, edits made on
                 ' the old tab would be overwritten by the shared sheet.
-                StoreOpenings(CType(_lastTabPageKey, TabPageKeys))
+                StoreOpenings(_lastTabPageKey)
             End If
             Dim tabPageKey As TabPageKeys = CType(_groupTab.SelectedTab.Tag, TabPageKeys)
             SetOpenings(tabPageKey)
@@ -329,7 +329,7 @@ Namespace Belsara.DialogObjects
                     Dim c As Integer = _openingSheet.ActivePosition.Column
                     Dim r As Integer = _openingSheet.ActivePosition.Row
                     ' Column mod 4 gives the cell's role within its item set.
-                    colIdxKey = CType(_openingSheet.ActivePosition.Column Mod CInt(_itemCols), ColIndexKeys)
+                    colIdxKey = CType(_openingSheet.ActivePosition.Column Mod _itemCols, ColIndexKeys)
                     Select Case colIdxKey
                         ' From the height column the cursor moves to the No column of the next
                         ' row. After row 49 it moves to the next set, row 0. For example, column 3

@@ -68,27 +68,27 @@ Namespace Belsara.DocumentObjects
                     parentNode = XmlTools.AppendElement(targetNode, "jiban_or_kui1-6")
                     temp = CStr(.GetValue(SelfEvaluationBuildingItemKeys.構造_地盤_許容応力度))
                     XmlTools.AppendElement(parentNode, "kyoyou", _
-                        CStr(temp), True)
+                        temp, True)
                     temp = CStr(.GetValue(SelfEvaluationBuildingItemKeys.構造_地盤_杭状改良地盤_許容支持力度))
                     ' Thousands separators are removed, so "1,200" is written as "1200". The same
                     ' rule applies to the next two values but not to kyoyou.
                     temp = Replace(temp, ",", "")
                     XmlTools.AppendElement(parentNode, "kai_siji_do", _
-                        CStr(temp), True)
+                        temp, True)
                     temp = CStr(.GetValue(SelfEvaluationBuildingItemKeys.構造_地盤_杭状改良地盤_許容支持力))
                     temp = Replace(temp, ",", "")
                     XmlTools.AppendElement(parentNode, "kai_siji", _
-                        CStr(temp), True)
+                        temp, True)
                     temp = CStr(.GetValue(SelfEvaluationBuildingItemKeys.構造_地盤_杭の許容支持力))
                     temp = Replace(temp, ",", "")
                     XmlTools.AppendElement(parentNode, "sijiryoku", _
-                        CStr(temp), True)
+                        temp, True)
                     temp = CStr(.GetValue(SelfEvaluationBuildingItemKeys.構造_地盤_調査方法等))
                     XmlTools.AppendElement(parentNode, "settei", _
-                        CStr(temp), True)
+                        temp, True)
                     temp = CStr(.GetValue(SelfEvaluationBuildingItemKeys.構造_地盤_改良方法))
                     XmlTools.AppendElement(parentNode, "kairyou", _
-                        CStr(temp), True)
+                        temp, True)
 
                 End With
 

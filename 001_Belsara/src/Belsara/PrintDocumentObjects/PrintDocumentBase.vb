@@ -574,7 +574,7 @@ Namespace Belsara.PrintDocumentObjects
                                     ByVal workSheets As WorkSheets, _
                                     ByVal sheetNameWithPageCounts As SheetNameWithPageCountCollection, _
                                     ByVal progressChangedArgment As Object)
-            For iWorkSheet As Integer = CInt(0) To workSheets.Count - 1
+            For iWorkSheet As Integer = 0 To workSheets.Count - 1
 
                 Dim sheet As WorkSheet = workSheets.Item(iWorkSheet)
 

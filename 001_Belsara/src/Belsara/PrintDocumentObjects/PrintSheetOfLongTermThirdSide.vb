@@ -32,7 +32,7 @@ Namespace Belsara.PrintDocumentObjects
             MyBase.New(printDocumentOfLongTerm, pageNumber)
 
             '親オブジェクトを覚えておく
-            _parentBookObject = CType(printDocumentOfLongTerm, PrintDocumentBase)
+            _parentBookObject = printDocumentOfLongTerm
         End Sub
 
 #End Region

@@ -314,7 +314,7 @@ Namespace Belsara.PrintDocumentObjects
                             ' A zero value leaves both height-difference boxes blank. entB and
                             ' entC can never both be set, but entA is set separately, so 段差なし can
                             ' be marked together with one of them.
-                            If CInt(tmpint) <> 0 Then
+                            If tmpint <> 0 Then
                                 If FixedDatas.UnitOPCElevatorDifferenceLevelTypes.Item(UnitOPCElevatorDifferenceLevelTypeKeys.経路上の高低差なし).Key = tmpint Then
                                     entB = True
                                 ElseIf FixedDatas.UnitOPCElevatorDifferenceLevelTypes.Item(UnitOPCElevatorDifferenceLevelTypeKeys.経路上の高低差あり_勾配段の基準に適合).Key = tmpint Then

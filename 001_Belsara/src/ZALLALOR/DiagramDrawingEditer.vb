@@ -573,7 +573,7 @@ Public Class DiagramDrawingEditer
     ''' = 144 pixels. CInt rounds halves to the nearest even number.
     ''' </summary>
     Public Shared Function ToPixcelX(ByVal point As Double, ByVal zoom As Double, ByVal dpi As Single) As Integer
-        Return CInt(point * CDbl(dpi) / 72 * (CDbl(zoom) / 100))
+        Return CInt(point * CDbl(dpi) / 72 * (zoom / 100))
     End Function
     Public Function ToPixcelY(ByVal point As Double) As Integer
         Return ToPixcelY(point, Me.Zoom, Me.DpiY)
@@ -582,7 +582,7 @@ Public Class DiagramDrawingEditer
         Return ToPixcelY(point, zoom, Me.DpiY)
     End Function
     Public Shared Function ToPixcelY(ByVal point As Double, ByVal zoom As Double, ByVal dpi As Single) As Integer
-        Return CInt(point * CDbl(dpi) / 72 * (CDbl(zoom) / 100))
+        Return CInt(point * CDbl(dpi) / 72 * (zoom / 100))
     End Function
     ''' <summary>
     ''' Inverse of ToPixcelX at the current Zoom, without rounding, so a round trip can differ by

@@ -555,8 +555,8 @@ Namespace ZALLALOR
             End Sub
 
             Public Sub New(leftIndex As Integer, rightIndex As Integer)
-                _leftIndex = CInt(leftIndex)
-                _rightIndex = CInt(rightIndex)
+                _leftIndex = leftIndex
+                _rightIndex = rightIndex
             End Sub
 
 

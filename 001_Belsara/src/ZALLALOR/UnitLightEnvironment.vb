@@ -517,8 +517,8 @@ Public Class UnitLightEnvironment
             If importFlg = True Then
                 ' A width of 0 hides the calculated-ratio and reduction columns. Both are later
                 ' restored to the width saved from the reduction column in the constructor.
-                Me._resultSheet.Columns.Item(ResultSheetColumnKeys.開口比_計算値).Width = CInt(0)
-                Me._resultSheet.Columns.Item(ResultSheetColumnKeys.低減値).Width = CInt(0)
+                Me._resultSheet.Columns.Item(ResultSheetColumnKeys.開口比_計算値).Width = 0
+                Me._resultSheet.Columns.Item(ResultSheetColumnKeys.低減値).Width = 0
                 Me._constructionLabel.Visible = True
                 If calcFlg = False Then
                     Me._constructionLabel.Text = "※設計時を下回る開口部なし。"

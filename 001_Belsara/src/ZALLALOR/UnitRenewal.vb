@@ -467,8 +467,8 @@ Public Class UnitRenewal
         ' A tagged row's 層数 must be at least 1. With 0 the index would not advance, and blank text
         ' makes CInt throw.
         While rowIndex <= s.MaxRows - 1
-            If s.Rows(CInt(rowIndex)).Tag IsNot Nothing Then
-                gp = CType(s.Rows(CInt(rowIndex)).Tag, Belsara.DocumentObjects.Group)
+            If s.Rows(rowIndex).Tag IsNot Nothing Then
+                gp = CType(s.Rows(rowIndex).Tag, Belsara.DocumentObjects.Group)
                 rowCount = CInt(s(ColumnKeys.層数, rowIndex).Text)
                 _planContentsItems.Add(New PlanContentsItem(rowIndex, rowCount, CType(s.Rows(rowIndex).Tag, Belsara.DocumentObjects.Group)))
                 ' Columns 0, 1, 2 and 4 (グループ, 住戸選択ボタン, 設計タイプ, 層数) and the three per-plan columns

@@ -1403,9 +1403,9 @@ Public Class ApplicationContainer
                 node = Nothing
             End If
 
-            ' ttt carries the computed enum key from the date case to the process case of the same
-            ' entry.
-            Dim ttt As Integer
+            ' outlineKey carries the computed enum key from the date case to the process case of the
+            ' same entry.
+            Dim outlineKey As Integer
             '特定工程工事終了予定年月日
             node = elemリスト型.SelectSingleNode(SupportToolNodeName.第三面 & "/" & SupportToolNodeName.特定工程工事終了予定年月日)
             If node IsNot Nothing Then
@@ -1413,19 +1413,19 @@ Public Class ApplicationContainer
                     ' The outer node and each of its entries share the name 特定工程工事終了予定年月日. Only
                     ' children with that name are treated as entries.
                     If elem1.Name = SupportToolNodeName.特定工程工事終了予定年月日 Then
-                        ' ss is reset for every entry. Within an entry, 番号 must come before 予定年月日
-                        ' and 特定工程, or they are written with the offset still at 0.
-                        Dim ss As Integer = 0
+                        ' keyOffset is reset for every entry. Within an entry, 番号 must come before
+                        ' 予定年月日 and 特定工程, or they are written with the offset still at 0.
+                        Dim keyOffset As Integer = 0
                         For Each elem2 As XmlElement In elem1.ChildNodes
                             Select Case elem2.Name
                                 '番号 
                                 Case SupportToolNodeName.番号
                                     If IsNumeric(elem2.InnerXml) Then
                                         ' Each numbered entry gets its own stride of 10 keys. 番号
-                                        ' "3" gives ss = 20, so the date goes to key 220 and the
+                                        ' "3" gives keyOffset = 20, so the date goes to key 220 and the
                                         ' process name to key 221. An entry without a numeric 番号
-                                        ' keeps ss = 0 and writes to keys 200 and 201.
-                                        ss = (CInt(elem2.InnerXml) - 1) * 10
+                                        ' keeps keyOffset = 0 and writes to keys 200 and 201.
+                                        keyOffset = (CInt(elem2.InnerXml) - 1) * 10
                                     End If
                                     '予定年月日 
                                 Case SupportToolNodeName.予定年月日
@@ -1433,17 +1433,17 @@ Public Class ApplicationContainer
                                         txtNengappi = elem2.InnerXml.Substring(0, 4) & "/"
                                         txtNengappi = txtNengappi + elem2.InnerXml.Substring(4, 2) & "/"
                                         txtNengappi = txtNengappi + elem2.InnerXml.Substring(6, 2)
-                                        ttt = ss + 200
+                                        outlineKey = keyOffset + 200
                                         ' The key is computed and cast to the enum, so
                                         ' DocumentApplicationConstructionOutlineKeys must keep 200
                                         ' + 10·(n-1) for the date and 201 + 10·(n-1) for the
                                         ' process name of entry n.
-                                        _CurApplicationConstructionOutline.SetValue(CType(ttt, DocumentApplicationConstructionOutlineKeys), txtNengappi)
+                                        _CurApplicationConstructionOutline.SetValue(CType(outlineKey, DocumentApplicationConstructionOutlineKeys), txtNengappi)
                                     End If
                                     '特定工程
                                 Case SupportToolNodeName.特定工程
-                                    ttt = ss + 201
-                                    _CurApplicationConstructionOutline.SetValue(CType(ttt, DocumentApplicationConstructionOutlineKeys), elem2.InnerXml)
+                                    outlineKey = keyOffset + 201
+                                    _CurApplicationConstructionOutline.SetValue(CType(outlineKey, DocumentApplicationConstructionOutlineKeys), elem2.InnerXml)
                             End Select
                         Next
                     End If

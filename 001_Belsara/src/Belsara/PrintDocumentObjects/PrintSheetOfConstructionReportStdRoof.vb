@@ -68,7 +68,7 @@ Public Class PrintSheetOfConstructionReportStdRoof
             '5-1劣化対策等級
             Dim K As Boolean
             Dim Kccheck As String
-            Dim EEE As Integer
+            Dim lowestGrade As Integer
             Dim subuji1, subuji4, subuji6 As Integer
             Dim subuji3 As Boolean
             Dim appSummary As DocumentApplicationSummary
@@ -190,32 +190,32 @@ Public Class PrintSheetOfConstructionReportStdRoof
             End With
             ' Starts at Integer.MaxValue so that any positive grade replaces it. For example, 鉄骨
             ' at 2 and 木造 at 3 gives 2. Zero and negative grades are ignored.
-            EEE = Integer.MaxValue
+            lowestGrade = Integer.MaxValue
             With _document.BuildingDeterioration
                 If K Then
                     subuji1 = .GetIntValue(DocumentBuildingDeteriorationKeys.鉄筋_等級)
-                    If subuji1 > 0 And subuji1 < EEE Then
-                        EEE = subuji1
+                    If subuji1 > 0 And subuji1 < lowestGrade Then
+                        lowestGrade = subuji1
                     End If
                 End If
                 ' The steel grade is also read when K is set.
                 If K Or subuji3 Then
                     subuji4 = .GetIntValue(DocumentBuildingDeteriorationKeys.鉄骨_等級)
-                    If subuji4 > 0 And subuji4 < EEE Then
-                        EEE = subuji4
+                    If subuji4 > 0 And subuji4 < lowestGrade Then
+                        lowestGrade = subuji4
                     End If
                 End If
                 If deterioration Then
                     subuji6 = .GetIntValue(DocumentBuildingDeteriorationKeys.木造_等級)
-                    If subuji6 > 0 And subuji6 < EEE Then
-                        EEE = subuji6
+                    If subuji6 > 0 And subuji6 < lowestGrade Then
+                        lowestGrade = subuji6
                     End If
                 End If
             End With
 
             ' Nothing is written when no positive grade was found.
-            If EEE <> Integer.MaxValue And EEE > 0 Then
-                exSheet.SetValue(CellKeys.等級3_1, EEE.ToString)
+            If lowestGrade <> Integer.MaxValue And lowestGrade > 0 Then
+                exSheet.SetValue(CellKeys.等級3_1, lowestGrade.ToString)
             End If
 
             Return True

@@ -3202,28 +3202,28 @@ Public Class LongTermVariability
                 Dim s As String = str
                 Dim i, cnt As Integer
 
-                Dim ss() As String
+                Dim items() As String
                 Dim totalLen As SizeF
-                Dim sss As String
+                Dim toolTipText As String
                 Dim col As Integer
 
                 ' The tooltip puts five comma-separated items on each line. For example
                 ' "a,b,c,d,e,f" becomes "a, b, c, d, e" and then "f" on the next line.
-                ss = s.Split(CChar(","))
+                items = s.Split(CChar(","))
                 i = 0
                 cnt = 0
-                sss = ""
-                For col = 0 To ss.Count - 1
+                toolTipText = ""
+                For col = 0 To items.Count - 1
 
                     cnt += 1
                     If cnt > 5 Then
-                        sss += vbCrLf
+                        toolTipText += vbCrLf
                         cnt = 1
                     End If
                     If cnt > 1 Then
-                        sss += ", "
+                        toolTipText += ", "
                     End If
-                    sss += ss(col)
+                    toolTipText += items(col)
                 Next
 
                 Dim gr As System.Drawing.Graphics = Me._mainSheet.CreateGraphics
@@ -3243,7 +3243,7 @@ Public Class LongTermVariability
                         Me._toolTip.ShowAlways = False
                     End If
 
-                    Me._toolTip.Show(sss, Me._mainSheet, rect.Right - rect.Width \ 2, rect.Bottom)
+                    Me._toolTip.Show(toolTipText, Me._mainSheet, rect.Right - rect.Width \ 2, rect.Bottom)
                 Else
                     flg = True
 

@@ -793,20 +793,20 @@ Namespace Belsara.PrintDocumentObjects
                 Do While Not (continue_flg_back)
                     For i = 1 To 3
                         ' Example: page 2, block 3 gives rows 76 to 87, with the total in row 88.
-                        Dim ssstr As Integer = ((pageindex - 1) * 44) + ((i - 1) * 13) + 5 + 1
-                        Dim eestr As Integer = ((pageindex - 1) * 44) + ((i - 1) * 13) + 16 + 1
+                        Dim blockStartRow As Integer = ((pageindex - 1) * 44) + ((i - 1) * 13) + 5 + 1
+                        Dim blockEndRow As Integer = ((pageindex - 1) * 44) + ((i - 1) * 13) + 16 + 1
                         ' Column L gets a fixed direction list.
-                        Dim validation_a = workSheet.Range(ssstr, 12, eestr, 12).Validation
+                        Dim validation_a = workSheet.Range(blockStartRow, 12, blockEndRow, 12).Validation
                         validation_a.Delete()
                         '有効なデータ("北,東,南,西,真上")
                         validation_a.Add(Validation.XlDVTypeEnum.xlValidateList, Validation.XlDVAlertStyleEnum.xlValidAlertInformation, Validation.XlFormatConditionOperatorEnum.xlEqual, "北,東,南,西,真上", "")
                         validation_a.Dispose()
-                        Dim validation_b = workSheet.Range(ssstr, 13, eestr, 13).Validation
+                        Dim validation_b = workSheet.Range(blockStartRow, 13, blockEndRow, 13).Validation
                         validation_b.Delete()
                         validation_b.Add(Validation.XlDVTypeEnum.xlValidateList, Validation.XlDVAlertStyleEnum.xlValidAlertInformation, Validation.XlFormatConditionOperatorEnum.xlEqual, Formula, "")
                         validation_b.Dispose()
                         Dim zz As Integer
-                        For zz = ssstr To eestr
+                        For zz = blockStartRow To blockEndRow
                             ' When column M names a known opening whose width or height differs
                             ' from N or O, the N and O formulas are not written and the present
                             ' values stay.
@@ -868,24 +868,24 @@ Namespace Belsara.PrintDocumentObjects
                         Next
 
                         ' Total row: room-area sum in E, opening-area sum in Q.
-                        Formula = "=SUM(E" & ssstr.ToString & ":E" & eestr.ToString & ")"
-                        workSheet.Cells(eestr + 1, 5).Value = Formula
-                        Formula = "=SUM(Q" & ssstr.ToString & ":Q" & eestr.ToString & ")"
-                        workSheet.Cells(eestr + 1, 17).Value = Formula
+                        Formula = "=SUM(E" & blockStartRow.ToString & ":E" & blockEndRow.ToString & ")"
+                        workSheet.Cells(blockEndRow + 1, 5).Value = Formula
+                        Formula = "=SUM(Q" & blockStartRow.ToString & ":Q" & blockEndRow.ToString & ")"
+                        workSheet.Cells(blockEndRow + 1, 17).Value = Formula
 
                         For j = 0 To 5
 
-                            Dim yy As Integer = ssstr + j
+                            Dim yy As Integer = blockStartRow + j
                             If j < 5 Then
                                 Formula = "="
-                                For xx = ssstr To eestr
+                                For xx = blockStartRow To blockEndRow
 
                                     ' X sums Q over rows whose L equals column S of this summary
                                     ' row.
                                     Dim strB As String = "IF(L#1=S#2,IF(Q#1="""",0,Q#1),0)"
                                     strB = Replace(strB, "#1", CStr(xx))
                                     strB = Replace(strB, "#2", CStr(yy))
-                                    If xx > ssstr Then
+                                    If xx > blockStartRow Then
                                         strB = "+" + strB
                                     End If
                                     Formula += strB
@@ -894,17 +894,17 @@ Namespace Belsara.PrintDocumentObjects
                             Else
                                 ' The sixth summary row totals the five above.
                                 Formula = "=SUM(X#1:X#2)"
-                                Formula = Replace(Formula, "#1", ssstr.ToString)
-                                Formula = Replace(Formula, "#2", (ssstr + 4).ToString)
+                                Formula = Replace(Formula, "#1", blockStartRow.ToString)
+                                Formula = Replace(Formula, "#2", (blockStartRow + 4).ToString)
                                 workSheet.Cells(yy, 24).Value = Formula
                             End If
                             If j < 5 Then
                                 ' Z is "-" with no area in this direction and blank when the
                                 ' block's Q total is 0. Otherwise it holds the floored share;
-                                ' ssstr + 12 is the total row.
+                                ' blockStartRow + 12 is the total row.
                                 Formula = "IF(X#1=0,""-"",IF(Q#2=0,"""",FLOOR(X#1/Q#2*100,1)))"
                                 Formula = Replace(Formula, "#1", yy.ToString)
-                                Formula = Replace(Formula, "#2", (ssstr + 12).ToString)
+                                Formula = Replace(Formula, "#2", (blockStartRow + 12).ToString)
                                 workSheet.Cells(yy, 26).Value = "=" + Formula
                                 ' Y wraps the share in parentheses when it is below W, with "0%以上"
                                 ' and "-" taken as 0, or when Z is "-" and W differs. Example: W
@@ -918,7 +918,7 @@ Namespace Belsara.PrintDocumentObjects
                             Else
                                 ' Total ratio: Q total over E total, floored; "-" when E is 0.
                                 Formula = "IF(E#1=0,""-"",FLOOR(Q#1/E#1*100,1))"
-                                Formula = Replace(Formula, "#1", (ssstr + 12).ToString)
+                                Formula = Replace(Formula, "#1", (blockStartRow + 12).ToString)
                                 workSheet.Cells(yy, 26).Value = "=" + Formula
                                 Dim form_b As String = "=IF(Z#1<IF(OR(W#1=""0%以上"",W#1=""-""),0,INT(W#1)),""("","""") & " + Formula + " & IF(Z#1<IF(OR(W#1=""0%以上"",W#1=""-""),0,INT(W#1)),"")"","""")"
                                 form_b = Replace(form_b, "#1", yy.ToString)

@@ -131,15 +131,17 @@ Namespace Belsara.CommonDataObjects
 
         Public Function Close() As Boolean
             Dim result As Boolean = True
-            ' Closes from the last item back and stops at the first item that fails to close, but
-            ' Clear still runs.
+            ' Closes from the last item back and stops at the first item that fails to close; Clear
+            ' runs only when every item closed.
             For i As Integer = Me.Count - 1 To 0 Step -1
                 If Not Me.ItemAt(i).Close() Then
                     result = False
                     Exit For
                 End If
             Next
-            Clear()
+            If result Then
+                Clear()
+            End If
             Return result
         End Function
 

@@ -76,9 +76,13 @@ Public Class ColorSettingDialog
         ust.DisplayColor = _colorPictureBox1.BackColor
         ust.PrintForeColor = _colorPictureBox2.BackColor
         ust.PrintBackColor = _colorPictureBox3.BackColor
-        ' Needs an item to be selected, otherwise ci is Nothing.
+        ' With no selection ci is Nothing, and the pattern passed to the constructor is kept.
         Dim ci As ComboBoxItem = DirectCast(Me._fillPatternComboBox.SelectedItem, ComboBoxItem)
-        ust.PrintFillPattern = ci.FillStyle
+        If ci Is Nothing Then
+            ust.PrintFillPattern = _colorInfo.PrintFillPattern
+        Else
+            ust.PrintFillPattern = ci.FillStyle
+        End If
 
         Return ust
     End Function

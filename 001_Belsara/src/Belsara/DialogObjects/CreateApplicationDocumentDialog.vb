@@ -360,18 +360,18 @@ Public Class CreateApplicationDocumentDialog
         Me._openOutputFolderCheckBox.Checked = Me.Root.AppConfig.ExcelExportOpenFolder
 
         ' With no saved export folder, the current folder is used.
-        If Me._document.Properties.ExcelExportFolder.Length = 0 Then
-            Me._exportFolderPathTextBox.Text = Me._document.Root.AppConfig.CurrentFolderPath
+        If Me._document Is Nothing OrElse Me._document.Properties.ExcelExportFolder.Length = 0 Then
+            Me._exportFolderPathTextBox.Text = Me.Root.AppConfig.CurrentFolderPath
         Else
             Me._exportFolderPathTextBox.Text = Me._document.Properties.ExcelExportFolder
         End If
 
-        Me._document.SelfEvaluationTables.Refresh()
+        If Not Me._document Is Nothing Then Me._document.SelfEvaluationTables.Refresh()
 
         Me._printDocuments = New PrintDocumentCollection(Me._document)
 
         ' With no active document, _printDocuments is still created but the tree is left empty.
-        If Me.Root.ActiveDocument Is Nothing Then Exit Sub
+        If Me._document Is Nothing OrElse Me.Root.ActiveDocument Is Nothing Then Exit Sub
 
 
         Me._itemTree.BeginUpdate()

@@ -35,6 +35,7 @@ Public Class DialogBase
     Private _clearCommand As ClearCommand = Nothing
     Private _insertRowCommand As InsertRowCommand = Nothing
     Private _insertRowPasteCommand As InsertRowPasteCommand = Nothing
+    Private _popup As ContextMenuStrip = Nothing
 
     ''' <summary>
     ''' コンストラクタ
@@ -94,6 +95,10 @@ Public Class DialogBase
                     ' The EditManager is disposed only on explicit disposal. Otherwise the
                     ' reference is just cleared below.
                     _editManager.Dispose()
+                End If
+                If _popup IsNot Nothing Then
+                    _popup.Dispose()
+                    _popup = Nothing
                 End If
 
             End If
@@ -205,7 +210,11 @@ Public Class DialogBase
     ''' A new menu is built on every right-click.
     ''' </summary>
     Private Sub editManager_SheetMouseDownRightButton(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If _popup IsNot Nothing Then
+            _popup.Dispose()
+        End If
         Dim popup As New ContextMenuStrip
+        _popup = popup
         Dim item As ToolStripItem = Nothing
         Dim itemList As New List(Of ToolStripItem)
         item = popup.Items.Add("切り取り(&T)", My.Resources.Cut)

@@ -77,7 +77,7 @@ Public Class Dialogs
         Dim dr As DialogResult
         dr = dialog.ShowDialog()
         dialog.Dispose()
-        Return DialogResult.Cancel
+        Return dr
     End Function
 
     Public Sub ShowPrintDialog()

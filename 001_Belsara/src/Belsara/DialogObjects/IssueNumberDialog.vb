@@ -54,7 +54,7 @@ Public Class IssueNumberDialog
     Protected _quantity As Integer
     ''' <summary>
     ''' Rows below Quantity stand for existing ModifyRooms. SaveData reads them back through
-    ''' Rows(r).Tag, and rows at or past Quantity are new entries. A Quantity of zero leaves MaxRows
+    ''' Rows(r).Tag, and untagged rows are new entries. A Quantity of zero leaves MaxRows
     ''' unchanged.
     ''' </summary>
     Public Property Quantity() As Integer
@@ -115,14 +115,14 @@ Public Class IssueNumberDialog
         End With
     End Sub
     ''' <summary>
-    ''' Rows at or past Quantity become new ModifyRooms with status 通常, and their PreviousRoom comes
-    ''' from the backup floor plan. Rows below Quantity only get their issue numbers updated, and
+    ''' Rows without a Tag become new ModifyRooms with status 通常, and their PreviousRoom comes
+    ''' from the backup floor plan. Tagged rows only get their issue numbers updated, and
     ''' only in 変更 mode.
     ''' </summary>
     Private Sub SaveData()
         With _entrySheet
             For r As Integer = 0 To .MaxRows - 1
-                If r >= Quantity Then
+                If .Rows(r).Tag Is Nothing Then
                     Dim modifyRoom As Belsara.DocumentObjects.ModifyRoom
                     Dim previousRoom As ZALLALOR.DiagramRoom
                     Dim roomText As String = .Item(IssueNumberFields.住戸番号, r).Text
@@ -261,7 +261,7 @@ Public Class IssueNumberDialog
                     Exit Sub
                 End If
 
-                For Each sr As ZALLALOR.DiagramRoom In Root.ActiveDocument.BackupDiagramRoot.Rooms
+                For Each sr As ZALLALOR.DiagramRoom In Root.ActiveDocument.BackupDiagramRoot.Rooms.ToValidUnitsEx
                     If sr.BuildingNumberIncludedUnitNumber = roomText Then
                         ' Repeats are detected only among numbers found in the plan; unknown
                         ' numbers are reported below.

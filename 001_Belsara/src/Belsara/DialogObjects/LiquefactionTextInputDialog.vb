@@ -231,10 +231,12 @@ Public Class LiquefactionTextInputDialog
         If Me._mode = Mode.追加更新 Then
             ' Pads the grid with empty numbered rows up to _maxRowCount. With 3 saved entries,
             ' rows 3 to 19 get No 4 to 20.
+            Dim nextNo As Integer = If(sort.Count > 0, sort.Keys(sort.Count - 1), 0) + 1
             For ix As Integer = sort.Count To Me._maxRowCount - 1
                 Me._sheet(ColKeys.GroupKey, cnt).Value = Me._groupKey
                 Me._sheet(ColKeys.DataKey, cnt).Value = Me._targetKey
-                Me._sheet(ColKeys.No, cnt).Value = cnt + 1
+                Me._sheet(ColKeys.No, cnt).Value = nextNo
+                nextNo = nextNo + 1
                 cnt = cnt + 1
             Next
         End If
@@ -353,8 +355,10 @@ Public Class LiquefactionTextInputDialog
         Select Case Me._mode
             Case Mode.参照
                 ' Copies the active row's text into the caller's field and closes.
-                Me._targetTBox.Text = Me._sheet(ColKeys.Value, Me._sheet.ActivePosition.Row).Text
-                Me.Close()
+                If Me._sheet(ColKeys.Value, Me._sheet.ActivePosition.Row).Text.Length > 0 Then
+                    Me._targetTBox.Text = Me._sheet(ColKeys.Value, Me._sheet.ActivePosition.Row).Text
+                    Me.Close()
+                End If
             Case Mode.追加更新
                 If Me._edited Then
                     Select Case MessageBox.Show("編集内容を保存します。よろしいですか？" + ControlChars.NewLine + _

@@ -146,7 +146,9 @@ Public Class OptionDialog
         g = Graphics.FromImage(bmp)
         g.Clear(fillColor)
         ' Width-1 and height-1 keep the one-pixel border inside the bitmap.
-        g.DrawRectangle(New Pen(Color.Black), 0, 0, bmp.Width - 1, bmp.Height - 1)
+        Using p As New Pen(Color.Black)
+            g.DrawRectangle(p, 0, 0, bmp.Width - 1, bmp.Height - 1)
+        End Using
         g.Dispose()
         Return bmp
     End Function
@@ -258,11 +260,11 @@ Public Class OptionDialog
         fbd.Description = "共通データ保存フォルダを選択してください。"
         '初期選択するフォルダを指定します
         fbd.SelectedPath = Me._localAppDataPathTextBox.Text
-        ' Records the path in effect before browsing; commonFileCheck compares against it.
-        Me._oldCommonFilePath = Me._localAppDataPathTextBox.Text
+        ' Records the stored path; commonFileCheck compares against it.
+        Me._oldCommonFilePath = Root.AppConfig.CommonFilePath
         If fbd.ShowDialog() = DialogResult.OK Then
             'ファイルの存在と書き込み可能かの確認
-            If fbd.SelectedPath = Me._oldCommonFilePath Then
+            If fbd.SelectedPath = Me._localAppDataPathTextBox.Text Then
                 fbd.Dispose()
                 Root.SetHelpTopic(Me, helpTopicID)
                 Exit Sub
@@ -441,6 +443,7 @@ Public Class OptionDialog
             ' values.
             Me.SetGroupColorInfomation(row, gci)
         End If
+        csd.Dispose()
     End Sub
     Private Class OwnerDrawEditor
         Inherits GrapeCity.Win.ElTabelleSheet.Editors.GridEditor
@@ -465,7 +468,7 @@ Public Class OptionDialog
     Private Sub _lightDecreaseValueTextBox_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _lightDecreaseValueTextBox.Validated
         Dim ivalue As Integer
         ivalue = 0
-        Integer.TryParse(Me._lightDecreaseValueTextBox.Text, ivalue)
+        If Not Integer.TryParse(Me._lightDecreaseValueTextBox.Text, ivalue) Then ivalue = -1
         ' The aperture reduction must be 0 to 5 (percent). Out-of-range input reverts to the
         ' stored value and focus returns to the box.
         If ivalue > 5 Or ivalue < 0 Then
@@ -479,7 +482,7 @@ Public Class OptionDialog
     Private Sub _renewalDecreaseValueTextBox_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _renewalDecreaseValueTextBox.Validated
         Dim ivalue As Integer
         ivalue = 0
-        Integer.TryParse(Me._renewalDecreaseValueTextBox.Text, ivalue)
+        If Not Integer.TryParse(Me._renewalDecreaseValueTextBox.Text, ivalue) Then ivalue = -1
         ' The ceiling-height reduction must be 0 to 100 (mm). Out-of-range input reverts to the
         ' stored value.
         If ivalue > 100 Or ivalue < 0 Then

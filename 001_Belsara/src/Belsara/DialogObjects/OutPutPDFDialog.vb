@@ -157,7 +157,7 @@ Public Class OutPutPDFDialog
 
     ' When CreateFile returns False the document is skipped without stopping the run. A failed
     ' Open below likewise only shows the error.
-    If outputDocument.CreateFile(tempPdfPath) Then
+    If wb IsNot Nothing AndAlso outputDocument.CreateFile(tempPdfPath) Then
       'PDF出力
       Dim message As String = "「" & outputDocument.Text & "」 出力中..."
       message &= vbCrLf & vbCrLf & "※出力中はEXCELを起動しないでください。"
@@ -204,7 +204,7 @@ Public Class OutPutPDFDialog
           Next
           'すべてコピーされたら
           If goOutPut = True Then
-            wb.WorkSheets().Item(1).Activate() '先頭のシートを選択状態にする。
+            wb.WorkSheets().Item(0).Activate() '先頭のシートを選択状態にする。
             wb.ExportAsFixedFormat(XlFixedFormatType.xlTypePDF, PdfOutputPath, XlFixedFormatQuality.xlQualityStandard, True, _fileOpenCheckBox.Checked)
             wb.Close()
             wb = Nothing
@@ -217,6 +217,7 @@ Public Class OutPutPDFDialog
         readWorkSheets = Nothing
 
         book.Close()
+        book.Dispose()
         book = Nothing
       End If
 

@@ -170,6 +170,9 @@ Namespace Belsara.DialogObjects
         ' (matching ItemHeight 16) and a 1 px gap.
         e.Graphics.DrawString(itemText, e.Font, itemBrush, e.Bounds.X + 1 + 16 + 1, e.Bounds.Y + 2, StringFormat.GenericDefault)
         e.DrawFocusRectangle()
+        itemIndicator.Dispose()
+        itemBrush.Dispose()
+        itemPen.Dispose()
       End If
     End Sub
 
@@ -226,6 +229,9 @@ Namespace Belsara.DialogObjects
         If zallalorWorkBooks IsNot Nothing Then
           Dim xlWorksheets As WorkSheets = zallalorWorkBooks.WorkSheets
           If anotherThreadProgress.Cancel Then
+            xlWorksheets.Dispose()
+            zallalorWorkBooks.Close()
+            vxlUtils.Dispose()
             Return False
           End If
           Try

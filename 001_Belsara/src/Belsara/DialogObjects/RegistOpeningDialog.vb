@@ -112,6 +112,7 @@ Namespace Belsara.DialogObjects
                         ' One sheet is shared by all three tabs, so old values must be cleared
                         ' before this tab's openings are shown.
                         .Clear(New Range(colStart - 1, r - 1, colStart - 1 + 3, r - 1), DataTransferMode.Value)
+                        .Cells(colStart - 1, r - 1).Tag = Nothing
                         With .Cells(colStart - 1, r - 1)
                             .Text = itemIdx.ToString
                             .AlignHorizontal = AlignHorizontal.Right

@@ -190,8 +190,9 @@ Public Class RevisionHistoryDialog
     End Sub
 
     Private Sub _showSelfEvaluationTableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _showSelfEvaluationTableButton.Click
-        Dim dialog As New ConfirmSelfEvaluationDialog(Root)
-        dialog.ShowDialog(Me)
+        Using dialog As New ConfirmSelfEvaluationDialog(Root)
+            dialog.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub _mainSheet_CellNotify(ByVal sender As System.Object, ByVal e As GrapeCity.Win.ElTabelleSheet.CellNotifyEventArgs) Handles _mainSheet.CellNotify

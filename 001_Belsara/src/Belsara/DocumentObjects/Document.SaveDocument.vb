@@ -394,6 +394,14 @@ Namespace Belsara.DocumentObjects
                     Dim msg As String = "データが正しく保存されなかった可能性があります。" & vbCrLf & _
                                         "念のため再度保存を行ってください。"
                     MessageBox.Show(msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    CType(tmpFile.OwnerCollection, Belsara.BaseCollections.TemporaryFiles).Remove(tmpFile)
+                    If System.IO.File.Exists(tmpFile.FullPath) Then
+                        Try
+                            System.IO.File.Delete(tmpFile.FullPath)
+                        Catch ex As Exception
+
+                        End Try
+                    End If
                     Return False
 L_FILE_VALIDATE_SUCCESS:
                 End If

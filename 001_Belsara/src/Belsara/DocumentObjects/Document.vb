@@ -494,16 +494,19 @@ Namespace Belsara.DocumentObjects
                                     If nowXmlNode.Name = XmlNodeName.Datas Then
                                         '比較
                                         Dim orgXmlNode As XmlElement = Nothing
-                                        ' If the saved file has no Datas element, orgXmlNode stays
-                                        ' Nothing and each child loop below throws. The empty
-                                        ' Catch then skips that child, so no change is reported
-                                        ' for it.
+                                        ' If the saved file has no Datas element, every listed
+                                        ' section is missing from it, so the document counts as
+                                        ' changed.
                                         For Each orgNode As XmlElement In orgXmlDoc.DocumentElement.ChildNodes
                                             If orgNode.Name = nowXmlNode.Name Then
                                                 orgXmlNode = orgNode
                                                 Exit For
                                             End If
                                         Next
+                                        If orgXmlNode Is Nothing Then
+                                            result = True
+                                            GoTo EndRoutine
+                                        End If
 
                                         'ファイル内要素
                                         For Each nowChildNode As XmlElement In nowXmlNode.ChildNodes

@@ -421,7 +421,7 @@ Public Class DocumentProperties
         ' The four-digit unique part is generated only while the text is empty. It then stays the
         ' same across saves until ClearProjectUniqueNumberText empties it or LoadXml replaces it.
         If _projectUniqueNumberText.Length = 0 Then
-            Dim generator As New Random(Date.Now.Second)
+            Dim generator As New Random(Guid.NewGuid().GetHashCode())
             'SaveしたタイミングでProjectUniqueNumberTextを更新する
             Dim s As String = "0000" & CInt(generator.NextDouble * 9999).ToString
             _projectUniqueNumberText &= s.Substring(s.Length - 4, 4)
@@ -696,8 +696,8 @@ Public Class DocumentProperties
         _versionOfLastSaved = XmlTools.GetAttributeValueString(parent, "VersionOfLastSaved")
 
         ' Only the first three characters of the saved version are compared, so "1.2" followed by
-        ' anything reads as 1.2. VersionOfLastSaved must hold at least three characters here.
-        Dim versionNumber As Double = ConvertValue.ToDouble(_versionOfLastSaved.Substring(0, 3))
+        ' anything reads as 1.2. A shorter or missing VersionOfLastSaved is compared as it is.
+        Dim versionNumber As Double = ConvertValue.ToDouble(Strings.Left(_versionOfLastSaved, 3))
 
         ' Files saved before 1.3 hold an integer mode. A value of 2 means the 2019 standard, and
         ' any other value means the 2015 one. For later files this attribute is not read, and the

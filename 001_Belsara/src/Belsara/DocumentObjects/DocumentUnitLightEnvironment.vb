@@ -331,7 +331,7 @@ Public Class DocumentUnitLightEnvironment
                         retVe = divValue
                     End If
                 End If
-                Me.SetValue(DocumentUnitLightEnvironmentKeys.単純開口率_表示値_計算結果, divValue.ToString)
+                Me.SetValue(DocumentUnitLightEnvironmentKeys.単純開口率_表示値_計算結果, retVe.ToString)
                 ' A zero rate shows "-" and adds nothing to the summary. Results below 1 show
                 ' "0%以上".
                 If totalRate = 0 Then

@@ -154,7 +154,8 @@ Namespace Belsara.DocumentObjects
 
         ''' <summary>
         ''' Closes documents from last to first and stops at the first one whose Close returns
-        ''' False; the result reports whether that happened.
+        ''' False; the result reports whether that happened. Closed documents are removed, and the
+        ''' one that refused stays with those before it.
         ''' </summary>
         Public Function Close() As Boolean
             Dim ret As Boolean = True
@@ -163,8 +164,11 @@ Namespace Belsara.DocumentObjects
                     ret = False
                     Exit For
                 End If
+                Me.RemoveAt(i)
             Next
-            Me.Clear()
+            If ret Then
+                Me.Clear()
+            End If
             Return ret
         End Function
 

@@ -52,6 +52,7 @@ Namespace Belsara.DocumentObjects
             For Each group In Me
                 group.Clear()
             Next
+            _activeGroup = Nothing
         End Sub
 #End Region
 #Region "コンストラクタ"

@@ -75,7 +75,7 @@ Namespace Belsara.DocumentObjects
             'DateProperty
             Utilitys.XmlTools.AppendAttribute(child, "Date", _date.ToString)
             'Content
-            Utilitys.XmlTools.AppendAttribute(child, "Content", _content.ToString)
+            Utilitys.XmlTools.AppendAttribute(child, "Content", If(_content, String.Empty))
 
         End Sub
 #End Region

@@ -145,7 +145,8 @@ Namespace Belsara.DocumentObjects
                             Contains = True
                         End If
                     Case AssessItemKeys.温熱環境
-                        If (Me.Contains(WorkPageKeys.住戸_温熱環境_断熱性能)) Then
+                        If (Me.Contains(WorkPageKeys.住戸_温熱環境_断熱性能) OrElse _
+                            Me.Contains(WorkPageKeys.住戸_温熱環境_一次エネ)) Then
                             Contains = True
                         End If
                     Case AssessItemKeys.空気環境
@@ -340,7 +341,7 @@ Namespace Belsara.DocumentObjects
 
             Dim tm As ModifyRoom
             ' Entries are re-added in backup layout order, one per room: the first entry whose
-            ' PreviousRoom is that room.
+            ' PreviousRoom is that room. Entries left unmatched are appended at the end.
             For Each dr As DiagramRoom In Document.BackupDiagramRoot.Rooms.ToValidUnitsEx
                 tm = Nothing
                 For Each t As ModifyRoom In listFrom
@@ -353,6 +354,9 @@ Namespace Belsara.DocumentObjects
                 If (tm IsNot Nothing) Then
                     listFrom.Remove(tm)
                 End If
+            Next
+            For Each t As ModifyRoom In listFrom
+                Add(t)
             Next
             ' Relations are rebuilt from the stored keys after the entries have been removed and
             ' re-added.

@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports Belsara.Utilitys
 
 Namespace Belsara.DocumentObjects
@@ -73,8 +74,12 @@ Namespace Belsara.DocumentObjects
             Integer.TryParse(el.Attributes("Number").Value, _number)
             ' Width and Height are passed ByRef as properties, so VB writes the parsed value back
             ' through the setter into _size.
-            Decimal.TryParse(el.Attributes("Width").Value, Width)
-            Decimal.TryParse(el.Attributes("Height").Value, Height)
+            If Not Decimal.TryParse(el.Attributes("Width").Value, NumberStyles.Float, CultureInfo.InvariantCulture, Width) Then
+                Decimal.TryParse(el.Attributes("Width").Value, NumberStyles.Number, CultureInfo.CurrentCulture, Width)
+            End If
+            If Not Decimal.TryParse(el.Attributes("Height").Value, NumberStyles.Float, CultureInfo.InvariantCulture, Height) Then
+                Decimal.TryParse(el.Attributes("Height").Value, NumberStyles.Number, CultureInfo.CurrentCulture, Height)
+            End If
 
         End Sub
 
@@ -84,11 +89,11 @@ Namespace Belsara.DocumentObjects
             Dim el As System.Xml.XmlElement = XmlTools.AppendElement(parent, Document.XmlNodeName.Values)
 
             XmlTools.AppendAttribute(el, "SpecSymbol", _specSymbol)
-            ' Numbers are written and parsed with the current culture, so a file read under a
-            ' different decimal separator may not load back the same.
+            ' Width and Height are written with the invariant culture; loading also accepts values
+            ' written earlier with the current culture.
             XmlTools.AppendAttribute(el, "Number", _number.ToString)
-            XmlTools.AppendAttribute(el, "Width", Width.ToString)
-            XmlTools.AppendAttribute(el, "Height", Height.ToString)
+            XmlTools.AppendAttribute(el, "Width", Width.ToString(CultureInfo.InvariantCulture))
+            XmlTools.AppendAttribute(el, "Height", Height.ToString(CultureInfo.InvariantCulture))
 
         End Sub
 

@@ -24,9 +24,10 @@ Namespace Belsara.DocumentObjects
         Function FindSymbol(ByVal symbol As String) As Opening
             For Each opening In Me
                 If opening.SpecSymbol = symbol Then Return opening
-                ' Exact match first, then a lower-cased match. The loop returns the first opening
-                ' that matches either way, so an earlier case-only match wins over a later exact
-                ' one.
+            Next
+            ' Exact match first, then a lower-cased match. An exact match anywhere in the
+            ' collection wins over a case-only match.
+            For Each opening In Me
                 If opening.SpecSymbol.ToLower = symbol.ToLower Then Return opening
             Next
             Return Nothing

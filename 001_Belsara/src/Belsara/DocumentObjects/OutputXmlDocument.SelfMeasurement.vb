@@ -209,6 +209,7 @@ Namespace Belsara.DocumentObjects
             ''------------------------------------------------------------------------------------
             ' 柱・梁および床の対策（３－１）
             ''------------------------------------------------------------------------------------
+            Nintei = ""
             Select Case Me._document.ApplicationBuilding.GetIntValue(DocumentApplicationBuildingKeys.構造)
                 ' The structure code picks which set of durability keys is read. Codes 4, 5 and 8
                 ' use the reinforcing-bar keys, 6 and 7 the steel keys, and 1 to 3 the timber
@@ -631,12 +632,11 @@ Namespace Belsara.DocumentObjects
                             End If
                             If .GetBoolValue(DocumentUnitThermalInsulationKeys.適用する基準_年間暖冷房負荷) Then
                                 If .GetBoolValue(DocumentUnitThermalInsulationKeys.年間暖冷房負荷_特別評価方法認定) Then
-                                    ' This replaces, rather than joins, the numbers gathered so
-                                    ' far and resets the general flags to 0000. What earlier
-                                    ' groups and this group's certificate step added is dropped,
-                                    ' while later steps of this group still combine into it.
-                                    nintei = .GetValue(DocumentUnitThermalInsulationKeys.年間暖冷房負荷_認定番号).ToString()
-                                    bitsGeneral = bits_n
+                                    ' This joins the number to those gathered so far and
+                                    ' combines the special-approval flag into the general flags,
+                                    ' keeping what earlier groups and steps added.
+                                    nintei = textCnn(nintei, .GetValue(DocumentUnitThermalInsulationKeys.年間暖冷房負荷_認定番号).ToString())
+                                    bitsGeneral = bitsAnd(bitsGeneral, bits_b)
                                     compliance = True
                                 End If
                             End If
@@ -660,13 +660,14 @@ Namespace Belsara.DocumentObjects
                                 If comCrt = bits_b Then
                                     neteistoGeneral = .GetValue(DocumentUnitThermalInsulationKeys.結露防止_防湿層_認定番号).ToString
                                 End If
-                                ' If the group belongs to neither side, the step's result is
-                                ' dropped and compliance stays as it was.
-                                If inconsistentCriteria Then
+                                ' If the group belongs to neither side, or none of the three is
+                                ' ticked, the step's result is dropped and compliance stays as it
+                                ' was.
+                                If comCrt.Length > 0 AndAlso inconsistentCriteria Then
                                     bitsGeneral = bitsAnd(bitsGeneral, comCrt)
                                     nintei = textCnn(nintei, neteistoGeneral)
                                     compliance = True
-                                ElseIf belongOverThrough Then
+                                ElseIf comCrt.Length > 0 AndAlso belongOverThrough Then
                                     bitsOverThrough = bitsAnd(bitsOverThrough, comCrt)
                                     neteistoOverThrough = textCnn(neteistoOverThrough, neteistoGeneral)
                                     compliance = True

@@ -58,7 +58,7 @@ End Enum
             .Note = "Ｓ造（プレハブ）"
         End With
         With Me.Add(ConstructionDetailTypeKeys.ＳＲＣ造, "ＳＲＣ造")
-            .Note = "鉄ＳＲＣ造骨造"
+            .Note = "ＳＲＣ造"
         End With
     End Sub
 End Class

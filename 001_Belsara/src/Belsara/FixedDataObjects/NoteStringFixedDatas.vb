@@ -135,7 +135,7 @@ Namespace Belsara.FixedDataObjects
             ' Display texts that begin with 〃 are ditto marks standing for the text of the row
             ' above, so they read correctly only when shown in Add order. Note always holds the
             ' plain device name for places where the row above is not shown.
-            objItem = MyBase.Add(UnitFireEscapeEvacuationToolTypeKeys.避難器具_滑り棒, "　　〃　　(滑り棒)")
+            objItem = MyBase.Add(UnitFireEscapeEvacuationToolTypeKeys.避難器具_滑り棒, "避難器具(滑り棒)")
             objItem.Note = "滑り棒"
 
             objItem = MyBase.Add(UnitFireEscapeEvacuationToolTypeKeys.避難器具_滑り台, "　　〃　　(滑り台)")
@@ -147,9 +147,9 @@ Namespace Belsara.FixedDataObjects
             objItem = MyBase.Add(UnitFireEscapeEvacuationToolTypeKeys.避難器具_避難用タラップ, "　　〃　　(避難用タラップ)")
             objItem.Note = "避難用タラップ"
 
-            ' This entry spells out 避難器具 in full while its neighbours use 〃. Its Note is still
+            ' Like its neighbours, this entry uses 〃 for 避難器具. Its Note is still
             ' just the device name.
-            objItem = MyBase.Add(UnitFireEscapeEvacuationToolTypeKeys.避難器具_避難ロープ, "避難器具(避難ロープ)")
+            objItem = MyBase.Add(UnitFireEscapeEvacuationToolTypeKeys.避難器具_避難ロープ, "　　〃　　(避難ロープ)")
             objItem.Note = "避難ロープ"
 
             objItem = MyBase.Add(UnitFireEscapeEvacuationToolTypeKeys.避難器具_避難はしご, "　　〃　　(避難はしご)")

@@ -378,9 +378,12 @@ Namespace Belsara.PrintDocumentObjects
                             excel.ScreenUpdating = False
 
                             Dim workBooks As WorkBooks = excel.WorkBooks
-                            Dim workBook As WorkBook = workBooks.Open(filePath)
+                            Dim workBook As WorkBook = Nothing
+                            Dim workSheets As WorkSheets = Nothing
+                            Try
+                            workBook = workBooks.Open(filePath)
 
-                            Dim workSheets As WorkSheets = workBook.WorkSheets
+                            workSheets = workBook.WorkSheets
                             ' Exposes the open sheets through WorkSheets while this file is
                             ' processed. It is cleared before the sheets are disposed.
                             _workSheets = workSheets
@@ -456,11 +459,13 @@ Namespace Belsara.PrintDocumentObjects
                             End If
                             workBook.Save()
 
-                            _workSheets = Nothing
-                            workSheets.Dispose()
-                            workBook.Dispose()
-                            workBooks.Dispose()
-                            excel.ScreenUpdating = True
+                            Finally
+                                _workSheets = Nothing
+                                If workSheets IsNot Nothing Then workSheets.Dispose()
+                                If workBook IsNot Nothing Then workBook.Dispose()
+                                workBooks.Dispose()
+                                excel.ScreenUpdating = True
+                            End Try
 
                         Else
                             retVal = False
@@ -554,7 +559,9 @@ Namespace Belsara.PrintDocumentObjects
                 If Not sheet Is Nothing Then
 
                     ' LaterMargeCellsを除いた帳票処理を実施する。
-                    sheetUpdater.OutputSheet.UpdateWorkSheet(sheet)
+                    If sheetUpdater.OutputSheet IsNot Nothing Then
+                        sheetUpdater.OutputSheet.UpdateWorkSheet(sheet)
+                    End If
 
                     '' Sheet をクリア
                     sheet.Dispose()
@@ -663,7 +670,9 @@ Namespace Belsara.PrintDocumentObjects
                 If Not sheet Is Nothing Then
 
                     ' LaterMargeCellsのみの処理を実施する。
-                    sheetUpdater.OutputSheet.LaterMargeCells(sheet)
+                    If sheetUpdater.OutputSheet IsNot Nothing Then
+                        sheetUpdater.OutputSheet.LaterMargeCells(sheet)
+                    End If
 
                     '' Sheet をクリア
                     sheet.Dispose()

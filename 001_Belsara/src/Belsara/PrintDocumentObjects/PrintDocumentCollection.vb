@@ -79,6 +79,7 @@ Namespace Belsara.PrintDocumentObjects
 
             For Each filePath As String In filePathList
                 Try
+                    If Not first Is Nothing Then first.Dispose()
                     first = System.Diagnostics.Process.Start(filePath)
                 Catch ex As Exception
                     If openError Is Nothing Then
@@ -88,8 +89,13 @@ Namespace Belsara.PrintDocumentObjects
             Next
 
             If openError Is Nothing AndAlso Not first Is Nothing Then
-                SetForegroundWindow(first.MainWindowHandle)
+                Try
+                    first.WaitForInputIdle()
+                    SetForegroundWindow(first.MainWindowHandle)
+                Catch ex As InvalidOperationException
+                End Try
             End If
+            If Not first Is Nothing Then first.Dispose()
         End Sub
 
         ''' <summary>

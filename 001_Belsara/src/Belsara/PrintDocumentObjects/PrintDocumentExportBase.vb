@@ -53,7 +53,7 @@ Public Class PrintDocumentExportBase
     Friend Sub OffsetFormatConditionRows(ByVal excelVersion As String, ByVal nextPasteRow As Integer, ByVal fConditions As FormatConditions)
       ' For version 12 and earlier the conditions are deleted instead of shifted, and a failed
       ' delete is ignored.
-      If CDec(excelVersion) <= 12 Then
+      If Decimal.Parse(excelVersion, System.Globalization.CultureInfo.InvariantCulture) <= 12 Then
         Try
           fConditions.Delete()
         Catch ex As Exception
@@ -67,7 +67,7 @@ Public Class PrintDocumentExportBase
         Dim cntLeft As Integer = 0
         Dim cntRight As Integer = 0
         For i = 0 To fConditions.Count - 1
-          fCondition = fConditions.item(0)
+          fCondition = fConditions.item(i)
           Dim ftype As FormatCondition.XlFormatConditionType = FormatCondition.XlFormatConditionType.xlCellValue
           Dim formula As String = ""
           Try

@@ -314,7 +314,7 @@ Namespace Belsara.PrintDocumentObjects
                         Me._workSheets = Nothing
 
                         shs.Dispose()
-                        bk.Dispose()
+                        bk.Close() : bk.Dispose()
                         wbks.Dispose()
 
                         app.ScreenUpdating = True
@@ -413,7 +413,6 @@ Namespace Belsara.PrintDocumentObjects
                 Dim msg As String = "「住棟.xls」から適切なシートが取得できませんでした。" & vbCrLf & _
                     "エクセルファイルのシート名を確認してください。"
                 MessageBox.Show(msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                shs.Dispose()
                 activeSheet.Dispose()
                 Return False
             End If
@@ -974,6 +973,7 @@ Namespace Belsara.PrintDocumentObjects
                 currentCopyRange = wheel6ModSheet.Rows(1, usedRowCounts)
                 setupSheetArraies = activeSheet.Rows(newModCopiedOriginRowIndex, newModCopiedOriginRowIndex + usedRowCounts)
                 currentCopyRange.Copy(setupSheetArraies)
+                wheel6ModSheet.Dispose()
                 currentCopyRange.Dispose()
                 setupSheetArraies.Dispose()
 
@@ -1014,6 +1014,7 @@ Namespace Belsara.PrintDocumentObjects
                 currentCopyRange = wheel4ModSheet.Rows(1, usedRowCounts)
                 setupSheetArraies = activeSheet.Rows(newModCopiedOriginRowIndex, newModCopiedOriginRowIndex + usedRowCounts)
                 currentCopyRange.Copy(setupSheetArraies)
+                wheel4ModSheet.Dispose()
                 currentCopyRange.Dispose()
                 setupSheetArraies.Dispose()
 

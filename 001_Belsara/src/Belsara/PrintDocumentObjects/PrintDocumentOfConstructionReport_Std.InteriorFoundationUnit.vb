@@ -773,6 +773,8 @@ Namespace Belsara.PrintDocumentObjects
                 ' land on different pages.
                 If selectedItem = selectFlg.先尾選択 Then
 
+                    SrcMainHeight = 0.0F
+
                     selectSheetIndex = CurSubSheetIndex(SheetID.下地_住戸5_2)
 
                     SrcSheets = tempWorkSheets.Item(selectSheetIndex)

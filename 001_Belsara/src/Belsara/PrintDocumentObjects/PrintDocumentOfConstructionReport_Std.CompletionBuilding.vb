@@ -71,7 +71,7 @@ Namespace Belsara.PrintDocumentObjects
 
         currentSheet = tempWorkSheets.Item(idx)
         ' The last three characters of the sheet name are read as its template ID.
-        checkdSheetName = currentSheet.Name.Trim.Substring(currentSheet.Name.Length - 3, 3)
+        checkdSheetName = Microsoft.VisualBasic.Right(currentSheet.Name.Trim, 3)
 
         If IsNumeric(checkdSheetName) Then
 
@@ -485,12 +485,16 @@ Namespace Belsara.PrintDocumentObjects
         ' time, and an empty source shows blank instead of 0. Column 22 is V, matching the V:BD
         ' source cells in rows 26 to 29.
         cellRange.Value = "=IF(INDIRECT(""" & sheetRef & "!V26:BD26"")="""","""",INDIRECT(""" & sheetRef & "!V26:BD26""))"
+        cellRange.Dispose()
         cellRange = newSheet.Cells(27, 22)
         cellRange.Value = "=IF(INDIRECT(""" & sheetRef & "!V27:BD27"")="""","""",INDIRECT(""" & sheetRef & "!V27:BD27""))"
+        cellRange.Dispose()
         cellRange = newSheet.Cells(28, 22)
         cellRange.Value = "=IF(INDIRECT(""" & sheetRef & "!V28:BD28"")="""","""",INDIRECT(""" & sheetRef & "!V28:BD28""))"
+        cellRange.Dispose()
         cellRange = newSheet.Cells(29, 22)
         cellRange.Value = "=IF(INDIRECT(""" & sheetRef & "!V29:BD29"")="""","""",INDIRECT(""" & sheetRef & "!V29:BD29""))"
+        cellRange.Dispose()
 
         pagesArray = Nothing
         pageCStartArray = Nothing

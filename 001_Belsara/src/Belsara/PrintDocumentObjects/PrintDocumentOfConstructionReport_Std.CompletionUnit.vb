@@ -1152,6 +1152,7 @@ Namespace Belsara.PrintDocumentObjects
                     localSheetIndex = sheetIDTable.Item(Loop1)
                     tc = tempWorkSheets.Item(localSheetIndex)
 
+                    copyRows = If(Loop1 = SheetID.竣工_住戸7_1, Jcount, jcount1)
                     tempRange = tc.Rows(1, If(Loop1 = SheetID.竣工_住戸7_1, Jcount, jcount1))
                     DestRange = temp_ts.Rows(startRow, startRow + copyRows)
                     tempRange.Copy(DestRange) '物理コピー
@@ -1170,14 +1171,21 @@ Namespace Belsara.PrintDocumentObjects
                     tempRange.Dispose()
                     tc.Dispose()
                     startRow += copyRows
-                    pageHeight += judgement_height
 
                 Next
+                pageHeight += judgement_height
 
             End If
 
             '竣工_住戸表示事項８の場合---------------------------------------------------------------------------------------------
             Dim one_height_1 As Single = 0
+            If sheetIDTable.ContainsKey(SheetID.竣工_住戸表示事項８) Then
+                tc = tempWorkSheets.Item(sheetIDTable.Item(SheetID.竣工_住戸表示事項８))
+                heightRange = tc.Rows(cnt)
+                one_height_1 = heightRange.Height
+                heightRange.Dispose()
+                tc.Dispose()
+            End If
             If Document.CheckEvaluationItemSelected(EvaluationItemTypeKeys.音8_1) Then
 
                 judgement_height = 0
@@ -1193,8 +1201,8 @@ Namespace Belsara.PrintDocumentObjects
                 heightRange = tc.Rows(cnt)
                 judgement_height += heightRange.Height
                 ' one_height_1 keeps the 表示事項８ title height for 8_2, 8_3 and 8_4, which charge it
-                ' only when they open the 8 group themselves. It is measured only when 8_1 is
-                ' selected and stays 0 otherwise.
+                ' only when they open the 8 group themselves. It is measured before the 8 group
+                ' begins, whichever items are selected.
                 one_height_1 = heightRange.Height
                 heightRange.Dispose()
                 tc.Dispose()

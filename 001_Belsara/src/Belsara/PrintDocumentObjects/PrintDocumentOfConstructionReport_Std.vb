@@ -113,11 +113,15 @@ Namespace Belsara.PrintDocumentObjects
                     Return False
                 End If
 
-                Dim xlwbs As WorkBooks = xls.WorkBooks
-                Dim xlwb As WorkBook = xlwbs.Open(sFile)
-                Dim xlws As WorkSheets = xlwb.WorkSheets()
+                Dim xlwbs As WorkBooks = Nothing
+                Dim xlwb As WorkBook = Nothing
+                Dim xlws As WorkSheets = Nothing
                 Dim srcindex As Integer = 0
                 Dim make_flg As Boolean = False
+                Try
+                xlwbs = xls.WorkBooks
+                xlwb = xlwbs.Open(sFile)
+                xlws = xlwb.WorkSheets()
                 ' make_flg is set when a MakeSheet routine reports failure. The loop stops at the
                 ' first failure, and the workbook is then neither cleaned up nor saved.
                 For Each updater As PrintDocumentBase.SheetUpdater In sheetUpdaters
@@ -173,11 +177,13 @@ Namespace Belsara.PrintDocumentObjects
                             Exit For
                         End If
                         xlws1.Dispose()
+                        xlws1 = Nothing
                     Next
                     ' Sheets 11 down to 2 are each moved directly after the anchor, so going in
                     ' descending order leaves them ascending behind it. For example, moving 11 and
                     ' then 10 gives anchor, 10, 11. Every value from 2 to 11 must be a key of
                     ' _makeSheetNames, or the lookup throws.
+                    If xlws1 IsNot Nothing Then
                     For n As Integer = 11 To 2 Step -1
                         For i = 0 To xlws.Count - 1
                             Dim tWks As WorkSheet = xlws.Item(i)
@@ -196,15 +202,18 @@ Namespace Belsara.PrintDocumentObjects
                     Next
                     xlws1.Activate()
                     xlws1.Dispose()
+                    End If
 
                     xlwb.Save()
                 End If
 
+                Finally
                 ' Excel is released before ExcelBook reopens the same file to fill in the data.
                 If xlws IsNot Nothing Then xlws.Dispose()
                 If xlwb IsNot Nothing Then xlwb.Close()
                 If xlwbs IsNot Nothing Then xlwbs.Dispose()
                 If xls IsNot Nothing Then xls.Quit()
+                End Try
 
                 If make_flg Then
                     Dim msg As String = "テンプレートの合成に失敗しました。"

@@ -309,7 +309,7 @@ Public MustInherit Class PrintSheetBase
       Dim drawingEditer As DiagramDrawingEditer
       Dim container As Control
       Dim scale As Double
-      Dim mapImage As Image
+      Dim mapImage As Image = Nothing
       Dim startX As Integer = 0
       Dim endX As Integer = 0
       Dim startY As Double = 0
@@ -342,7 +342,7 @@ Public MustInherit Class PrintSheetBase
       GraphicsInfo.temporaryFile = _document.Root.TemporaryFiles.AddFile()
       container = New Control()
       container.Size = DiagramDrawingEditer.GetPrintPixcelSize(mapWidth, mapHeight)
-      drawingEditer = New DiagramDrawingEditer(_document.Root.ActiveDocument.DiagramRoot.DrawingPage, container, True, DiagramDrawingEditer.ZoomModes.全体表示)
+      drawingEditer = New DiagramDrawingEditer(If(_document.Root.ActiveDocument IsNot Nothing, _document.Root.ActiveDocument.DiagramRoot.DrawingPage, _document.DiagramRoot.DrawingPage), container, True, DiagramDrawingEditer.ZoomModes.全体表示)
 
       ' The floor symbol flags are shared document state. They are switched to the requested
       ' values for this image only and restored at the end, so any exit added in between must
@@ -352,6 +352,7 @@ Public MustInherit Class PrintSheetBase
       _document.DiagramRoot.Floors.ShowRefugeSimbol = drawExitSimbol
       _document.DiagramRoot.Floors.ShowGatewaySimbol = drawGatewaySimbol
       _document.DiagramRoot.Floors.RefreshDrawingObject()
+      Try
 
       If _document.Root.ActiveDocument IsNot Nothing Then
          If _document.Root.ActiveWorkPage IsNot Nothing Then
@@ -471,9 +472,12 @@ Public MustInherit Class PrintSheetBase
          GraphicsInfo.positionY = CSng(startY)
       End If
 
+      Finally
+      If mapImage IsNot Nothing Then mapImage.Dispose()
       _document.DiagramRoot.Floors.ShowRefugeSimbol = showRefuge
       _document.DiagramRoot.Floors.ShowGatewaySimbol = showGateway
       _document.DiagramRoot.Floors.RefreshDrawingObject()
+      End Try
    End Sub
 
 #End Region

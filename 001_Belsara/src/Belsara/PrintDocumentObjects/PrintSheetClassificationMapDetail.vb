@@ -37,6 +37,9 @@ Namespace Belsara.PrintDocumentObjects
         ''' <summary>自動グループか否か</summary>
         Private _autoGroupings As Boolean = False
 
+        ''' <summary>表示用グループ番号から自動割り当てグループ番号への対応</summary>
+        Private _displayToArranged As New Dictionary(Of Integer, Integer)
+
         ''' <summary>
         ''' ブックオブジェクトプロパティ
         ''' </summary>
@@ -105,6 +108,7 @@ Namespace Belsara.PrintDocumentObjects
 
                 ' Rebuilt on each call so rows from an earlier call are not drawn again.
                 Me._details = New List(Of PrintSheetBase.groupMapDetails)
+                Me._displayToArranged = New Dictionary(Of Integer, Integer)
 
                 title = Me._prnDocument.DisplayItemName
 
@@ -144,6 +148,7 @@ Namespace Belsara.PrintDocumentObjects
                                 grinfo.Number = groupInfoList.Count + 1
                                 grinfo.GroupNumber = gr.ArrangedGroupNumber
                                 grinfo.Summary = gr.Summary
+                                Me._displayToArranged(grinfo.Number) = grinfo.GroupNumber
 
                                 ' The scan above keeps this key unique. Add throws on a duplicate
                                 ' key.
@@ -686,16 +691,22 @@ Namespace Belsara.PrintDocumentObjects
                                 '押印対象外物件
                                 Dim isGoukei As Boolean = False
                                 ' In any mode other than 新規, a row starts as not stamped and is
-                                ' painted dark grey. That changes only if a unit, in a group
-                                ' checked before the match is found, has this page key in
-                                ' ModifyItems.
+                                ' painted dark grey. That changes only if a unit in the matching
+                                ' group has this page key in ModifyItems.
                                 If Me._document.Properties.ProjectFileMode <> ProjectFileModeKeys.新規 Then
                                     isGoukei = True
+                                End If
+
+                                Dim matchNumber As String = wkGroupNumber
+                                Dim arrangedNumber As Integer
+                                If Me._autoGroupings Then
+                                    matchNumber = If(Me._displayToArranged.TryGetValue(CInt(wkGroupNumber), arrangedNumber), arrangedNumber.ToString, "")
                                 End If
 
                                 '対象グループがある場合
                                 For Each tGr As Group In docs.Groups
                                     tGr.Activate()
+                                    isGoukei = (Me._document.Properties.ProjectFileMode <> ProjectFileModeKeys.新規)
 
                                     If Me._document.Properties.ProjectFileMode <> ProjectFileModeKeys.新規 Then
                                         For Each room As DiagramRoom In tGr.UnitList
@@ -710,11 +721,12 @@ Namespace Belsara.PrintDocumentObjects
                                     End If
 
                                     ' _autoGroupings is set only by UpdateVirtualExcelSheet, so
-                                    ' that must run first. Auto-grouped pages compare the cell
-                                    ' with ArrangedGroupNumber, other pages with Number.
+                                    ' that must run first. Auto-grouped pages compare the group
+                                    ' behind the cell's display number with ArrangedGroupNumber,
+                                    ' other pages compare the cell with Number.
                                     Dim targetNumber As Integer = If(Me._autoGroupings, tGr.ArrangedGroupNumber, tGr.Number)
 
-                                    If wkGroupNumber = targetNumber.ToString Then
+                                    If matchNumber = targetNumber.ToString Then
                                         '対象グループの場合、住戸の有無を判定
                                         targetFlg = If(tGr.UnitList.Count > 0, True, False)
                                         Exit For

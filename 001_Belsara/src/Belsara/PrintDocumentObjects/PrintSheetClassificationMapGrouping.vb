@@ -171,8 +171,9 @@ Namespace Belsara.PrintDocumentObjects
                 '線の書き込み
                 DrawGroupingMap(exSheet, evaluationName, _details)
             Catch ex As Exception
-                ' The error is shown to the user and True is still returned.
+                ' The error is shown to the user and False is returned.
                 MsgBox(ex.Message)
+                Return False
             Finally
                 _prnDocument.PrintingFlg = False
             End Try
@@ -237,6 +238,7 @@ Namespace Belsara.PrintDocumentObjects
             drawRefuge = _document.DiagramRoot.Floors.ShowRefugeSimbol
             drawExitgate = _document.DiagramRoot.Floors.ShowGatewaySimbol
 
+            Try
             _document.DiagramRoot.Floors.ShowRefugeSimbol = drawExitSimbol
             _document.DiagramRoot.Floors.ShowGatewaySimbol = drawGatewaySimbol
 
@@ -400,11 +402,14 @@ Namespace Belsara.PrintDocumentObjects
                 GraphicsInfo.positionX = positionX
                 GraphicsInfo.positionY = positionY
             End If
+            img.Dispose()
 
+            Finally
             ' Restores the symbol settings saved before drawing.
             _document.DiagramRoot.Floors.ShowRefugeSimbol = drawRefuge
             _document.DiagramRoot.Floors.ShowGatewaySimbol = drawExitgate
             _document.DiagramRoot.Floors.RefreshDrawingObject()
+            End Try
         End Sub
         ''' <summary>
         ''' Depends on GraphicsInfo filled by GroupingMapForPrint during UpdateVirtualExcelSheet.

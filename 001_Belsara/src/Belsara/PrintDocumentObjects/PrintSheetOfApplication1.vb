@@ -284,7 +284,7 @@ aa:
                             buf2 = maneModifyRoom.DeliveryNumber
 
                             'リストに、’住戸番号低位桁' をキーに、 '交付番号'を登録
-                            List.Add(maneModifyRoom.DeliveryNumber_Low, maneModifyRoom.DeliveryNumber)
+                            List(maneModifyRoom.DeliveryNumber_Low) = maneModifyRoom.DeliveryNumber
                         Else
                             Kanabuf2 = maneModifyRoom.DeliveryNumber_Low.Trim()
                             '　処理済の '住戸番号（下）' と異なるとき
@@ -474,7 +474,7 @@ aa:
                             buf2 = maneModifyRoom.DeliveryNumber
 
                             'リストに、’住戸番号低位桁' をキーに、 '交付番号'を登録
-                            List.Add(maneModifyRoom.DeliveryNumber_Low, maneModifyRoom.DeliveryNumber)
+                            List(maneModifyRoom.DeliveryNumber_Low) = maneModifyRoom.DeliveryNumber
                         Else
                             Dim buf3_InLoop As String = ""
                             buf3_InLoop = maneModifyRoom.DeliveryNumber_Low.Trim()
@@ -812,7 +812,7 @@ aa:
                                 result = stringVal.Substring(0, length)
                                 stringList.Add(result)
 
-                                tmp = stringVal.Replace(result, "")
+                                tmp = stringVal.Substring(length)
                                 stringList.Add(tmp)
                             End If
                         End If

@@ -278,9 +278,9 @@ Public Class PrintSheetOfApplication2EvaluationItem
         '折り返し行数
         Dim ease As Integer
 
-        ' Number of full pages of units. For example, 70 units at 30 rows gives 2, so the third
+        ' Index of the page that holds the last unit. For example, 70 units at 30 rows gives 2, so the third
         ' page is the one that must leave room for the footer.
-        ease = unitCount \ rowCount999
+        ease = (unitCount - 1) \ rowCount999
 
         Dim nowRow As Integer = 0
 

@@ -248,8 +248,8 @@ Namespace Belsara.PrintDocumentObjects
                 exSheet.SetValue(CInt(CellKeys.構造その他_免震), If(chk, "■", "□"))
                 exSheet.SetValue(CInt(CellKeys.構造その他_免震), 1, 0, "免震")
                 chk = .GetBoolValue(DocumentBuildingStructureKeys.構造躯体_その他)
-                exSheet.SetValue(CInt(CellKeys.構造その他_免震), If(chk, "■", "□"))
-                exSheet.SetValue(CInt(CellKeys.構造その他_免震), 1, 0, "その他")
+                exSheet.SetValue(CInt(CellKeys.構造その他_その他), If(chk, "■", "□"))
+                exSheet.SetValue(CInt(CellKeys.構造その他_その他), 1, 0, "その他")
 
                 chk = .GetBoolValue(DocumentBuildingStructureKeys.免震_免震建築物_平成12年建設省告示)
                 exSheet.SetValue(CInt(CellKeys.構造その他_免震建築物), If(chk, "■", "□"))
@@ -375,9 +375,9 @@ Namespace Belsara.PrintDocumentObjects
                     If Integer.TryParse(.GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法), intValue) Then
                         Dim imValue As BuildingStructureGroundImproveMethodTypeKeys = intValue
                         If imValue = BuildingStructureGroundImproveMethodTypeKeys.その他 Then
-                            tmpStr = tmpStr & .GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他)
+                            tmpStr = tmpStr & CStr(If(tmpStr = "", "", "、")) & .GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他)
                         Else
-                            tmpStr = tmpStr & imValue.ToString
+                            tmpStr = tmpStr & CStr(If(tmpStr = "", "", "、")) & imValue.ToString
                         End If
                     End If
                 End If

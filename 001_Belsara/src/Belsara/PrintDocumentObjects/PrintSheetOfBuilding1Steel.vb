@@ -149,8 +149,8 @@ Namespace Belsara.PrintDocumentObjects
             exSheet.SetValue(CellKeys.構造その他_免震, 1, 0, "免震")
 
             BoolValue = bsk.GetBoolValue(DocumentBuildingStructureKeys.構造躯体_その他)
-            exSheet.SetValue(CellKeys.構造その他_免震, IIf(BoolValue, "■", "□"))
-            exSheet.SetValue(CellKeys.構造その他_免震, 1, 0, "その他")
+            exSheet.SetValue(CellKeys.構造その他_その他, IIf(BoolValue, "■", "□"))
+            exSheet.SetValue(CellKeys.構造その他_その他, 1, 0, "その他")
             '1330
             BoolValue = bsk.GetBoolValue(DocumentBuildingStructureKeys.免震_免震建築物_平成12年建設省告示)
             exSheet.SetValue(CellKeys.構造その他_免震建築物, IIf(BoolValue, "■", "□")) '建設省告示
@@ -310,9 +310,9 @@ Namespace Belsara.PrintDocumentObjects
                 If Integer.TryParse(bsk.GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法), enumIntValue) Then
                     Dim enumValue As Belsara.FixedDataObjects.BuildingStructureGroundImproveMethodTypeKeys = enumIntValue
                     If enumValue = FixedDataObjects.BuildingStructureGroundImproveMethodTypeKeys.その他 Then
-                        checkMark &= bsk.GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他)
+                        checkMark &= (If(checkMark = "", "", "、")) & bsk.GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他)
                     Else
-                        checkMark &= enumValue.ToString
+                        checkMark &= (If(checkMark = "", "", "、")) & enumValue.ToString
                     End If
                 End If
             End If

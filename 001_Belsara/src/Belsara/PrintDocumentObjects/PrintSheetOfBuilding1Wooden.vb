@@ -165,8 +165,8 @@ Namespace Belsara.PrintDocumentObjects
         exSheet.SetValue(CellKeys.構造その他_免震, IIf(isBool, "■", "□"))
         exSheet.SetValue(CellKeys.構造その他_免震, 1, 0, "免震")
         isBool = .GetBoolValue(DocumentBuildingStructureKeys.構造躯体_その他)
-        exSheet.SetValue(CellKeys.構造その他_免震, IIf(isBool, "■", "□"))
-        exSheet.SetValue(CellKeys.構造その他_免震, 1, 0, "その他")
+        exSheet.SetValue(CellKeys.構造その他_その他, IIf(isBool, "■", "□"))
+        exSheet.SetValue(CellKeys.構造その他_その他, 1, 0, "その他")
 
         '免震建築物（項目）
         isBool = .GetBoolValue(DocumentBuildingStructureKeys.免震_免震建築物_平成12年建設省告示)

@@ -2255,8 +2255,9 @@ Namespace Belsara.PrintDocumentObjects
                     If kiso2 = BuildingStructureGroundSurveyMethodTypeKeys.その他 Then
                         ' The "、" separator goes in only when text is already present. Example:
                         ' first その他 with text "X" and second member Y gives "X、Y". An unparsable
-                        ' first entry leaves "Y" with no leading separator.
-                        stringBindString = stringBindString & If(stringBindString = "", "", "、") & .GetValue(DocumentBuildingStructureKeys.地盤の許容応力度_地盤調査方法等_その他2)
+                        ' first entry leaves "Y" with no leading separator, and a blank その他 text
+                        ' adds no separator.
+                        stringBindString = stringBindString & If(stringBindString = "" OrElse .GetValue(DocumentBuildingStructureKeys.地盤の許容応力度_地盤調査方法等_その他2).Trim = "", "", "、") & .GetValue(DocumentBuildingStructureKeys.地盤の許容応力度_地盤調査方法等_その他2)
                     Else
                         stringBindString = stringBindString & If(stringBindString = "", "", "、") & kiso2.ToString
                     End If
@@ -2299,10 +2300,9 @@ Namespace Belsara.PrintDocumentObjects
 
                         kisoImprove2 = CType(targetInteger, BuildingStructureGroundImproveMethodTypeKeys)
                         If kisoImprove2 = BuildingStructureGroundImproveMethodTypeKeys.その他 Then
-                            ' An その他 entry whose text is blank adds nothing but can still leave a
-                            ' separator. Example: "A" followed by a blank その他 gives "A、", which
-                            ' still counts as non-blank at 2250.
-                            stringBindString = stringBindString & If(stringBindString = "", "", "、") & .GetValue(DocumentBuildingStructureKeys.地盤の許容応力度_地盤改良方法_その他2)
+                            ' An その他 entry whose text is blank adds nothing and no separator.
+                            ' Example: "A" followed by a blank その他 gives "A".
+                            stringBindString = stringBindString & If(stringBindString = "" OrElse .GetValue(DocumentBuildingStructureKeys.地盤の許容応力度_地盤改良方法_その他2).Trim = "", "", "、") & .GetValue(DocumentBuildingStructureKeys.地盤の許容応力度_地盤改良方法_その他2)
                         Else
                             stringBindString = stringBindString & If(stringBindString = "", "", "、") & kisoWaku(kisoImprove2).Text
                         End If
@@ -2320,7 +2320,7 @@ Namespace Belsara.PrintDocumentObjects
                         ' Their earlier values are not needed past this point.
                         kisoImprove1 = CType(targetInteger, BuildingStructureGroundImproveMethodTypeKeys)
                         If kisoImprove1 = BuildingStructureGroundImproveMethodTypeKeys.その他 Then
-                            stringBindString = stringBindString & If(stringBindString = "", "", "、") & .GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他)
+                            stringBindString = stringBindString & If(stringBindString = "" OrElse .GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他).Trim = "", "", "、") & .GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他)
                         Else
                             stringBindString = stringBindString & If(stringBindString = "", "", "、") & kisoWaku(kisoImprove1).Text
                         End If
@@ -2335,7 +2335,7 @@ Namespace Belsara.PrintDocumentObjects
 
                         kisoImprove2 = CType(targetInteger, BuildingStructureGroundImproveMethodTypeKeys)
                         If kisoImprove2 = BuildingStructureGroundImproveMethodTypeKeys.その他 Then
-                            stringBindString = stringBindString & If(stringBindString = "", "", "、") & .GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他2)
+                            stringBindString = stringBindString & If(stringBindString = "" OrElse .GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他2).Trim = "", "", "、") & .GetValue(DocumentBuildingStructureKeys.杭状改良地盤_地盤改良方法_その他2)
                         Else
                             stringBindString = stringBindString & If(stringBindString = "", "", "、") & kisoWaku(kisoImprove2).Text
                         End If

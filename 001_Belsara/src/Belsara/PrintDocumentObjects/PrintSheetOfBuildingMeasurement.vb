@@ -1051,10 +1051,10 @@ Namespace Belsara.PrintDocumentObjects
                 Dim c As Integer = cards.Count + cardsInsulation.Count + types.Count
 
                 'ユニット断熱　認定書非認定項目入力の状況
-                If Not haveBkAnt Then
+                If Not haveBkAnt AndAlso c > 0 Then
                     ' Same count as in CreateReport5_2: certificates plus one optional Ａ row,
                     ' minus the pre-laid row. Example: haveBkAnt with one B and one C gives c = 2.
-                    ' No Ａ row and no certificate gives -1.
+                    ' No Ａ row and no certificate gives 0.
                     c = c - 1
                 End If
                 ' The return value is only the number of rows added here, and the caller adds it
@@ -1224,9 +1224,9 @@ Namespace Belsara.PrintDocumentObjects
                 Dim rowNumber As Integer = exSheet.GetRow(CellKeys.温熱_一次エネ_評価方法) + gap
                 ' Rows needed are one Ａ row (if haveBkAnt) plus one per certificate, and the
                 ' pre-laid row covers one of them. Example: Ａ row plus 2 certificates gives c = 2
-                ' inserted rows and 3 rows in total. With no Ａ row and no certificate, c is -1, no
-                ' row is inserted and the caller's gap drops by one.
-                Dim c As Integer = If(haveBkAnt, 0, -1) + cards.Count + types.Count + badges.Count
+                ' inserted rows and 3 rows in total. With no Ａ row and no certificate, c is 0 and no
+                ' row is inserted.
+                Dim c As Integer = Math.Max(0, If(haveBkAnt, 0, -1) + cards.Count + types.Count + badges.Count)
                 ret = c
 
                 'A項目の該当入力をまかなう行数を確保する

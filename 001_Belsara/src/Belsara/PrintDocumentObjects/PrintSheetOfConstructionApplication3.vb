@@ -186,11 +186,11 @@ Namespace Belsara.PrintDocumentObjects
 			exSheet.SetValue(CellKeys.住居表示4, summary.GetValue(Belsara.DocumentObjects.DocumentApplicationBuildingKeys.表示番地))
 
 
-			' Only elements 0 and 1 are read, so the split result must hold at least two entries.
-			Dim aryOther As String() = Me.SeparateTextArray(summary.GetValue(Belsara.DocumentObjects.DocumentApplicationBuildingKeys.その他必要な事項), 2, vbNewLine)
+			' Elements 0 to 2 are read, so the split result must hold at least three entries.
+			Dim aryOther As String() = Me.SeparateTextArray(summary.GetValue(Belsara.DocumentObjects.DocumentApplicationBuildingKeys.その他必要な事項), 3, vbNewLine)
 			exSheet.SetValue(CellKeys.その他必要な事項1, aryOther(0))
 			exSheet.SetValue(CellKeys.その他必要な事項2, aryOther(1))
-			exSheet.SetValue(CellKeys.その他必要な事項3, aryOther(1))
+			exSheet.SetValue(CellKeys.その他必要な事項3, aryOther(2))
 
 			' Elements 0 to 2 are read here.
 			Dim aryRem As String() = Me.SeparateTextArray(summary.GetValue(Belsara.DocumentObjects.DocumentApplicationBuildingKeys.備考), 4, vbNewLine)

@@ -712,6 +712,7 @@ Namespace Belsara.PrintDocumentObjects
                             End If
                             .Dispose()
                         End With
+                        rng_c.Dispose()
                     Next
 
                 End If
@@ -759,7 +760,11 @@ Namespace Belsara.PrintDocumentObjects
 
                             ' Changing c here makes the scan continue after the merged run.
                             c = mergeEnd
-                            If c >= rng_rowObj.Columns.Count Then Exit For
+                            If c >= rng_rowObj.Columns.Count Then
+                                brds.Dispose()
+                                rng_tmp.Dispose()
+                                Exit For
+                            End If
                         End If
                     End If
                     brds.Dispose()

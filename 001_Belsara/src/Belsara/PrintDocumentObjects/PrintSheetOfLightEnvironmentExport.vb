@@ -498,7 +498,7 @@ Namespace Belsara.PrintDocumentObjects
                                 Dim asc As Decimal = CDec(year_str)
                                 Dim twice As Decimal = CDec(asc.ToString("0.000"))
                                 exSheet.SetValue(&H3F9 + y_cnt, t, 0, twice)
-                                exSheet.SetValue(&H3FF + y_cnt, t, 0, year_str)
+                                exSheet.SetValue(&H3FF + y_cnt, t, 0, twice)
                             Else
                                 exSheet.SetValue(&H3F9 + y_cnt, t, 0, "")
                                 exSheet.SetValue(&H3FF + y_cnt, t, 0, "")
@@ -544,8 +544,8 @@ Namespace Belsara.PrintDocumentObjects
                     '開口面積(設計時)
                     valueS = Format(cards(cnt).設計時_開口面積_合計, "0.00")
                     exSheet.SetValue(&H775 + y_cnt, 0, 0, CDec(valueS))
-                    ex_x_cnt = exSheet.GetCol(&H76E + y_cnt) - 1
-                    ex_y_cnt = exSheet.GetRow(&H76E + y_cnt) - 1
+                    ex_x_cnt = exSheet.GetCol(&H775 + y_cnt) - 1
+                    ex_y_cnt = exSheet.GetRow(&H775 + y_cnt) - 1
                     exSheet.XlBook.Pos(ex_x_cnt, ex_y_cnt).Attr.PosHorz = ExcelCreator.xlPosHorz.xlPosHorzRight
 
                     exSheet.Cell(&H76E + y_cnt, 0, 0).Attr.Format = "0.00"
@@ -779,6 +779,7 @@ Namespace Belsara.PrintDocumentObjects
             Dim pageindex As Integer = 1
             Dim groupname As String = "建具寸法(建設)"
             Dim Formula As String = "=FittingList" 'ここでvalidationの対象とする範囲を調整)
+            Dim fittingFormula As String = Formula
             Dim idy As Integer = 19
             Dim ws_tr As WorkSheet = Me._printDocument.WorkSheets.Item(groupname)
             ' FittingList covers rows 4–604 of column S on the fitting sheet. The lookups below
@@ -803,7 +804,7 @@ Namespace Belsara.PrintDocumentObjects
                         validation_a.Dispose()
                         Dim validation_b = workSheet.Range(blockStartRow, 13, blockEndRow, 13).Validation
                         validation_b.Delete()
-                        validation_b.Add(Validation.XlDVTypeEnum.xlValidateList, Validation.XlDVAlertStyleEnum.xlValidAlertInformation, Validation.XlFormatConditionOperatorEnum.xlEqual, Formula, "")
+                        validation_b.Add(Validation.XlDVTypeEnum.xlValidateList, Validation.XlDVAlertStyleEnum.xlValidAlertInformation, Validation.XlFormatConditionOperatorEnum.xlEqual, fittingFormula, "")
                         validation_b.Dispose()
                         Dim zz As Integer
                         For zz = blockStartRow To blockEndRow
@@ -817,10 +818,10 @@ Namespace Belsara.PrintDocumentObjects
                                 If objStr.Length > 0 Then
                                     Dim openingItem As Belsara.DocumentObjects.Opening = Me._document.Openings.FindSymbol(objStr)
                                     If openingItem IsNot Nothing Then
-                                        If openingItem.Width <> ConvertValue.ToDecimal(workSheet.Cells(zz, 14).Value.ToString) Then
+                                        If workSheet.Cells(zz, 14).Value IsNot Nothing AndAlso openingItem.Width <> ConvertValue.ToDecimal(workSheet.Cells(zz, 14).Value.ToString) Then
                                             synchroFlg = True
 
-                                        ElseIf openingItem.Height <> ConvertValue.ToDecimal(workSheet.Cells(zz, 15).Value.ToString) Then
+                                        ElseIf workSheet.Cells(zz, 15).Value IsNot Nothing AndAlso openingItem.Height <> ConvertValue.ToDecimal(workSheet.Cells(zz, 15).Value.ToString) Then
                                             synchroFlg = True
                                         End If
                                     End If

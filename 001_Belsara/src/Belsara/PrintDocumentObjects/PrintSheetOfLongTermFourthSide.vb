@@ -461,8 +461,8 @@ Namespace Belsara.PrintDocumentObjects
                 exSheet.SetValue(CellKeys.一次エネルギー_外皮_仕様基準, IIf(tmp, "■", "□"))
 
                 If JiteBusiEyukaHouse Then
-                    '床面積合計
-                    tmp = .GetBoolValue(DocumentLongTermEcoKeys.一次エネルギー消費量等級_基準1_面積_床面積合計_Web)
+                    '断熱性能等
+                    tmp = .GetBoolValue(DocumentLongTermEcoKeys.一次エネルギー消費量等級_基準1_外皮_断熱性能等_Web)
                     exSheet.SetValue(CellKeys.一次エネルギー_外皮_断熱性能等_Web, IIf(tmp, "■", "□"))
                 Else
                     exSheet.SetValue(CellKeys.一次エネルギー_外皮_断熱性能等_Web, "□")

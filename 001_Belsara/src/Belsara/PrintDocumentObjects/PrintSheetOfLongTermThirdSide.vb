@@ -201,9 +201,7 @@ Namespace Belsara.PrintDocumentObjects
         ''' <remarks></remarks>
         Public Overrides Function UpdateVirtualExcelSheet(ByVal exSheet As ExcelSheet) As Boolean
             ' Header and footer are written first, then the three sections. Each section fills its
-            ' own cell-key range (5000s, 6000s, 7000s), except that the trailing call in
-            ' partLongTermVariability targets the 6090 cell that partLongTermUnitMaintenance also
-            ' fills. Reordering these calls therefore changes which write to that cell comes last.
+            ' own cell-key range (5000s, 6000s, 7000s).
             Call Me.HeaderFooterWrite(exSheet)
             Call partLongTermVariability(exSheet)
             Call partLongTermUnitMaintenance(exSheet)
@@ -251,7 +249,7 @@ Namespace Belsara.PrintDocumentObjects
             ' Only this section advances the counter before its trailing mountOtherDocument call.
             ' The 1 passed as the last argument differs from the 2 used by the other two sections.
             cnt = cnt + 1
-            Call mountOtherDocument(exSheet, documentLongTerm, DescriptionGroupKeys.グループ1, CellKeys.住戸維持管理_記載図書, cnt, 1)
+            Call mountOtherDocument(exSheet, documentLongTerm, DescriptionGroupKeys.グループ1, CellKeys.可変性_設計図書, cnt, 1)
         End Sub
 
         ''' <summary>住戸_維持管理（専用配管）</summary>
@@ -417,13 +415,9 @@ Namespace Belsara.PrintDocumentObjects
                         useForm = (tmpI = FixedDatas.UnitOPCElevatorUseTypes(UnitOPCElevatorUseTypeKeys.エレベーターを利用し到達できる).Key)
                         exSheet.SetValue(CellKeys.高齢者_エレベーター_利用_エレベーター, If(useForm, "■", "□"))
 
-                        ' If the elevator-reach key matched, useForm is still True at this point.
-                        ' In that case 利用2 is not read and the stairs-reach box below also prints
-                        ' ■. 利用2 decides the box only when the elevator option did not match.
-                        If useForm = False Then
-                            tmpI = .GetIntValue(DocumentLongTermOldPersonKeys.エレベーター_利用2)
-                            useForm = (tmpI = FixedDatas.UnitOPCElevatorUseTypes(UnitOPCElevatorUseTypeKeys.共用階段を利用し到達できる).Key)
-                        End If
+                        ' 利用2 alone decides the stairs-reach box below.
+                        tmpI = .GetIntValue(DocumentLongTermOldPersonKeys.エレベーター_利用2)
+                        useForm = (tmpI = FixedDatas.UnitOPCElevatorUseTypes(UnitOPCElevatorUseTypeKeys.共用階段を利用し到達できる).Key)
                         exSheet.SetValue(CellKeys.高齢者_エレベーター_利用_共用階段, If(useForm, "■", "□"))
 
                         tmpI = .GetIntValue(DocumentLongTermOldPersonKeys.エレベーター_仕様1)

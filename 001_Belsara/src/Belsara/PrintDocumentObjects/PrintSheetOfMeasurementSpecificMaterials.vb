@@ -194,7 +194,7 @@ Namespace Belsara.PrintDocumentObjects
                     If cnt = baseRowsCount * pageBreakCount Then
                         ' This is reached after every baseRowsCount units, e.g. units 30 and 60
                         ' when 30 rows fit a page.
-                        Dim cr As Integer = _startRow + rowCount - 1            'ページを抜ける行
+                        Dim cr As Integer = _startRow + rowCount            'ページを抜ける行
                         'ページブレーク
                         exSheet.XlBook.Pos(0, cr).Break = True
                         '終端行罫線

@@ -235,9 +235,9 @@ Namespace Belsara.PrintDocumentObjects
 
                         Dim rowsCnt As Integer
                         If pageDataCnt = pageBrk Then
-                            ' The last page is always filled to a full page of baseRowsCount - 1
+                            ' The last page is always filled to a full page of baseRowsCount
                             ' rows. Earlier pages get only the rows their records used.
-                            rowsCnt = baseRowsCount - 1                                       'シートの項目行数＝シート最大行数－項目見出し行数
+                            rowsCnt = baseRowsCount                                           'シートの項目行数＝1ページに印刷される行数
                         Else
                             rowsCnt = brkPointDic.Item(pageDataCnt)
                         End If

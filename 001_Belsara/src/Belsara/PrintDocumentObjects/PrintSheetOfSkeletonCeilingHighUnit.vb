@@ -139,7 +139,7 @@ Namespace Belsara.PrintDocumentObjects
 						' Breaks before this unit when its storey rows would overrun the page, so
 						' a unit's rows are never split across pages; the recorded break row is
 						' the last row already written.
-						If lineCountOfPage + 層数 - 1 > _recordsOfPage Then
+						If lineCountOfPage + 層数 > _recordsOfPage Then
 							pageCount += 1
 							printLines.Add((headOfPageRowForMove + intLineCount - 1))
 							lineCountOfPage = 0
@@ -215,7 +215,7 @@ Namespace Belsara.PrintDocumentObjects
 						Dim rec As New [record]
 						' A record must match on both unit name and storey count; with no match,
 						' rec keeps its default value, its details array is Nothing, and the
-						' writes below depend on a match whenever a table is found.
+						' per-storey detail writes below are skipped.
 						For i As Integer = 0 To レコード.Count - 1
 							If レコード(i).住戸名 = diagramRoom.Text AndAlso レコード(i).層数 = 層数 Then
 								rec = レコード(i)
@@ -244,6 +244,7 @@ Namespace Belsara.PrintDocumentObjects
 								exSheet.SetValue(CellKeys.階, intLineCount + 3, 0, table.GetValue(SelfEvaluationItemKeys.更新_4階_階))
 								階差 = 3
 							End If
+							If rec.details Is Nothing Then 階差 = -1
 							For q As Integer = 0 To 階差
 								If q = 0 Then
 									' Wall and column presence are written only on the unit's

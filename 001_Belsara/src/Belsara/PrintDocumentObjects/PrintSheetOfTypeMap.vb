@@ -137,6 +137,8 @@ Namespace Belsara.PrintDocumentObjects
 
             editer.ActiveDrawTextIndex = 1
             editer.SaveEmf(GraphicsInfo.temporaryFile.FullPath, _document.Root.ActivePrinterName)
+            editer.Dispose()
+            control.Dispose()
 
             ' The EMF is loaded again only to read its size in pixels for scaling.
             Dim emf As Image = Image.FromFile(GraphicsInfo.temporaryFile.FullPath)
@@ -148,8 +150,8 @@ Namespace Belsara.PrintDocumentObjects
                 GraphicsInfo.emfSize.Width = CInt(emf.Width * scale)
 
                 If GraphicsInfo.emfSize.Height > defaultHeight Then
-                    GraphicsInfo.emfSize.Height = CInt(GraphicsInfo.emfSize.Height * (defaultHeight / GraphicsInfo.emfSize.Height) * 0.99)
                     GraphicsInfo.emfSize.Width = CInt(GraphicsInfo.emfSize.Width * (defaultHeight / GraphicsInfo.emfSize.Height) * 0.99)
+                    GraphicsInfo.emfSize.Height = CInt(GraphicsInfo.emfSize.Height * (defaultHeight / GraphicsInfo.emfSize.Height) * 0.99)
                 End If
 
                 ' Centres the picture horizontally, then shifts it 60 to the left. With a 400 area
@@ -190,6 +192,7 @@ Namespace Belsara.PrintDocumentObjects
                 GraphicsInfo.positionX = startPoint
                 GraphicsInfo.positionY = CSng(nowBottomHeight)
             End If
+            emf.Dispose()
         End Sub
 
         Public Overrides Sub UpdateWorkSheet(ByVal workSheet As Belsara.ExcelLateBinding.WorkSheet)

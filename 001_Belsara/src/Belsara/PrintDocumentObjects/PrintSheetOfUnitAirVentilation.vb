@@ -307,6 +307,7 @@ Namespace Belsara.PrintDocumentObjects
 
                     End If
                     Row = 0
+                    RecordCount = 0
 
                     '記載図書、その他の内容をexSheetに代入
                     exSheet.SetValue(CellKeys.記載図書1, 記載図書1)

@@ -58,8 +58,8 @@ Namespace Belsara.PrintDocumentObjects
             pageNo2 = 0
             IsChecked = False
 
-            ' Cleared once, before the loop, not per page. Slots not assigned on a later page keep
-            ' whatever they held.
+            ' Cleared before the loop and again at the start of each page. Slots not assigned on a
+            ' later page stay empty.
             For iCount = LBound(Targets) To UBound(Targets)
                 Targets(iCount) = ""
             Next
@@ -101,6 +101,9 @@ Namespace Belsara.PrintDocumentObjects
                                     SetAssessorsInputCheck(exSheet, False)
                                 End If
                                 pageNo2 = 0
+                                For iCount = LBound(Targets) To UBound(Targets)
+                                    Targets(iCount) = ""
+                                Next
                                 Dim descrKey As DescriptionGroupKeys = DescriptionGroupKeys.グループ1
                                 Dim iCnt As Integer = 0
                                 ' The drawing list is taken from the first group on the page only.

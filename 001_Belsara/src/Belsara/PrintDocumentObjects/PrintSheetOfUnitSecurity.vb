@@ -162,6 +162,7 @@ Namespace Belsara.PrintDocumentObjects
                         ' type "1" is recorded; after that dividecount is above zero and the list
                         ' is kept.
                         If dividecount = 0 Then
+                            ReDim sheet_a(5)
 
                             '記載図書のとき格納******************************
                             desGroup = DescriptionGroupKeys.グループ1 '******

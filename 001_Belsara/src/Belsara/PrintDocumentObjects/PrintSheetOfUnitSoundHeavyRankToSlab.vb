@@ -291,10 +291,10 @@ Namespace Belsara.PrintDocumentObjects
                                         DataA.cards(k).等級 =
                                         .GetIntValue(.GetDataKey(_dataBlockKey, DocumentUnitSoundHeavyFloorKeys.Offset_等級)).ToString()
 
-                                        DataA.cards(k).受音室名 = .GetValue(.GetDataKey(_dataBlockKey, DocumentUnitSoundHeavyFloorKeys.基準_衝撃音対策等級))
+                                        DataA.cards(k).受音室名 = .GetValue(.GetDataKey(_dataBlockKey, DocumentUnitSoundHeavyFloorKeys.Offset_受音室名))
 
-                                        DataA.cards(k).特認 = GetCheckMark(BaseDoc, DocumentUnitSoundHeavyFloorKeys.上階_該当なし)
-                                        DataA.cards(k).均質単板スラブ = GetCheckMark(BaseDoc, DocumentUnitSoundHeavyFloorKeys.下階_該当なし)
+                                        DataA.cards(k).特認 = GetCheckMark(BaseDoc, DocumentUnitSoundHeavyFloorKeys.Offset_特認)
+                                        DataA.cards(k).均質単板スラブ = GetCheckMark(BaseDoc, DocumentUnitSoundHeavyFloorKeys.Offset_床構造_均質単板スラブ)
                                         DataA.cards(k).ボイドスラブ = GetCheckMark(BaseDoc, DocumentUnitSoundHeavyFloorKeys.Offset_床構造_ボイドスラブ)
                                         DataA.cards(k).端部拘束_0辺 = GetCheckMark(BaseDoc, DocumentUnitSoundHeavyFloorKeys.Offset_端部拘束条件_項目1)
                                         ' When the first end-restraint item is checked, the grade

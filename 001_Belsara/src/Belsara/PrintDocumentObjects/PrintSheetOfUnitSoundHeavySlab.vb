@@ -407,7 +407,7 @@ Namespace Belsara.PrintDocumentObjects
                                         If data.TypeAlls.Length = 0 Then
                                             data.TypeAlls = group.UnitList(index).PlanTypeName
                                         Else
-                                            data.TypeAlls = data.TypeAlls & If(data.TypeAlls = group.UnitList(index).PlanTypeName, "", "," & group.UnitList(index).PlanTypeName)
+                                            data.TypeAlls = data.TypeAlls & If(Array.IndexOf(data.TypeAlls.Split(","c), group.UnitList(index).PlanTypeName) >= 0, "", "," & group.UnitList(index).PlanTypeName)
                                         End If
                                         ' Unit names are joined with ", ". Example: units 101 and
                                         ' 102 give "101, 102".

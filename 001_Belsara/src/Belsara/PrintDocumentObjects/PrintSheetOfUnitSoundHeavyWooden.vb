@@ -461,6 +461,7 @@ Namespace Belsara.PrintDocumentObjects
                                 ' Wooden is set when the group is marked for the wooden equivalent
                                 ' slab thickness. It is also set when the building's construction
                                 ' type is 木造 and the general equivalent slab thickness flag is on.
+                                Wooden = False
                                 If .GetBoolValue(DocumentUnitSoundHeavyFloorKeys.基準_相当スラブ厚_木造) = True Then                                           '木造設定されている
                                     Wooden = True
                                 ElseIf _document.ApplicationBuilding.GetConstructionType(False) = FixedDataObjects.ConstructionTypeKeys.木造 AndAlso .GetBoolValue(DocumentUnitSoundHeavyFloorKeys.基準_相当スラブ厚) = True Then '木造なのに設定値がない
@@ -486,7 +487,7 @@ Namespace Belsara.PrintDocumentObjects
                                         If wp.TypeAlls.Length = 0 Then
                                             wp.TypeAlls = grp.UnitList(k).PlanTypeName
                                         Else
-                                            If wp.TypeAlls = grp.UnitList(k).PlanTypeName Then
+                                            If Array.IndexOf(wp.TypeAlls.Split(","c), grp.UnitList(k).PlanTypeName) >= 0 Then
                                                 wp.TypeAlls &= ""
                                             Else
                                                 wp.TypeAlls &= "," & grp.UnitList(k).PlanTypeName

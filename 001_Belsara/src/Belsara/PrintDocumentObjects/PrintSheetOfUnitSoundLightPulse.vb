@@ -342,9 +342,9 @@ Namespace Belsara.PrintDocumentObjects
                                         ' offset, so the same offset reads a different row for
                                         ' each beginBlock.
                                         newData.record(i).等級 = .GetIntValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.Offset_等級))
-                                        newData.record(i).受音室名 = .GetValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.基準_衝撃音対策等級))
-                                        newData.record(i).特認 = .GetBoolValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.上階_該当なし))
-                                        newData.record(i).床構造区分1 = .GetBoolValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.下階_該当なし))
+                                        newData.record(i).受音室名 = .GetValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.Offset_受音室名))
+                                        newData.record(i).特認 = .GetBoolValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.Offset_特認))
+                                        newData.record(i).床構造区分1 = .GetBoolValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.Offset_床構造_床構造区分1))
                                         newData.record(i).床構造区分2 = .GetBoolValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.Offset_床構造_床構造区分2))
                                         newData.record(i).床構造区分3 = .GetBoolValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.Offset_床構造_床構造区分3))
                                         newData.record(i).構造区分1 = .GetBoolValue(.GetDataKey(beginBlock, DocumentUnitSoundLightFloorKeys.Offset_床仕上げ_構造区分1))

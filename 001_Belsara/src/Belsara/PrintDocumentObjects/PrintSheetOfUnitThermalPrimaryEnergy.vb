@@ -144,7 +144,7 @@ Public Class PrintSheetOfUnitThermalPrimaryEnergy
 		Dim clearSpecification As Boolean = False
 		Dim tmpClear As Boolean
 		Dim checklst As List(Of CellKeys)
-		Dim specificationData(10) As String
+		Dim specificationData(11) As String
 		Dim description As String
 
 		Dim index, pageCount, rowIndex As Integer
@@ -544,6 +544,7 @@ Public Class PrintSheetOfUnitThermalPrimaryEnergy
 				clearList.Add(cIndex, cRow)
 			Next
 		End If
+		clearSpecificationRow(exSheet, clearList)
 
 		Return True
 

@@ -125,7 +125,7 @@ Namespace Belsara.PrintDocumentObjects
 				' Unlike the other two sheets, one is subtracted from the row GetRow returns
 				' before it is used as the break row, so a result of 1 counts as "no break" here.
 				pageCount = exSheet.GetRow(rowIndex) - 1
-				If pageCount <> 0 Then
+				If pageCount > 0 Then
 					' 改ページ数を直接書き込む
 					exSheet.SetValue(rowIndex, "")
 					exSheet.XlBook.Pos(0, pageCount).Break = True

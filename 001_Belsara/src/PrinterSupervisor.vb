@@ -14,6 +14,7 @@ Public Class PrinterSupervisor
       If anotherThreadProgress.Cancel Then Exit Do
       System.Threading.Thread.Sleep(dt)
       leftTime += dt
+      _printQueue.Refresh()
       If _printQueue.NumberOfJobs > 0 Then
         Dim jids As New Generic.List(Of PrintSystemJobInfo)
         For Each pjInfo As PrintSystemJobInfo In _printQueue.GetPrintJobInfoCollection
@@ -43,19 +44,21 @@ Public Class PrinterSupervisor
           Exit Do
         End Try
 
-      Loop Until (job.JobStatus = PrintJobStatus.Completed _
-                  OrElse job.JobStatus = PrintJobStatus.Deleted _
-                  OrElse job.JobStatus = PrintJobStatus.Deleting _
-                  OrElse job.JobStatus = PrintJobStatus.Printed _
-                  OrElse job.JobStatus = PrintJobStatus.Printing _
-                  OrElse job.JobStatus = PrintJobStatus.Retained _
-                  OrElse job.JobStatus = PrintJobStatus.Error _
-                  OrElse job.JobStatus = PrintJobStatus.Offline _
-                  OrElse job.JobStatus = PrintJobStatus.PaperOut _
-                  OrElse job.JobStatus = PrintJobStatus.UserIntervention _
+      Loop Until ((job.JobStatus And (PrintJobStatus.Completed _
+                  Or PrintJobStatus.Deleted _
+                  Or PrintJobStatus.Deleting _
+                  Or PrintJobStatus.Printed _
+                  Or PrintJobStatus.Printing _
+                  Or PrintJobStatus.Retained _
+                  Or PrintJobStatus.Error _
+                  Or PrintJobStatus.Offline _
+                  Or PrintJobStatus.PaperOut _
+                  Or PrintJobStatus.UserIntervention)) <> PrintJobStatus.None _
                   OrElse leftTime > 10000)
     End If
   
+    _printQueue.Dispose()
+    _localPrintServer.Dispose()
     ' True is returned on every path, including cancel and timeout.
     Return True
   End Function

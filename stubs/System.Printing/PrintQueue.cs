@@ -7,8 +7,10 @@ using System.Linq;
 
 namespace System.Printing
 {
-    public class LocalPrintServer
+    public class LocalPrintServer : IDisposable
     {
+        public void Dispose() { }
+
         public PrintQueue DefaultPrintQueue
         {
             get
@@ -20,10 +22,14 @@ namespace System.Printing
         }
     }
 
-    public class PrintQueue
+    public class PrintQueue : IDisposable
     {
         readonly string name;
         internal PrintQueue(string name) { this.name = name; }
+
+        // 毎回 lpq を読むので、読み直すものは無い
+        public void Refresh() { }
+        public void Dispose() { }
 
         public int NumberOfJobs => GetPrintJobInfoCollection().Count;
         // 無い番号は例外
@@ -60,7 +66,7 @@ namespace System.Printing
     [Flags]
     public enum PrintJobStatus
     {
-        Error = 2, Deleting = 4, Printing = 16, Offline = 32, PaperOut = 64, Printed = 128, Deleted = 256,
+        None = 0, Error = 2, Deleting = 4, Printing = 16, Offline = 32, PaperOut = 64, Printed = 128, Deleted = 256,
         UserIntervention = 1024, Completed = 4096, Retained = 8192
     }
 }

@@ -711,6 +711,18 @@ Public Class ApplicationApplicantReference
                 Dim collection As ApplicantCollection = _root.CommonData.Applicants
                 Dim key As String = ""
 
+                Dim wordKey As String = sendData.会社名
+                If wordKey = "" Then
+                    wordKey = sendData.氏名
+                    If wordKey = "" Then
+                        MessageBox.Show("氏名又は会社名が未入力です。", _
+                            Application.ProductName, _
+                            MessageBoxButtons.OK, _
+                            MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
+                End If
+
                 ' The record is replaced by removing the match and adding a new entry. The new
                 ' entry carries the IndexKey from setApplicantData, which is the loaded key when
                 ' _editData is non-zero.
@@ -727,18 +739,6 @@ Public Class ApplicationApplicantReference
                         Next
                     End If
                 End With
-
-                Dim wordKey As String = sendData.会社名
-                If wordKey = "" Then
-                    wordKey = sendData.氏名
-                    If wordKey = "" Then
-                        MessageBox.Show("氏名又は会社名が未入力です。", _
-                            Application.ProductName, _
-                            MessageBoxButtons.OK, _
-                            MessageBoxIcon.Exclamation)
-                        Exit Sub
-                    End If
-                End If
                 Dim newData As Applicant
                 Dim questions As New List(Of Applicant)
 

@@ -258,12 +258,11 @@ Public Class ApplicationChangeOutline
                     value = .GetValue(CType(210 + row, DocumentApplicationChangeOutlineKeys))
                     _outline(0, row).Text = value
                 Next
-            Else
-                ' 別紙の場合、配列に入れておく
-                For row As Integer = 0 To 199
-                    _entries(row) = .GetValue(CType(210 + row, DocumentApplicationChangeOutlineKeys))
-                Next
             End If
+            ' 別紙用に、配列に入れておく
+            For row As Integer = 0 To 199
+                _entries(row) = .GetValue(CType(210 + row, DocumentApplicationChangeOutlineKeys))
+            Next
         End With
 
     End Sub
@@ -391,7 +390,7 @@ Public Class ApplicationChangeOutline
                 Next
             End If
         End If
-        Dim issueNumberDialog As New IssueNumberDialog(_root)
+        Using issueNumberDialog As New IssueNumberDialog(_root)
         With issueNumberDialog
             If .ShowDialog() = DialogResult.OK Then
                 ' 交付番号を追加新規登録しているので
@@ -401,11 +400,12 @@ Public Class ApplicationChangeOutline
                 DispAllRangeIssueNumber(True)
             End If
         End With
+        End Using
     End Sub
 
 #Region "insert separate sheet"
     Private Sub _inputSeparateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _inputSeparateButton.Click
-        Dim separate As New ApplicationSeparateSheet(_root)
+        Using separate As New ApplicationSeparateSheet(_root)
         With separate
             .Entries = _entries
             Dim result As DialogResult = .ShowDialog()
@@ -415,6 +415,7 @@ Public Class ApplicationChangeOutline
             End If
             _entries = .Entries
         End With
+        End Using
     End Sub
 
 #End Region
@@ -457,8 +458,8 @@ Public Class ApplicationChangeOutline
         Dim start As Integer = CInt(_issueBranchFrom.Text)
         _issueBranchFrom.Text = Format(start, "00000")
 
-        Dim quantity As Integer = _document.ApplicationBuilding.GetIntValue(DocumentApplicationBuildingKeys.評価対象戸数)
-        ' To is derived from 評価対象戸数. A start of 101 with 24 units gives 124. If the end would pass
+        Dim quantity As Integer = _document.BackupDiagramRoot.Rooms.ToValidUnitsEx.Count
+        ' To is derived from the valid-unit count. A start of 101 with 24 units gives 124. If the end would pass
         ' 99999, From is cleared and To is left unchanged.
         Dim last As Integer = start + quantity - 1
         If last > 99999 Then

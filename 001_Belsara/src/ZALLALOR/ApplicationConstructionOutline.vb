@@ -145,6 +145,7 @@ Partial Public Class ApplicationConstructionOutline
             Dim RowCount As Integer = 30 '初期値
             For I As Integer = 0 To RowCount - 1
                 sTemp = .GetValue(CType(Belsara.DocumentObjects.DocumentApplicationConstructionOutlineKeys.検査対象工程検査年月日回 + 10 * I, Belsara.DocumentObjects.DocumentApplicationConstructionOutlineKeys))
+                _mainSheet(ColumnKeys.年月日, I).Value = Nothing
 
                 If sTemp.Length > 0 Then
                     Dim dTemp As Date = Nothing

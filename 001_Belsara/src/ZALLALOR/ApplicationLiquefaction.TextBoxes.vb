@@ -218,11 +218,12 @@ Partial Public Class ApplicationLiquefaction
             If Not _button.Tag Is Nothing AndAlso TypeOf _button.Tag Is TextBox Then
 
                 Dim _textBox As TextBox = DirectCast(_button.Tag, TextBox)
-                Dim _dlg As LiquefactionTextInputDialog = _
+                Using _dlg As LiquefactionTextInputDialog = _
                     New LiquefactionTextInputDialog(_root, _textBox)
                 _dlg.TitleText = AboutLiquefaction.GetSectionName(CType(_textBox.Tag, AboutLiquefaction.LqDataKey))
                 _dlg.StartPosition = FormStartPosition.CenterParent
                 _dlg.ShowDialog()
+                End Using
             End If
         End If
 

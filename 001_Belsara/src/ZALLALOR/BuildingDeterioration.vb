@@ -189,8 +189,17 @@ Public Class BuildingDeterioration
 
         End With
         With Me._mainTab.TabPages
-            ' Clear removes only the pages. The kept sub-forms' work areas are re-parented below.
+            ' The old pages are emptied and disposed, so their kept child controls survive. The kept
+            ' sub-forms' work areas are re-parented below.
+            Dim oldPages As New List(Of TabPage)
+            For Each oldPage As TabPage In Me._mainTab.TabPages
+                oldPages.Add(oldPage)
+            Next
             .Clear()
+            For Each oldPage As TabPage In oldPages
+                oldPage.Controls.Clear()
+                oldPage.Dispose()
+            Next
             For Each cTbKey As ConstructionTypeKeys In constructionTypeList
                 ' The key is the enum's integer as a string, and the same key is used to fetch the
                 ' page.
@@ -229,6 +238,7 @@ Public Class BuildingDeterioration
                     controlBase.Visible = True
                     tabPage.Tag = subFormBase
                     ' OnTabPageMouseEnter casts the sender to Panel, so WorkArea must be a Panel.
+                    RemoveHandler subFormBase.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
                     AddHandler subFormBase.WorkArea.MouseEnter, New EventHandler(AddressOf OnTabPageMouseEnter)
                 End If
             Next

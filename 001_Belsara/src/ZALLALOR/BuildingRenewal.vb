@@ -380,7 +380,7 @@ Public Class BuildingRenewal
 
         ' Unticking the hidden grade 3 measures keeps the menu check from demanding items the user
         ' cannot see.
-        If rank < 3 Then
+        If rank < 3 OrElse _notApplicableCheckBox.Checked Then
             _pipeRank3CheckBox1.Checked = False
             _pipeRank3CheckBox2.Checked = False
         End If
@@ -420,7 +420,7 @@ Public Class BuildingRenewal
         Next
         _workAreaPanel.AutoScroll = True
 
-        _workAreaPanel.VerticalScroll.Value = scrollValue
+        _workAreaPanel.VerticalScroll.Value = Math.Max(_workAreaPanel.VerticalScroll.Minimum, Math.Min(scrollValue, _workAreaPanel.VerticalScroll.Maximum))
         _workAreaPanel.ResumeLayout(True)
 
         _lastRank = rank

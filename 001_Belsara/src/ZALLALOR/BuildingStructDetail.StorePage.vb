@@ -119,12 +119,15 @@ Partial Public Class BuildingStructDetail
                                 End If
                             End If
                         End If
+                    Else
+                        isCredentialSnow = True
                     End If
 
                     ' 認定書等がない場合は、活用状況を削除
                     If ((isCredentialWind = True) And (isCredentialSnow = True)) Then
                         ' The usage flag is written only when both flags are true. Snow can set
-                        ' its flag through not applicable, without any certificate. Wind has no
+                        ' its flag through not applicable, or when 構造1_5 is not selected, without
+                        ' any certificate. Wind has no
                         ' such path, so the flag is never written when 構造1_4 is not selected, when
                         ' the wind grade is not 2, or when the wind number box is empty.
                         buildingStructure.SetValue(DocumentBuildingStructureKeys.認定書等の活用, "True")

@@ -286,7 +286,7 @@ Partial Public Class BuildingWorkPageFormBase
                     If child.Name.Substring(0, targetName.Length) = targetName Then
                         Dim _headerUnderLineLabel = CType(child, Label)
                         i = _baseWorkAreaPanel.ClientSize.Width - (child.Left * 2)
-                        If _baseWorkAreaPanel.VerticalScroll.Visible Then
+                        If _documentWorkAreaPanel.VerticalScroll.Visible Then
                             i -= 13
                         End If
                         _headerUnderLineLabel.Size = New Size(i, child.Height)

@@ -803,6 +803,7 @@ Namespace ZALLALOR
         Public Overrides Sub Click()
             Dim dialog As New DiagramNonUnitRoomNameRegistDialog(_root, _addRoomName)
             dialog.ShowDialog()
+            dialog.Dispose()
         End Sub
 
     End Class

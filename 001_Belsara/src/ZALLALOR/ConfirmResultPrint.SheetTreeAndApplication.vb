@@ -48,6 +48,8 @@ Partial Public Class ConfirmResultPrint
         End Try
 
         ' ■■■　かかる評価が必須　■■■
+        If _root.ActiveDocument Is Nothing _
+        Then Exit Sub
         _root.ActiveDocument.RefreshSubLastSelfEvaluationTables()
         ' ■■■■■■■■■■■
 

@@ -514,10 +514,10 @@ Partial Public Class ConfirmResultPrint
     End Sub
 
     Private Sub _itemTree_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles _itemTree.AfterCheck
-        ' Only mouse clicks cascade. Setting Checked from code, as setNodeCondition does for every
-        ' descendant, raises AfterCheck again with a non-mouse action, and returning here keeps
+        ' Only user actions (mouse or keyboard) cascade. Setting Checked from code, as setNodeCondition does for every
+        ' descendant, raises AfterCheck again with an unknown action, and returning here keeps
         ' those nested events from re-running the cascade and the full-tree scan.
-        If e.Action <> System.Windows.Forms.TreeViewAction.ByMouse Then
+        If e.Action = System.Windows.Forms.TreeViewAction.Unknown Then
             Return
         End If
 

@@ -235,7 +235,7 @@ Partial Public Class ConfirmResultPrint
 
                 .ShowDialog(Me.ParentForm)
             End With
-            If dialog.DialogResult = System.Windows.Forms.DialogResult.OK Then
+            If Not dialog Is Nothing Then
                 dialog.Dispose()
             End If
         End If
@@ -339,7 +339,7 @@ Partial Public Class ConfirmResultPrint
 
                 .ShowDialog(Me.ParentForm)
             End With
-            If dialog.DialogResult = System.Windows.Forms.DialogResult.OK Then
+            If Not dialog Is Nothing Then
                 dialog.Dispose()
             End If
         End If
@@ -384,7 +384,9 @@ Partial Public Class ConfirmResultPrint
         Select Case _dateSource.SelectedIndex
             Case 0  ' 印刷時に日付をセット
                 _applicationDate.Visible = True
+                _stampingDate = True
                 _applicationDate.Value = Now
+                _stampingDate = False
             Case 1  ' 日付指定
                 _applicationDate.Visible = True
             Case 2  ' 設定しない
@@ -393,12 +395,14 @@ Partial Public Class ConfirmResultPrint
     End Sub
 
     '移動
+    Private _stampingDate As Boolean
+
     ' 2020/01/18 追加
     Private Sub _applicationDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _applicationDate.ValueChanged
-        ' A visible picker whose value differs from the current time switches the source to index
-        ' 1, the specified-date mode.
+        ' Apart from the stamp set by index 0, a visible picker whose value differs from the
+        ' current time switches the source to index 1, the specified-date mode.
         If _applicationDate.Visible Then
-            If _applicationDate.Value <> Now Then
+            If Not _stampingDate AndAlso _applicationDate.Value <> Now Then
                 _dateSource.SelectedIndex = 1
             End If
         End If

@@ -297,9 +297,16 @@ Public Class ConfirmResultSelfEvaluationBuilding
 
         Dim currentTable As SelfEvaluationTableBuilding = _document.SelfEvaluationTableBuilding
         currentTable.Refresh()
-        ' Column colours are reset before changed cells are highlighted one by one below.
+        ' Column and cell colours, borders and tags are reset before changed cells are
+        ' highlighted one by one below.
         _mainSheet.Columns(4).BackColor = Color.Transparent
         _mainSheet.Columns(4).ForeColor = Color.Black
+        For row As Integer = 0 To CInt(RowKeys.max)
+            _mainSheet.Item(colIndex, row).Tag = Nothing
+            _mainSheet.Item(colIndex, row).BackColor = Color.Transparent
+            _mainSheet.Item(colIndex, row).ForeColor = Color.Black
+            _mainSheet.Item(colIndex, row).SetBorder(New BorderLine(SystemColors.ControlDark, BorderLineStyle.None), Borders.All)
+        Next row
         For Each key As SelfEvaluationBuildingItemKeys In currentTable.DataDictionary.Keys
             Dim rowKey As RowKeys = GetRowIndex(key)
             If rowKey = RowKeys.None Then

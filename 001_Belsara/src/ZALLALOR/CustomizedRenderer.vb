@@ -127,11 +127,11 @@ Public Class CustomizedRenderer : Inherits ToolStripProfessionalRenderer
             rc.Height - 1)
 
         ' 下方没有按钮时画底边
-        Dim tsb As ToolStripButton = CType(dropDownButton.Owner.GetItemAt(dropDownButton.Bounds.X, _
+        Dim tsb As ToolStripButton = TryCast(dropDownButton.Owner.GetItemAt(dropDownButton.Bounds.X, _
             dropDownButton.Bounds.Bottom + 1), ToolStripButton)
         ' The bottom edge is skipped when another button sits directly below, so stacked buttons
         ' share one line. The probe looks one pixel below the button in owner coordinates. An item
-        ' there that is not a ToolStripButton makes the cast above throw.
+        ' there that is not a ToolStripButton counts as no button.
         If tsb Is Nothing Then
             g.DrawLine(pn, rc.X, rc.Height - 1, rc.X + rc.Width - 1, rc.Height - 1)
         End If
@@ -342,7 +342,7 @@ Public Class CustomizedRenderer : Inherits ToolStripProfessionalRenderer
             rc.Height - 1)
 
         ' 下方没有按钮时画底边
-        Dim tsb2 As ToolStripButton = CType(tsb.Owner.GetItemAt(tsb.Bounds.X, _
+        Dim tsb2 As ToolStripButton = TryCast(tsb.Owner.GetItemAt(tsb.Bounds.X, _
             tsb.Bounds.Bottom + 1), ToolStripButton)
         ' This follows the same rule as the drop-down button: no bottom edge when a button sits
         ' directly below.

@@ -233,10 +233,12 @@ Partial Public Class DiagramCellPropertyDialog
         SaveUnitNumber(rooms, _unitNumberTextBox)
         SaveIsBuildingNumber(rooms, _isBuildingNumberCheckBox)
         SaveBuildingNumber(rooms, _buildingNumberComboBox, Document.DiagramRoot.BuildingNumbers)
-        SaveUnitOptions(rooms, _maisonetteOptionSheet, _flatUnitOptionCheckBoxes)
+        If rooms.Count = _rooms.Count Then
+            SaveUnitOptions(rooms, _maisonetteOptionSheet, _flatUnitOptionCheckBoxes)
+        End If
         SaveNonUnitRoomName(rooms, _nonUnitRoomNameComboBox)
         SaveNonFrameBorder(rooms, _isNonFrameBorderCheckBox)
-        SaveUnitInfo(rooms, _unitInfoSheet, _balconyAreaTypeColDic, _unitInfoTypeColDic)
+        SaveUnitInfo(rooms, _unitInfoSheet, _balconyAreaTypeColDic, _unitInfoTypeColDic, _rooms.Count)
         ' This must run after SaveBuildingNumber, so that numbers no longer referenced by any
         ' room, including ones just replaced, are the ones removed.
         Document.DiagramRoot.RemoveNonUseBuildingNumber()
@@ -903,7 +905,7 @@ Partial Public Class DiagramCellPropertyDialog
         End With
     End Sub
 
-    Public Shared Sub SaveUnitInfo(ByVal rooms As IEnumerable(Of DiagramRoom), ByVal unitInfoSheet As Sheet, ByVal balconyAreaTypeColDic As Dictionary(Of DiagramRoom.BalconyAreaTypes, Integer), ByVal unitInfoTypeColDic As Dictionary(Of DiagramRoom.UnitInfoTypes, Integer))
+    Public Shared Sub SaveUnitInfo(ByVal rooms As IEnumerable(Of DiagramRoom), ByVal unitInfoSheet As Sheet, ByVal balconyAreaTypeColDic As Dictionary(Of DiagramRoom.BalconyAreaTypes, Integer), ByVal unitInfoTypeColDic As Dictionary(Of DiagramRoom.UnitInfoTypes, Integer), Optional ByVal loadedRoomCount As Integer = 1)
         With unitInfoSheet
             ' A disabled sheet writes nothing, so SetControlEnables decides whether these values
             ' are saved.
@@ -913,9 +915,9 @@ Partial Public Class DiagramCellPropertyDialog
 
                 '　住戸の床面積
                 text = .Item(UnitInfoSheetCols.住戸の床面積, 0).Text
-                ' Blank is ignored unless exactly one room is saved, the same as the other text
-                ' fields.
-                If rooms.Count = 1 OrElse text.Length <> 0 Then
+                ' Blank is ignored unless exactly one room was loaded and is saved, the same as the
+                ' other text fields.
+                If (rooms.Count = 1 AndAlso loadedRoomCount = 1) OrElse text.Length <> 0 Then
                     For Each room As DiagramRoom In rooms
                         If room.IsValidUnit Then
                             room.UnitFloorArea = text
@@ -926,7 +928,7 @@ Partial Public Class DiagramCellPropertyDialog
                 '　住戸の居室面積
                 If Not .Item(UnitInfoSheetCols.住戸の居室面積, 0).Lock Then
                     text = .Item(UnitInfoSheetCols.住戸の居室面積, 0).Text
-                    If rooms.Count = 1 OrElse text.Length <> 0 Then
+                    If (rooms.Count = 1 AndAlso loadedRoomCount = 1) OrElse text.Length <> 0 Then
                         For Each room As DiagramRoom In rooms
                             If room.IsValidUnit Then
                                 room.LivingRoomArea = text
@@ -938,7 +940,7 @@ Partial Public Class DiagramCellPropertyDialog
                 'バルコニー等専用部分の面積
                 For Each balconyAreaType As DiagramRoom.BalconyAreaTypes In DiagramRoom.BalconyAreaTypeArray
                     text = .Item(balconyAreaTypeColDic(balconyAreaType), 0).Text
-                    If rooms.Count = 1 OrElse text.Length <> 0 Then
+                    If (rooms.Count = 1 AndAlso loadedRoomCount = 1) OrElse text.Length <> 0 Then
                         For Each room As DiagramRoom In rooms
                             If room.IsValidUnit Then
                                 room.BalconyAreas(balconyAreaType) = text

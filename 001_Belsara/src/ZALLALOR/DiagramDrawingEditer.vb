@@ -420,7 +420,7 @@ Public Class DiagramDrawingEditer
             ' 1200 pixel sheet give 75. The loop then steps down by 1 percent until the simulated
             ' sheet is narrower than the grid, because rounding in ToPixcelX can leave the first
             ' guess a few pixels too wide.
-            zoomWk = CDbl(clientSize.Width) / CDbl(sampleClientSize.Width) * 100
+            zoomWk = Math.Min(CDbl(clientSize.Width) / CDbl(sampleClientSize.Width) * 100, Constants.MaxZoom)
             Do Until zoomWk <= Constants.MinZoom
                 clientSize = Me.GridClientSizeWithScrollBar
                 sampleClientSize = GetSimulationSheetSize(zoomWk)
@@ -453,6 +453,7 @@ Public Class DiagramDrawingEditer
                     CDbl(clientSize.Width) / CDbl(sampleClientSize.Width), _
                     CDbl(clientSize.Height) / CDbl(sampleClientSize.Height)) _
                     * 100
+            zoomWk = Math.Min(zoomWk, Constants.MaxZoom)
             Do Until zoomWk <= Constants.MinZoom
                 sampleClientSize = GetSimulationSheetSize(zoomWk)
                 If sampleClientSize.Width < clientSize.Width AndAlso _
@@ -740,7 +741,7 @@ Public Class DiagramDrawingEditer
 
         '/////// 下行内固定行
         Dim bottomFixedRowIndex As Integer = Me.BottomFixedRow
-        flexGrid.Rows(bottomFixedRowIndex).Height = Me.ToPixcelX(Me.DrawingPage.BottomFixedRowItem.Height)
+        flexGrid.Rows(bottomFixedRowIndex).Height = Me.ToPixcelY(Me.DrawingPage.BottomFixedRowItem.Height)
         ' The bottom fixed row is a single merged cell that spans every item column.
         flexGrid.MergedRanges.Add(flexGrid.GetCellRange(bottomFixedRowIndex, range.LeftCol, bottomFixedRowIndex, range.RightCol))
 
@@ -1190,7 +1191,7 @@ Public Class DiagramDrawingEditer
     End Function
 
     Protected Function EnsureFixed() As Boolean
-        Me.EnsureFixed(Me.Grid, Me.Grid.Row, Me.Grid.Col)
+        Return Me.EnsureFixed(Me.Grid, Me.Grid.Row, Me.Grid.Col)
     End Function
     ''' <summary>
     ''' 固定されたセル範囲内のセル指定ならば表示が完全であるか？どちらかが不完全ならば、不完全でない
@@ -1642,9 +1643,9 @@ Public Class DiagramDrawingEditer
         Dim isSuccess As Boolean = True
         Dim memoryStream As New MemoryStream()
 
-        Dim outBaseGraph As Graphics = Nothing
+        Dim outBaseGraph As Graphics = CreatePrinterGraphics(printerName)
         ' The Metafile constructor needs a reference device context, and a 1x1 bitmap provides
-        ' one.
+        ' one when no printer graphics is available.
         Dim baseBitmap As New Bitmap(1, 1)
         If outBaseGraph Is Nothing Then
             outBaseGraph = Graphics.FromImage(baseBitmap)
@@ -2128,7 +2129,7 @@ Public Class DiagramDrawingEditer
                         g.DrawLine(pen, cellRectangle.Left - 1, cellRectangle.Bottom - 1, cellRectangle.Right - 1, cellRectangle.Bottom - 1)
                     Else
                         For i As Integer = cellCol To grid.Cols.Count - 1
-                            Dim rect As Rectangle = grid.GetCellRect(0, i)
+                            Dim rect As Rectangle = If(isPrint, GetCellPixcelRectangle(grid, 0, i), grid.GetCellRect(0, i))
                             If rect.Left >= cellRectangle.Right Then
                                 Exit For
                             End If
@@ -2151,7 +2152,7 @@ Public Class DiagramDrawingEditer
                     ' Under an unframed cell, the bottom line is drawn only in columns where the
                     ' cell below is framed, which gives that lower item its top edge.
                     For i As Integer = cellCol To grid.Cols.Count - 1
-                        Dim rect As Rectangle = grid.GetCellRect(0, i)
+                        Dim rect As Rectangle = If(isPrint, GetCellPixcelRectangle(grid, 0, i), grid.GetCellRect(0, i))
                         If rect.Left >= cellRectangle.Right Then
                             Exit For
                         End If
@@ -2545,7 +2546,7 @@ Public Class DiagramDrawingEditer
         ' The clip is narrowed to the cell so that the 1 pixel overhang of fills and lines drawn
         ' at Left - 1 or Top - 1 cannot paint neighbouring cells. The original clip is restored
         ' afterwards for the grid's later drawing.
-        Dim clip As Region = e.Graphics.Clip.Clone()
+        Dim clip As Region = e.Graphics.Clip
         e.Graphics.SetClip(e.Bounds)
 
         '描画
@@ -2554,6 +2555,7 @@ Public Class DiagramDrawingEditer
                 DrawCellFlags.All, True, 1, False)
 
         e.Graphics.Clip = clip
+        clip.Dispose()
 
         ' Handled stops the grid from painting the cell itself.
         e.Handled = True

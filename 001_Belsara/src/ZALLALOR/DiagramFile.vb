@@ -252,6 +252,7 @@ Namespace ZALLALOR
       ' The dialog result is not checked, and no undo step is recorded here.
       Dim dialog As New DiagramPlanTypeNameRegistDialog(_root, _addPlanTypeName)
       dialog.ShowDialog()
+      dialog.Dispose()
     End Sub
 
   End Class

@@ -630,9 +630,9 @@ Namespace ZALLALOR
 
             sw.Write(str)
             sw.Flush()
-            result = ms.ToArray()
             sw.Dispose()
             zipStream.Dispose()
+            result = ms.ToArray()
             ms.Dispose()
             Return result
         End Function

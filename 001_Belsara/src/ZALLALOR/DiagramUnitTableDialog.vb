@@ -463,17 +463,19 @@ Public Class DiagramUnitTableDialog
 		room.UnitInfos(DiagramRoom.UnitInfoTypes.界壁_界床の有無_界床_上階) = ElTabelleTools.GetCellCheckBoxStatus(sheet.Item(SheetCols.界壁_界床の有無_界床_上階, row))
 		room.UnitInfos(DiagramRoom.UnitInfoTypes.界壁_界床の有無_界床_下階) = ElTabelleTools.GetCellCheckBoxStatus(sheet.Item(SheetCols.界壁_界床の有無_界床_下階, row))
 
-        If Me._isLongTerm Then
-            ' Unlike the living-room area, these seven cells are written whenever _isLongTerm is
-            ' set, without checking Lock.
-            room.LongTermArea = sheet.Item(SheetCols.長期使用構造等面積, row).Text
-
-            room.MaisonetteFloors(DiagramRoom.MaisonetteTypes.a) = sheet.Item(SheetCols.メゾネット階1, row).Text
-            room.MaisonetteAreas(DiagramRoom.MaisonetteTypes.a) = sheet.Item(SheetCols.メゾネット面積1, row).Text
-            room.MaisonetteFloors(DiagramRoom.MaisonetteTypes.b) = sheet.Item(SheetCols.メゾネット階2, row).Text
-            room.MaisonetteAreas(DiagramRoom.MaisonetteTypes.b) = sheet.Item(SheetCols.メゾネット面積2, row).Text
-            room.MaisonetteFloors(DiagramRoom.MaisonetteTypes.c) = sheet.Item(SheetCols.メゾネット階3, row).Text
-            room.MaisonetteAreas(DiagramRoom.MaisonetteTypes.c) = sheet.Item(SheetCols.メゾネット面積3, row).Text
+        If Me._isLongTerm AndAlso room.EvaluationItemSelectedStates(EvaluationItemTypeKeys.長期要否).Selected Then
+            ' Only the cells that LoadItem filled for this row are written back: the single area
+            ' for ordinary units, or the floors and areas for maisonette units.
+            If Not room.IsMaisonetteUnit() Then
+                room.LongTermArea = sheet.Item(SheetCols.長期使用構造等面積, row).Text
+            Else
+                room.MaisonetteFloors(DiagramRoom.MaisonetteTypes.a) = sheet.Item(SheetCols.メゾネット階1, row).Text
+                room.MaisonetteAreas(DiagramRoom.MaisonetteTypes.a) = sheet.Item(SheetCols.メゾネット面積1, row).Text
+                room.MaisonetteFloors(DiagramRoom.MaisonetteTypes.b) = sheet.Item(SheetCols.メゾネット階2, row).Text
+                room.MaisonetteAreas(DiagramRoom.MaisonetteTypes.b) = sheet.Item(SheetCols.メゾネット面積2, row).Text
+                room.MaisonetteFloors(DiagramRoom.MaisonetteTypes.c) = sheet.Item(SheetCols.メゾネット階3, row).Text
+                room.MaisonetteAreas(DiagramRoom.MaisonetteTypes.c) = sheet.Item(SheetCols.メゾネット面積3, row).Text
+            End If
         End If
 
 	End Sub

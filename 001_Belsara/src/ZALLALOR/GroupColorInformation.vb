@@ -216,7 +216,7 @@ Namespace ZALLALOR
                 Case FillPatternKeys.Cross
                     result = HatchStyle.Cross
                 Case FillPatternKeys.DiagonalCross
-                    result = HatchStyle.LargeCheckerBoard
+                    result = HatchStyle.DiagonalCross
             End Select
             Return result
         End Function

@@ -217,8 +217,8 @@ Public Class GroupConfirmDialog
                                     If ds.DrawingItems.Contains(ddi) Then
                                         ds.DrawingItems.Remove(ddi)
                                     End If
-                                    cannotEditStyle.DrawingItems.Add(ddi)
                                 Next
+                                cannotEditStyle.DrawingItems.Add(ddi)
                             Next
                         End If
 
@@ -550,6 +550,7 @@ nextProc:
             If modifyDialog.ShowDialog(Me) <> DialogResult.OK Then
                 _modifyReason = Belsara.DocumentObjects.GroupModifyReasonKeys.None
                 _modifyReasonOtherText = ""
+                modifyDialog.Dispose()
                 Return
             Else
                 _modifyReason = modifyDialog.ModifyReason

@@ -342,7 +342,7 @@ Public Class LongTermContainer
                 groupCount = 0
                 ' On this page, units are counted from each design content's comma-separated unit
                 ' key list. Only integer entries other than zero count, so "3,0,x,5" counts as 2.
-                If newWorkPage.Key = WorkPageKeys.住戸_更新対策 Then
+                If newWorkPage.Key = WorkPageKeys.長期_可変性 Then
 
                     Dim data As Belsara.DocumentObjects.DocumentLongTermVariability = DirectCast(unit, Belsara.DocumentObjects.DocumentLongTermVariability)
                     Dim groupList As Integer = data.GetIntValue(Belsara.DocumentObjects.DocumentLongTermVariabilityKeys.設計内容数)

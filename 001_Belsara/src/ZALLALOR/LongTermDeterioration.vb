@@ -363,6 +363,7 @@ Public Class LongTermDeterioration
                     subFormWorkArea.Visible = True
                     newTp.Tag = subForm
                     ' OnTabPageMouseEnter casts the sender to Panel, so WorkArea must be a Panel.
+                    RemoveHandler subForm.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
                     AddHandler subForm.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
                 End If
             Next

@@ -310,6 +310,7 @@ Public Class LongTermEco
         ' The Tag is how SelectedIndexChanged, RefreshPage, WorkPageClosing and StorePage find the
         ' sub form behind each tab.
         tabPageCollection.Item(0).Tag = _subFormThermal
+        RemoveHandler _subFormThermal.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
         AddHandler _subFormThermal.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
 
         tabPageCollection.Add("一次エネルギー消費量等級")
@@ -322,6 +323,7 @@ Public Class LongTermEco
         _subFormPrimaryEnergy.BaseWorkArea.Dock = DockStyle.Fill
         _subFormPrimaryEnergy.BaseWorkArea.Visible = True
         tabPageCollection.Item(1).Tag = _subFormPrimaryEnergy
+        RemoveHandler _subFormPrimaryEnergy.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
         AddHandler _subFormPrimaryEnergy.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
     End Sub
 

@@ -309,27 +309,27 @@ Partial Public Class LongTermEcoThermal
             credentialCompleted = Me._credentialCheckBox.Checked AndAlso Me._licenseCheckBox.Checked
         End If
 
+        '地域
+        Dim selectedArea As ZALLALORConstants.ThermalAreaTypeKeys
+        Dim unitThermalAreaTypeKey As String
+
+        selectedArea = ZALLALORConstants.ThermalAreaTypeKeys.None
+        unitThermalAreaTypeKey = ""
+        If ltEcoInfo.TryGetValue(DocumentLongTermEcoKeys.断熱等性能等級_地域区分, unitThermalAreaTypeKey) Then
+            ' The area is stored as an integer string, as StorePage writes it. A non-numeric
+            ' value makes CInt throw.
+            selectedArea = CInt(unitThermalAreaTypeKey)
+            For Each areaControl As Control In Me._areaGroupBox.Controls
+                ' This matches against the Tags set in the constructor, not the check box
+                ' names.
+                If TypeOf areaControl Is CheckBox AndAlso CInt(areaControl.Tag) = selectedArea Then
+                    CType(areaControl, CheckBox).Checked = True
+                    Exit For
+                End If
+            Next
+        End If
+
         If Not credentialCompleted Then
-            '地域
-            Dim selectedArea As ZALLALORConstants.ThermalAreaTypeKeys
-            Dim unitThermalAreaTypeKey As String
-
-            selectedArea = ZALLALORConstants.ThermalAreaTypeKeys.None
-            unitThermalAreaTypeKey = ""
-            If ltEcoInfo.TryGetValue(DocumentLongTermEcoKeys.断熱等性能等級_地域区分, unitThermalAreaTypeKey) Then
-                ' The area is stored as an integer string, as StorePage writes it. A non-numeric
-                ' value makes CInt throw.
-                selectedArea = CInt(unitThermalAreaTypeKey)
-                For Each areaControl As Control In Me._areaGroupBox.Controls
-                    ' This matches against the Tags set in the constructor, not the check box
-                    ' names.
-                    If TypeOf areaControl Is CheckBox AndAlso CInt(areaControl.Tag) = selectedArea Then
-                        CType(areaControl, CheckBox).Checked = True
-                        Exit For
-                    End If
-                Next
-            End If
-
             If ltEcoInfo.GetBoolValue(DocumentLongTermEcoKeys.断熱等性能等級_新基準_適用基準_性能基準) Then
                 '基準(表示順に確認)
                 If ltEcoInfo.GetBoolValue(DocumentLongTermEcoKeys.断熱等性能等級_新基準_適用基準_性能基準) Then
@@ -341,6 +341,8 @@ Partial Public Class LongTermEcoThermal
                 If ltEcoInfo.GetBoolValue(DocumentLongTermEcoKeys.断熱等性能等級_新基準_ηAの基準に適合) Then
                     Me._newStandardηACheckBox.Checked = True
                 End If
+            ElseIf ltEcoInfo.GetBoolValue(DocumentLongTermEcoKeys.断熱等性能等級_新基準_適用基準_仕様基準) Then
+                Me._newStandardCheckBox3.Checked = True
             End If
 
             If ltEcoInfo.GetBoolValue(DocumentLongTermEcoKeys.断熱等性能等級_結露防止_繊維系断熱材) Then

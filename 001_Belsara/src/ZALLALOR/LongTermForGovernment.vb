@@ -172,6 +172,10 @@ Public Class LongTermForGovernment
         With Me._mainTab.TabPages
             ' Removes the pages but not the sub forms. Each sub form is created once, so its state
             ' survives a refresh, and its panel is moved onto the new page.
+            Dim oldPages As New List(Of TabPage)
+            For Each oldPage As TabPage In Me._mainTab.TabPages
+                oldPages.Add(oldPage)
+            Next
             .Clear()
             For Each tabType As LongTermForGovernmentTypeKeys In tabTypes
                 Dim tabText As String = FixedDatas.LongTermForGovernmentTypes(tabType).Text
@@ -203,8 +207,13 @@ Public Class LongTermForGovernment
                     tabPage.Tag = detailForm
                     ' OnTabPageMouseEnter casts its sender to Panel, so it may only be attached to
                     ' a Panel.
+                    RemoveHandler CType(detailForm, LongTermWorkPageFormBase).WorkArea.MouseEnter, AddressOf Me.OnTabPageMouseEnter
                     AddHandler CType(detailForm, LongTermWorkPageFormBase).WorkArea.MouseEnter, AddressOf Me.OnTabPageMouseEnter
                 End If
+            Next
+            ' The sub form panels have been moved onto the new pages, so the old pages can go.
+            For Each oldPage As TabPage In oldPages
+                oldPage.Dispose()
             Next
         End With
     End Sub

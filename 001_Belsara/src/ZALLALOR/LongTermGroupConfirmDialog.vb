@@ -174,8 +174,8 @@ Public Class LongTermGroupConfirmDialog
                                     If style.DrawingItems.Contains(item) Then
                                         style.DrawingItems.Remove(item)
                                     End If
-                                    Call nonSelectedStyle.DrawingItems.Add(item)
                                 Next style
+                                Call nonSelectedStyle.DrawingItems.Add(item)
                             Next item
                         End If
                     End If
@@ -542,6 +542,7 @@ Public Class LongTermGroupConfirmDialog
                 If groupModifyReasonDialog.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then
                     Me._modifyReason = Belsara.DocumentObjects.GroupModifyReasonKeys.None
                     Me._modifyReasonOtherText = ""
+                    groupModifyReasonDialog.Dispose()
                     Exit Sub    '処理中断する
                 Else
                     Me._modifyReason = groupModifyReasonDialog.ModifyReason

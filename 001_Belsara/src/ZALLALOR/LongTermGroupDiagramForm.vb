@@ -249,7 +249,7 @@ Public Class LongTermGroupDiagramForm
         Dim NewMode As Boolean = False
         Dim RemoveMode As Boolean = False
 
-        Dim _documentGroup As GroupDocumentBase = _root.ActiveDocument.LongTermVariability
+        Dim _documentGroup As GroupDocumentBase = If(_root.ActiveDocument IsNot Nothing, _root.ActiveDocument.LongTermVariability, Nothing)
 
         '----- 外観リフレッシュ -----
         If _root.ActiveDocument IsNot Nothing Then
@@ -541,7 +541,7 @@ Public Class LongTermGroupDiagramForm
     ' ソートボタンの表示処理
     Private Sub RefreshSortButtonVisible()
         ' 設計内容を入力中の場合はソートボタンを表示させない
-        If _root.ActiveDocument.ActiveWorkPage IsNot Nothing Then
+        If _root.ActiveDocument IsNot Nothing AndAlso _root.ActiveDocument.ActiveWorkPage IsNot Nothing Then
             ' The sort button is hidden while design content is being entered on either form type,
             ' and whenever there is no active page.
             If TypeOf _root.ActiveDocument.ActiveWorkPage.WorkPageForm Is LongTermWorkPageFormBase AndAlso CType(_root.ActiveDocument.ActiveWorkPage.WorkPageForm, LongTermWorkPageFormBase).EditMode = EditModeKeys.設計内容の入力 Then
@@ -740,7 +740,7 @@ Public Class LongTermGroupDiagramForm
                     ' UnitLightEnvironment,UnitSoundHeavyFloor,UnitSoundLightFloor
                     CType(_root.ActiveDocument.ActiveWorkPage.WorkPageForm, LongTermWorkPageFormBase).RefreshGroupComboBox()
                 End If
-            ElseIf _root.ActiveDocument.ActiveWorkPage.WorkPageForm Is My.Forms.m_UnitWorkPageSoundFormBase Then
+            ElseIf TypeOf _root.ActiveDocument.ActiveWorkPage.WorkPageForm Is UnitWorkPageSoundFormBase Then
                 CType(_root.ActiveDocument.ActiveWorkPage.WorkPageForm, UnitWorkPageSoundFormBase).RefreshGroupComboBox()
             End If
 

@@ -324,6 +324,10 @@ Public Class LongTermMaintenance
         Dim tabPageCollection As TabControl.TabPageCollection = Me._mainTab.TabPages
         ' The tab pages are rebuilt on every refresh, but each sub-form is created only once and
         ' its work area is moved onto the new page.
+        Dim oldTabPages As New System.Collections.Generic.List(Of TabPage)
+        For Each oldTabPage As TabPage In tabPageCollection
+            oldTabPages.Add(oldTabPage)
+        Next
         tabPageCollection.Clear()
         '専用排水管
         tabPageCollection.Add("維持管理（専用配管）")
@@ -339,6 +343,7 @@ Public Class LongTermMaintenance
         Me._subFormExclusive.BaseWorkArea.Visible = True
 
         tabPageCollection(0).Tag = Me._subFormExclusive
+        RemoveHandler Me._subFormExclusive.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
         AddHandler Me._subFormExclusive.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
 
         '共同排水管
@@ -351,6 +356,7 @@ Public Class LongTermMaintenance
         Me._subFormShared.BaseWorkArea.Dock = System.Windows.Forms.DockStyle.Fill
         Me._subFormShared.BaseWorkArea.Visible = True
         tabPageCollection(1).Tag = Me._subFormShared
+        RemoveHandler Me._subFormShared.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
         AddHandler Me._subFormShared.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
         '共同排水管
         tabPageCollection.Add("更新対策（共用排水管）")
@@ -361,7 +367,12 @@ Public Class LongTermMaintenance
         Me._subFormRenewal.BaseWorkArea.Dock = System.Windows.Forms.DockStyle.Fill
         Me._subFormRenewal.BaseWorkArea.Visible = True
         tabPageCollection(2).Tag = Me._subFormRenewal
+        RemoveHandler Me._subFormRenewal.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
         AddHandler Me._subFormRenewal.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
+        ' The sub-form work areas now sit on the new pages, so the old pages can be released.
+        For Each oldTabPage As TabPage In oldTabPages
+            oldTabPage.Dispose()
+        Next
         tabPageCollection = Nothing
     End Sub
 

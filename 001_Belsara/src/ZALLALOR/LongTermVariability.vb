@@ -1026,6 +1026,7 @@ Public Class LongTermVariability
             If diag.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then
                 m = GroupModifyReasonKeys.None
                 os = ""
+                diag.Dispose()
                 Return False
             Else
                 m = diag.ModifyReason
@@ -2442,10 +2443,10 @@ Public Class LongTermVariability
     End Sub
 
     ''' <summary>
-    ''' Characters that are not Unicode numbers are replaced with NUL, so they are not inserted.
+    ''' Characters that are neither Unicode numbers nor backspace are replaced with NUL, so they are not inserted.
     ''' </summary>
     Private Sub _decreaseValueTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _decreaseValueTextBox.KeyPress
-        If Char.IsNumber(e.KeyChar) = False Then
+        If Char.IsNumber(e.KeyChar) = False AndAlso e.KeyChar <> ControlChars.Back Then
             e.KeyChar = Nothing
         End If
     End Sub
@@ -2712,6 +2713,8 @@ Public Class LongTermVariability
                 Else
                     Me._mainSheet.Rows(Me._currentRow).Tag = Nothing
                     Me._inputGroups.Remove(gp)
+                    Me.RefreshPlanContentsItems()
+                    Me.RefreshGrouping()
                     Me._mainSheet.Cell(ColumnKeys.グループ, Me._currentRow).Text = "入力中"
                     Me._mainSheet.Cell(ColumnKeys.グループ, Me._currentRow).SetBorder(New GrapeCity.Win.ElTabelleSheet.BorderLine(Me._mainSheet.GridLine.Color, GrapeCity.Win.ElTabelleSheet.BorderLineStyle.Thin), GrapeCity.Win.ElTabelleSheet.Borders.ALL)
                     Me._mainSheet.Cell(ColumnKeys.グループ, Me._currentRow).BackColor = SystemColors.ControlDarkDark
@@ -3121,6 +3124,9 @@ Public Class LongTermVariability
                     Me._mainSheet.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(ColumnKeys.階高, e.Position.Row)
 
                 End If
+                RemoveHandler diag.OkButton_Clicked, AddressOf OnGroupConfirmDialog_OKButtonClicked
+                RemoveHandler diag.InitializeRoomSelection, AddressOf OnInitializeRoomSelection
+                diag.Dispose()
 
             Case ColumnKeys.躯体天井高_上階スラブ符号
 

@@ -387,7 +387,7 @@ Public Class LongTermWorkPageFormBase
 
             ' The edit area of the combo box shows only the coloured box. The dropdown list also
             ' shows the name.
-            If e.State <> DrawItemState.ComboBoxEdit _
+            If (e.State And DrawItemState.ComboBoxEdit) <> DrawItemState.ComboBoxEdit _
             Then
                 e.Graphics.DrawString(parts(1) _
                                       , _groupComboBox.Font _
@@ -442,7 +442,8 @@ Public Class LongTermWorkPageFormBase
             ' the buttons as they were.
             If EditMode = EditModeKeys.設計内容の変更 Then
                 Dim gp As Belsara.DocumentObjects.Group = CType(_groupComboBox.SelectedItem, Belsara.DocumentObjects.Group)
-                If gp.Status <> Belsara.DocumentObjects.GroupCreationTypeKeys.新規設計 _
+                If gp IsNot Nothing _
+                AndAlso gp.Status <> Belsara.DocumentObjects.GroupCreationTypeKeys.新規設計 _
                 AndAlso gp.Editable Then
                     _removeButton.Enabled = True
                     _registButton.Enabled = True

@@ -115,9 +115,7 @@ Namespace ZALLALOR
 					If _root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更 AndAlso Not _root.ActiveDocument.Properties.Evaluated AndAlso _root.ActiveDocument.ModifyRooms.Count = 0 AndAlso Not _root.ActiveDocument.Properties.ModifyConstructionApplicationImported Then
 						modifyStartup = True
 						If _root.ActiveDocument.FileReadOnly Then
-							If _root.ActiveDocument.FilePath.EndsWith("回目.zallalor") Then
-								startupResult = Windows.Forms.DialogResult.Cancel
-							End If
+							startupResult = Windows.Forms.DialogResult.Cancel
 							Dim message As String = "読取り専用で開いた場合、変更申請は開始できません。" & vbCrLf & "処理を中止します。"
 							MessageBox.Show(message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 						Else
@@ -343,7 +341,7 @@ Namespace ZALLALOR
 
 		Private Sub editManager_SheetMouseDownRightButton(ByVal sender As Object, ByVal e As MouseEventArgs)
 			Dim editMangaer As EditManager = DirectCast(sender, EditManager)
-			Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = TryCast(EditManager.ActiveControl, GrapeCity.Win.ElTabelleSheet.Sheet)
+			Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = TryCast(editMangaer.ActiveControl, GrapeCity.Win.ElTabelleSheet.Sheet)
 			If sheet IsNot Nothing Then
 				Dim menuItem As ToolStripItem = Nothing
 				Dim contextMenu As New ContextMenuStrip()
@@ -384,8 +382,14 @@ Namespace ZALLALOR
 					End If
 				Next
 				' X and Y are relative to the sheet, so the menu opens at the clicked point.
+				AddHandler contextMenu.Closed, AddressOf contextMenu_Closed
 				contextMenu.Show(sheet, e.X, e.Y)
 			End If
+		End Sub
+
+		Private Sub contextMenu_Closed(ByVal sender As Object, ByVal e As ToolStripDropDownClosedEventArgs)
+			Dim closedMenu As ContextMenuStrip = DirectCast(sender, ContextMenuStrip)
+			closedMenu.BeginInvoke(New MethodInvoker(AddressOf closedMenu.Dispose))
 		End Sub
 
 #End Region

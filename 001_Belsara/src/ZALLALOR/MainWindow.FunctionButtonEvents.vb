@@ -276,6 +276,7 @@ Partial Public Class MainWindow
 
         If _root.ActiveDocument.Properties.ApplyDate = "" Then
             MessageBox.Show("申請日を入力してください。", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
         End If
 
         Dim initialFileName As String = ""

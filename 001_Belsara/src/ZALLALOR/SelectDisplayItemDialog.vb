@@ -1274,7 +1274,9 @@ Public Class SelectDisplayItemDialog
                             di.BaseRemoveValue(252)
                             di.BaseRemoveValue(253)
                             di.BaseRemoveValue(254)
-                            mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.構造1_2).Selected = False
+                            If mr.CurrentRoom IsNot Nothing Then
+                                mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.構造1_2).Selected = False
+                            End If
                         End If
                     End If
 
@@ -1296,7 +1298,9 @@ Public Class SelectDisplayItemDialog
                             di.BaseRemoveValue(110)
                             di.BaseRemoveValue(130)
                             di.BaseRemoveValue(131)
-                            mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.構造1_4).Selected = False
+                            If mr.CurrentRoom IsNot Nothing Then
+                                mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.構造1_4).Selected = False
+                            End If
                         End If
                     End If
 
@@ -1318,7 +1322,9 @@ Public Class SelectDisplayItemDialog
                             di.BaseRemoveValue(120)
                             di.BaseRemoveValue(140)
                             di.BaseRemoveValue(141)
-                            mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.構造1_5).Selected = False
+                            If mr.CurrentRoom IsNot Nothing Then
+                                mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.構造1_5).Selected = False
+                            End If
                         End If
                     End If
 
@@ -1357,7 +1363,9 @@ Public Class SelectDisplayItemDialog
                             _targetDoc.BuildingFire.BaseRemoveValue(120)
                             _targetDoc.BuildingFire.BaseRemoveValue(122)
                             _targetDoc.BuildingFire.BaseRemoveValue(110)
-                            mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.火災2_5).Selected = False
+                            If mr.CurrentRoom IsNot Nothing Then
+                                mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.火災2_5).Selected = False
+                            End If
                         End If
                     End If
 
@@ -1387,7 +1395,9 @@ Public Class SelectDisplayItemDialog
                             _targetDoc.BuildingFire.BaseRemoveValue(220)
                             _targetDoc.BuildingFire.BaseRemoveValue(222)
                             _targetDoc.BuildingFire.BaseRemoveValue(230)
-                            mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.火災2_6).Selected = False
+                            If mr.CurrentRoom IsNot Nothing Then
+                                mr.CurrentRoom.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.火災2_6).Selected = False
+                            End If
                         End If
                     End If
 

@@ -641,7 +641,7 @@ Public Class UnitAirFormaldehyde
     End Sub
 
     Private Sub _livingMaterialGroupCheckBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles _livingMaterialGroupCheckBox.Resize
-        _multiSelectableLabel.Location = New Point(_livingGroupCheckBox.Right - _multiSelectableLabel.Width - 10, _livingMaterialGroupCheckBox.Top)
+        _multiSelectableLabel.Location = New Point(_livingMaterialGroupCheckBox.Right - _multiSelectableLabel.Width - 10, _livingMaterialGroupCheckBox.Top)
     End Sub
     Private Sub _roofMaterialGroupCheckBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles _roofMaterialGroupCheckBox.Resize
         _multiSelectableLabel2.Location = New Point(_roofMaterialGroupCheckBox.Right - _multiSelectableLabel2.Width - 10, _roofMaterialGroupCheckBox.Top)

@@ -335,7 +335,7 @@ Public Class UnitEvaluationItemSelectDialog
                         End If
                     Next
                     .Item(ColumnKey.長期要否, 0).Value = avg
-                    .Item(ColumnKey.長期不適, 0).Value = first
+                    .Item(ColumnKey.長期不適, 0).Value = first AndAlso avg = CDbl(LongTermValues.要)
                 End If
             Else
                 '住宅がない時
@@ -566,7 +566,7 @@ Public Class UnitEvaluationItemSelectDialog
                                 row = Me._dataSheet.ActivePosition.Row - 1
                             End If
                             If Me._canLongTerm AndAlso type = ColumnKey.長期不適 AndAlso _
-                                .Item(ColumnKey.長期不適, .ActivePosition.Row).Lock Then
+                                .Item(ColumnKey.長期不適, row).Lock Then
                                 type = ColumnKey.長期要否
                             End If
                         Else

@@ -143,11 +143,11 @@ Public Class UnitFireSafetyShape
     End Sub
 
     Public Overrides Sub WorkPageClosing()
-        '記載図書の切り離しと保存はここまでに必ず行う
-        MyBase.WorkPageClosing()
         ' The description is detached before its input is saved.
         ReleaseDescription(_descriptionPanel)               '記載図書の切り離し
         SaveDescription(_descriptionPanel, ActiveUnitDocument) '記載図書の入力確定保存
+        '記載図書の切り離しと保存はここまでに必ず行う
+        MyBase.WorkPageClosing()
     End Sub
 
     '初期化

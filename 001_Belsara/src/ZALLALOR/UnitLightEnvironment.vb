@@ -1255,8 +1255,8 @@ Public Class UnitLightEnvironment
 
     Protected Overrides Sub AfterEditModeChange()
         MyBase.AfterEditModeChange()
+        Me._workAreaPanel.ResumeLayout(True)
         If Me.EditMode = EditModeKeys.設計内容の入力 Then
-            Me._workAreaPanel.ResumeLayout(True)
             Me._typeComboBox.Enabled = True
             Me._allowChangePlanTypeCheckBox.Hide()
             Me._typeInputMessageLabel.Show()
@@ -1698,6 +1698,7 @@ Public Class UnitLightEnvironment
             Me.RefreshResult()
 
         End If
+        dlg.Dispose()
     End Sub
 
     ''' <summary>
@@ -1743,7 +1744,7 @@ Public Class UnitLightEnvironment
                 For Each g In Me._document.UnitLightEnvironment.Groups
                     ' The current group is skipped because its reductions are on the sheet and are
                     ' saved at the next registration.
-                    If g.ArrangedGroupNumber <> oneGroup.ArrangedGroupNumber Then
+                    If g IsNot oneGroup Then
                         Me._document.UnitLightEnvironment.DestGroup = g
                         With Me._document.UnitLightEnvironment
 

@@ -138,7 +138,7 @@ Partial Public Class UnitOldPersonCommon
             Else
                 ' From grade 2 up, the width group sits below the anti-fall group. At 0 and 1 it
                 ' takes the slot of the hidden difference-level group instead.
-                Me._passageWidthGroupBox.Location = New System.Drawing.Point(Me._antiFallHandrailGroupBox.Left, Me._passageAntiFallGroupBox.Bottom + Me._passageWidthGroupBox.Margin.Top)
+                Me._passageWidthGroupBox.Location = New System.Drawing.Point(Me._passageAntiFallGroupBox.Left, Me._passageAntiFallGroupBox.Bottom + Me._passageWidthGroupBox.Margin.Top)
             End If
 
             ' The width group is the last item in both layouts, so its Bottom sets the panel

@@ -438,11 +438,11 @@ Partial Public Class UnitOldPersonExclusive
         Else
             Dim ex As Boolean = False
             ' Any one checked stair box is enough to add "階段あり". The outside-living-space riser
-            ' box is not in this list, so it alone adds nothing. For example, rank 3 with slope
+            ' box is in this list too, so it alone is enough. For example, rank 3 with slope
             ' checked gives "等級3", then the separator, then "階段あり".
             If Me._slopeCheckBox1.Checked Or Me._slopeCheckBox2.Checked Or Me._slopeCheckBox3.Checked Then
                 ex = True
-            ElseIf Me._riserCheckBox1.Checked Or Me._riserCheckBox2.Checked Then
+            ElseIf Me._riserCheckBox1.Checked Or Me._riserCheckBox2.Checked Or Me._riserCheckBox3.Checked Then
                 ex = True
             ElseIf Me._formCheckBox1.Checked Or Me._formCheckBox2.Checked Or Me._formCheckBox3.Checked Then
                 ex = True

@@ -195,11 +195,11 @@ Partial Public Class UnitOldPersonExclusive
                     _riserCheckBox3.Visible = True
                     _riserCheckBox3.Text = FixedDatas.UnitOPEStairsRiserTypes(UnitOPEStairsRiserTypeKeys.日常生活空間外の階段_等級4).Text
                     _riserCheckBox3.Tag = FixedDatas.UnitOPEStairsRiserTypes(UnitOPEStairsRiserTypeKeys.日常生活空間外の階段_等級4).Key
-                    _riserGroupBox.Size = New Size(_slopeGroupBox.Width, _slopeCheckBox3.Bottom + 10)
+                    _riserGroupBox.Size = New Size(_slopeGroupBox.Width, _riserCheckBox3.Bottom + 10)
                     _splitterPanel3.Visible = True
                 Else
                     _riserCheckBox3.Visible = False
-                    _riserGroupBox.Size = New Size(_slopeGroupBox.Width, _slopeCheckBox2.Bottom + 10)
+                    _riserGroupBox.Size = New Size(_slopeGroupBox.Width, _riserCheckBox2.Bottom + 10)
                     _splitterPanel3.Visible = False
                 End If
                 childControls.Add(_riserGroupBox)

@@ -1055,6 +1055,7 @@ Public Class UnitRenewal
             If dlg.ShowDialog(Me) <> DialogResult.OK Then
                 reason = Belsara.DocumentObjects.GroupModifyReasonKeys.None
                 otherText = ""
+                dlg.Dispose()
                 Return False
             End If
             reason = dlg.ModifyReason
@@ -1829,6 +1830,7 @@ Public Class UnitRenewal
                 ' are removed before renumbering and saving.
                 If MessageBox.Show(confirmMessage, Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes AndAlso ModiFyReasonInput() Then
                     RemoveEmptyRows()
+                    RefreshPlanContentsItems()
                     RefreshGrouping()
                     SaveData(-1)
                     SaveControlValues()
@@ -2155,6 +2157,9 @@ Public Class UnitRenewal
                     End If
                     _mainSheet.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(ColumnKeys.階高, e.Position.Row)
                 End If
+                RemoveHandler gcd.OkButton_Clicked, AddressOf OnGroupConfirmDialog_OKButtonClicked
+                RemoveHandler gcd.InitializeRoomSelection, AddressOf OnInitializeRoomSelection
+                gcd.Dispose()
 
             Case ColumnKeys.設計タイプ
 

@@ -110,7 +110,7 @@ Public Class UnitSoundHeavyFloor
 
             ' The closed combo edit area shows only the number badge. Summary text is drawn for
             ' list rows only.
-            If e.State <> DrawItemState.ComboBoxEdit Then
+            If (e.State And DrawItemState.ComboBoxEdit) <> DrawItemState.ComboBoxEdit Then
                 If targetGroup.DataDictionary.ContainsKey(1) Then
                     Dim summaryText As String = targetGroup.DataDictionary(1)
                     e.Graphics.DrawString( _
@@ -152,7 +152,11 @@ Public Class UnitSoundHeavyFloor
                 Dim activeGroupNumber As Integer = Me._activeUnitDocument.ActiveGroup.ArrangedGroupNumber
                 If activeGroupNumber > 0 Then
                     _groupNumberLabel.Text = activeGroupNumber.ToString()
-                    _groupNumberLabel.BackColor = _root.AppConfig.GroupColorInformations(activeGroupNumber).DisplayColor
+                    If activeGroupNumber <= _root.AppConfig.GroupColorInformations.Count Then
+                        _groupNumberLabel.BackColor = _root.AppConfig.GroupColorInformations(activeGroupNumber).DisplayColor
+                    Else
+                        _groupNumberLabel.BackColor = SystemColors.Window
+                    End If
                 Else
                     _groupNumberLabel.Text = ""
                     _groupNumberLabel.BackColor = Color.White

@@ -599,7 +599,9 @@ Public Class UnitSoundHeavyFloorRankToSlab
         _coef_aTextBox.Text = "5.4"
         _coef_bTextBox.Text = "－"
         _coef_DeltaLATextBox.Text = "－"
+        _coef_DeltaLATextBox.Tag = Nothing
         _resultTextBox.Text = "－"
+        _resultTextBox.Tag = Nothing
         Const _RANK_VALUE As Decimal = 5.4D
         Const _ALPHA As Decimal = 40D
         Dim _coef_b As Decimal = 0D
@@ -658,10 +660,10 @@ Public Class UnitSoundHeavyFloorRankToSlab
         If _equivalenceWidthTextBox.TextLength > 0 Then
             _width = CDec(_equivalenceWidthTextBox.Text)
         End If
-        If _coef_area <> 0D AndAlso _coef_b <> 0D Then
+        If _coef_area > 0D AndAlso _coef_b <> 0D Then
             ' ΔLA = 5.4 × log10(S) + b, where S is the room area in square metres. For example, S
             ' = 10 with b = −2.36 (homogeneous slab, 1辺) gives 5.4 × 1 − 2.36 = 3.04. Log10 needs
-            ' a positive area, and the check above already rules out zero.
+            ' a positive area, and the check above already rules out zero and negative areas.
             _DeltaLA = _RANK_VALUE * CDec(Math.Log10(_coef_area)) + _coef_b
             Me._coef_DeltaLATextBox.Text = Math.Round(_DeltaLA, 2).ToString
             ' The Tag keeps the unrounded Decimal. SaveData stores the Tag, not the two-decimal

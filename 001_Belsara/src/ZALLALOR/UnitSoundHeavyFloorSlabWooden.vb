@@ -496,6 +496,7 @@ Public Class UnitSoundHeavyFloorSlabWooden
         ' The horizontal offset is reset after scrolling is turned back on, so the blocks start at
         ' the left edge.
         Me._workAreaPanel.HorizontalScroll.Value = 0
+        Me._workAreaPanel.AutoScrollPosition = New Point(0, top10)
 
         Me.ResumeLayout(True)
 

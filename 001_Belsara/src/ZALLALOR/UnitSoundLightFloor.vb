@@ -1143,6 +1143,11 @@ Public Class UnitSoundLightFloor
                     Me._lowerMax.WorkAreaPanel.Focus()
                     Me._lowerMax.GetFirstActiveControl(Me._lowerMax.WorkAreaPanel).Focus()
                 End If
+            Case 3
+                If Me._lowerMin Is Nothing = False Then
+                    Me._lowerMin.WorkAreaPanel.Focus()
+                    Me._lowerMin.GetFirstActiveControl(Me._lowerMin.WorkAreaPanel).Focus()
+                End If
         End Select
     End Sub
 

@@ -390,7 +390,7 @@ Public Class UnitSoundOpening
         End If
     End Sub
     Protected Overrides Function GetTemporaryGroup() As Group
-        Dim document As New DocumentUnitSoundWall(_document)
+        Dim document As New DocumentUnitSoundOpening(_document)
         Return document.Groups.Add
     End Function
     Private Sub ReflectionRank()

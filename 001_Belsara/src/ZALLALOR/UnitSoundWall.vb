@@ -797,9 +797,9 @@ Public Class UnitSoundWall
 
                                 End If
 
-                                modifyItemStyle.DrawingItems.Add(item)
-
                             Next
+
+                            modifyItemStyle.DrawingItems.Add(item)
 
                         Next
 

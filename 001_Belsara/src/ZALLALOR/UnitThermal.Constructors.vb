@@ -144,6 +144,7 @@ Partial Public Class UnitThermal
 
         _newStandardCheckGroupManager = New CheckGroupManager
         _newStandardCheckGroupManager.AddItem(_newStandardCheckBox1)
+        _newStandardCheckGroupManager.AddItem(_newStandardCheckBox2)
         _newStandardCheckGroupManager.AddItem(_newStandardCheckBox3)
 
         _newStandardOtherCheckGroupManager = New CheckGroupManager

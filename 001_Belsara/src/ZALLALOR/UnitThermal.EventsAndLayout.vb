@@ -353,6 +353,24 @@ Namespace ZALLALOR
 
             End If
 ExitOfRefleshState:
+            If vCtrlList.Contains(_blockVapourBarrierPanel) = False Then
+                _vapourBarrierCheckBox1.Checked = False
+                _vapourBarrierCheckBox2.Checked = False
+                _vapourBarrierCheckBox3.Checked = False
+                _vapourBarrierTextBox.Text = ""
+            End If
+            If vCtrlList.Contains(_blockAeratedZonePanel) = False Then
+                _aeratedZoneCheckBox1.Checked = False
+                _aeratedZoneCheckBox2.Checked = False
+                _aeratedZoneCheckBox3.Checked = False
+                _aeratedZoneTextBox.Text = ""
+            End If
+            If vCtrlList.Contains(_blockHeatBridgePanel) = False Then
+                _heatBridgeCheckBox1.Checked = False
+                _heatBridgeCheckBox2.Checked = False
+                _heatBridgeCheckBox3.Checked = False
+                _heatBridgeTextBox.Text = ""
+            End If
             Me.SuspendLayout()
             'ブロックパネル位置決定
             _workAreaPanel.Refresh()

@@ -91,6 +91,7 @@ Namespace ZALLALOR
                     _showPrimaryEnergyCheckBox.Checked = False
                     _primaryEnergyTextBox.Enabled = False
                     _primaryEnergyTextBox.Text = ""
+                    _primaryEnergyLabel.Enabled = False
                     If newRank = 4 Then
                         If _isOver221001 Then
                             controlList.Add(_blockStd2Panel2)

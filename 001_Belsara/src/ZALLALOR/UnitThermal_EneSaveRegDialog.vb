@@ -124,6 +124,8 @@ Public Class UnitThermal_EneSaveRegDialog
         Dim er As EnergySavingRegion = DirectCast(Me._energySavingRegionTypeListBox.SelectedItem, EnergySavingRegion)
 
         Me._energySavingRegionTypeKey = er.EnergySavingRegionKey
+        Me._isChangeSearchItem = False
+        Me._startPosition = -1
 
         ' 地域区分に登録されている市区町村一覧が存在しない場合、その他の区分に登録されている市区町村を表示する
         Dim municipalityName As String
@@ -230,7 +232,9 @@ Public Class UnitThermal_EneSaveRegDialog
         If searchMunicipality IsNot Nothing Then
             ' The item is selected first because its SelectedIndexChanged handler replaces the
             ' text box contents. Highlighting afterwards keeps the range.
+            Dim hitPosition As Integer = Me._startPosition
             Me._energySavingRegionTypeListBox.SelectedItem = searchMunicipality
+            Me._startPosition = hitPosition
             Me._municipalityTextBox.Select(Me._startPosition, searchText.Length)
         Else
             Dim message As String = "'" + searchText + "' は見つかりません。"

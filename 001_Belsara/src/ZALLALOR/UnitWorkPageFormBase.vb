@@ -637,7 +637,7 @@ Partial Public Class UnitWorkPageFormBase
 
             If Me.EditMode = EditModeKeys.設計内容の変更 Then
                 Dim grp As Group = CType(Me._groupComboBox.SelectedItem, Group)
-                If grp.Status <> GroupCreationTypeKeys.新規設計 AndAlso grp.Editable Then
+                If Not grp Is Nothing AndAlso grp.Status <> GroupCreationTypeKeys.新規設計 AndAlso grp.Editable Then
                     _removeButton.Enabled = True
                     _registButton.Enabled = True
                     _cancelButton.Enabled = True
@@ -1088,7 +1088,7 @@ BREAK_EXIT:
                     _groupComboBox.SelectedIndex -= 1
                     If _groupComboBox.SelectedIndex = 0 Then
                         If _groupComboBox.Items.Count > 1 Then
-                            _previousGroupButton.Focus()
+                            _nextGroupButton.Focus()
                         Else
                             _groupComboBox.Focus()
                         End If

@@ -103,7 +103,7 @@ Public Class WorkPageContainer
             If CanActiveControl(control) Then
                 Exit While
             End If
-            control = control.GetNextControl(control, True)
+            control = _containerForm.GetNextControl(control, True)
         End While
         Return control
     End Function

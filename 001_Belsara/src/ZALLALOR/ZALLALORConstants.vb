@@ -322,18 +322,23 @@ Public Module ZALLALORConstants
             End If
 
             Dim myZip As C1.C1Zip.C1ZipFile = New C1.C1Zip.C1ZipFile(zipFilePath)
-            myZip.Password = ZALLALORConstants.ZipPassword
-            Dim entry As C1.C1Zip.C1ZipEntry = myZip.Entries(entryName)
+            Try
+                myZip.Password = ZALLALORConstants.ZipPassword
+                Dim entry As C1.C1Zip.C1ZipEntry = myZip.Entries(entryName)
 
-            Dim reader As System.IO.Stream = entry.OpenReader()
-            Dim streamSource As New System.IO.StreamReader(reader)
-            Dim streamDest As New System.IO.StreamWriter(destFilePath)
-            streamDest.Write(streamSource.ReadToEnd)
-            streamSource.Close()
-            streamSource.Dispose()
-            streamDest.Close()
-            streamDest.Dispose()
-            myZip.Close()
+                Dim reader As System.IO.Stream = entry.OpenReader()
+                Using streamSource As New System.IO.StreamReader(reader)
+                    Using streamDest As New System.IO.StreamWriter(destFilePath)
+                        streamDest.Write(streamSource.ReadToEnd)
+                        streamSource.Close()
+                        streamSource.Dispose()
+                        streamDest.Close()
+                        streamDest.Dispose()
+                    End Using
+                End Using
+            Finally
+                myZip.Close()
+            End Try
             result = True
         Catch ex As Exception
             Throw ex
@@ -357,13 +362,16 @@ Public Module ZALLALORConstants
         Try
             '①zipファイルの作成（ローカル）
             Dim myZip As C1.C1Zip.C1ZipFile = New C1.C1Zip.C1ZipFile(zipFilePath, True)
-            myZip.Password = ZALLALORConstants.ZipPassword
-            If entryName = "" Then
-                entryName = ZALLALORConstants.ZipEntryName
-            End If
-            myZip.Entries.Add(destFilePath, entryName)
+            Try
+                myZip.Password = ZALLALORConstants.ZipPassword
+                If entryName = "" Then
+                    entryName = ZALLALORConstants.ZipEntryName
+                End If
+                myZip.Entries.Add(destFilePath, entryName)
 
-            myZip.Close()
+            Finally
+                myZip.Close()
+            End Try
             result = True
         Catch ex As Exception
             Throw ex

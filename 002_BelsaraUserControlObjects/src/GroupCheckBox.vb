@@ -690,6 +690,8 @@ Partial Public Class GroupCheckBox
                         ' rows share the same left edge.
                         position.Y += (_itemVerticalSpace + _itemHeight)
                         position.X = Me._containerPanel.Padding.Left
+                        ' 行数を加算する
+                        _maxRows = _maxRows + 1
                     End If
 
                     ' The first item of each row starts at the column origin. Later items add one

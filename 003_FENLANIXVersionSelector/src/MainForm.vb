@@ -33,6 +33,8 @@ Public Class MainForm
     Private Const SHGFI_LARGEICON As Integer = &H0 '大きいアイコン	
     Private Const SHGFI_SMALLICON As Integer = &H1 '小さいアイコン	
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
 
     Private _radioButtonList As List(Of System.Windows.Forms.RadioButton)
     Private _pictureBoxList As List(Of System.Windows.Forms.PictureBox)
@@ -114,6 +116,8 @@ MyBase.New()
                 Dim icon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shfi.hIcon)
 
                 pic.Image = icon.ToBitmap
+                icon.Dispose()
+                DestroyIcon(shfi.hIcon)
             End If
         Else
             ' A path that does not exist on disk still gets a row, just without an icon.

@@ -179,6 +179,33 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub J14SteelFrameNumbersOfTheApplicationXmlHoldNoFireNumber()
+        Dim root As New Root()
+        Using window As MainWindow = NewProject(root)
+            Dim doc As Document = root.ActiveDocument
+            doc.Properties.SubjectName = "鉄骨邸"
+            doc.Properties.ApplyDate = "2024/05/01"
+            doc.FilePath = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "物件" & Document.DefaultFileExtension)
+            Dim xml As String = Path.Combine(Path.GetDirectoryName(doc.FilePath), "鉄骨邸.xml")
+            Dim outputButton As Button = Find(Of Button)(window, "_outputXMLButton")
+            doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, CInt(Belsara.FixedDataObjects.ConstructionDetailTypeKeys.Ｓ造_一般).ToString())
+            ' 2-6 の認定番号があり、3-1 は鉄骨の部位にまだ何も選んでいない
+            doc.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.火災2_6).Selected = True
+            doc.BuildingFire.SetValue(DocumentBuildingFireKeys.開口部以外_認定書等_認定番号, "F-26")
+            Answering(Sub(f) ChooseFile(f, ""), AddressOf outputButton.PerformClick)
+            Dim text As XDocument = XDocument.Load(xml)
+            Assert.Equal("F-26", text.Descendants("NINTEI_2_6").Single().Value)
+            Assert.Equal("", text.Descendants("NINTEI_3_1").Single().Value)
+            ' 一般部に型式認定の番号を入れると、3-1 はその番号だけ
+            doc.BuildingDeterioration.SetValue(DocumentBuildingDeteriorationKeys.鉄骨_構造躯体_一般部_型式認定, "True")
+            doc.BuildingDeterioration.SetValue(DocumentBuildingDeteriorationKeys.鉄骨_構造躯体_一般部_認定番号, "S-31")
+            Answering(Sub(f) ChooseFile(f, ""), AddressOf outputButton.PerformClick)
+            text = XDocument.Load(xml)
+            Assert.Equal("S-31", text.Descendants("NINTEI_3_1").Single().Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J19OptionIsWrittenToProgramConfigAndAnInvalidValueIsRefused()
         Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), Root.Constants.ProductShortName)
         Dim config As String = Path.Combine(folder, AppConfig.ConfigFileName)

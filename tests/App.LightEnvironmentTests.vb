@@ -25,4 +25,22 @@ Public Class LightEnvironmentTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ASimpleRatioUnderOnePercentAfterTheReductionIsStoredAsPointOne()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            window.OpenDocument("", True)
+            Dim light As DocumentUnitLightEnvironment = root.ActiveDocument.UnitLightEnvironment
+            light.Groups.Add().Activate()
+            ' 居室 10㎡ に 1.0×0.5 の開口（単純開口率 5%）、低減値 5 で表示は 0%以上
+            light.SetValue(light.GetDataKey(0, DocumentUnitLightEnvironmentKeys.居室面積), "10")
+            light.SetValue(light.GetDataKey(0, DocumentUnitLightEnvironmentKeys.幅), "1.0")
+            light.SetValue(light.GetDataKey(0, DocumentUnitLightEnvironmentKeys.高さ), "0.5")
+            light.SetValue(DocumentUnitLightEnvironmentKeys.低減値_単純開口率, "5")
+            light.Recalc()
+            Assert.Equal("0%以上", light.GetValue(DocumentUnitLightEnvironmentKeys.単純開口率))
+            Assert.Equal("0.1", light.GetValue(DocumentUnitLightEnvironmentKeys.単純開口率_表示値_計算結果))
+        End Using
+    End Sub
+
 End Class

@@ -341,9 +341,9 @@ Namespace Belsara.PrintDocumentObjects
                       If r.TypeAlls.Length = 0 Then
                         r.TypeAlls = s.UnitList(x).PlanTypeName
                       Else
-                        ' A type name is left out only when the list built so far equals it
-                        ' exactly. Otherwise it is appended after a comma.
-                        r.TypeAlls = r.TypeAlls & If(r.TypeAlls = s.UnitList(x).PlanTypeName, _
+                        ' A type name is left out when the list built so far already holds it.
+                        ' Otherwise it is appended after a comma.
+                        r.TypeAlls = r.TypeAlls & If(Array.IndexOf(r.TypeAlls.Split(","c), s.UnitList(x).PlanTypeName) >= 0, _
                                                             "", _
                                                             "," & s.UnitList(x).PlanTypeName)
 

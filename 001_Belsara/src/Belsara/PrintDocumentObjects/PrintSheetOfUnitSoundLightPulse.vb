@@ -312,10 +312,9 @@ Namespace Belsara.PrintDocumentObjects
                                         If newData.TypeAlls.Length = 0 Then
                                             newData.TypeAlls = grp.UnitList(i).PlanTypeName
                                         Else
-                                            ' A type is skipped only when it equals the whole
-                                            ' TypeAlls string built so far. Types A, A, B give
-                                            ' "A,B", while A, B, B give "A,B,B".
-                                            newData.TypeAlls &= If(newData.TypeAlls = grp.UnitList(i).PlanTypeName, "", "," & grp.UnitList(i).PlanTypeName)
+                                            ' A type is skipped when TypeAlls already holds it.
+                                            ' Types A, A, B and A, B, B both give "A,B".
+                                            newData.TypeAlls &= If(Array.IndexOf(newData.TypeAlls.Split(","c), grp.UnitList(i).PlanTypeName) >= 0, "", "," & grp.UnitList(i).PlanTypeName)
                                         End If
                                         newData.RoomAlls &= If(newData.RoomAlls.Length = 0, grp.UnitList(i).Text, "," & grp.UnitList(i).Text)
                                     Next

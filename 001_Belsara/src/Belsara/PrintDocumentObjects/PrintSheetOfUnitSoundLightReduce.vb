@@ -355,10 +355,9 @@ Namespace Belsara.PrintDocumentObjects
                   If NewData.TypeAlls.Length = 0 Then
                     NewData.TypeAlls = group.UnitList(GroupIndex).PlanTypeName
                   Else
-                    ' This only skips a type equal to the whole accumulated string, so it removes
-                    ' repeats only while one type has been collected. For example, units typed A,
-                    ' A, B, A give "A,B,A".
-                    NewData.TypeAlls = NewData.TypeAlls & If(NewData.TypeAlls = group.UnitList(GroupIndex).PlanTypeName, "", "," & group.UnitList(GroupIndex).PlanTypeName)
+                    ' A type already in the accumulated list is skipped. For example, units typed
+                    ' A, A, B, A give "A,B".
+                    NewData.TypeAlls = NewData.TypeAlls & If(Array.IndexOf(NewData.TypeAlls.Split(","c), group.UnitList(GroupIndex).PlanTypeName) >= 0, "", "," & group.UnitList(GroupIndex).PlanTypeName)
                   End If
                   'RoomAllsとTypeAllsを逐一調合すること
                   NewData.RoomAlls = NewData.RoomAlls & If(NewData.RoomAlls.Length = 0, group.UnitList(GroupIndex).Text, "," & group.UnitList(GroupIndex).Text)

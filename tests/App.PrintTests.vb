@@ -96,4 +96,26 @@ Public Class PrintTests
         Assert.Equal("テスト邸", ValueAt(book, sheet, 100))
         Assert.Equal("12 / 40", ValueAt(book, sheet, 104))
     End Sub
+
+    ' 建設申請書第三面：その他必要な事項の三行目が三つ目の欄に入る（二行目を繰り返さない）
+    <Fact>
+    Public Sub ConstructionApplicationThirdSideHoldsTheThirdLineOfOtherMatters()
+        Dim doc As Document = NewDocument()
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.その他必要な事項, "一行目" & vbNewLine & "二行目" & vbNewLine & "三行目")
+        Dim book As New PrintDocumentOfConstructionApplication(New PrintDocumentCollection(doc))
+        Dim sheet As ISheet = CreateFile(book, New PrintSheetOfConstructionApplication3(book, New PrintSheetBase.PageNumber))
+        Assert.Equal("二行目", ValueAt(book, sheet, 15001))
+        Assert.Equal("三行目", ValueAt(book, sheet, 15002))
+    End Sub
+
+    ' 長期使用構造等第四面：外皮の「断熱性能等」の欄は、床面積合計ではなく自分の値で■になる
+    <Fact>
+    Public Sub LongTermFourthSideTicksTheEnvelopeInsulationBoxFromItsOwnValue()
+        Dim doc As Document = NewDocument()
+        doc.LongTermEco.SetValue(DocumentLongTermEcoKeys.一次エネルギー消費量等級_適用する基準_性能基準, "True")
+        doc.LongTermEco.SetValue(DocumentLongTermEcoKeys.一次エネルギー消費量等級_基準1_外皮_断熱性能等_Web, "True")
+        Dim book As New PrintDocumentOfLongTerm(New PrintDocumentCollection(doc))
+        Dim sheet As ISheet = CreateFile(book, New PrintSheetOfLongTermFourthSide(book, New PrintSheetBase.PageNumber))
+        Assert.Equal("■", ValueAt(book, sheet, 8202))
+    End Sub
 End Class

@@ -50,10 +50,10 @@ Namespace Belsara.PrintDocumentObjects
             ' Every integer key from 改ページ始点 to 改ページ終点 is probed, so a page-break marker cell in
             ' the template must use a key inside that range.
             For number As Integer = CellKeys.改ページ始点 To CellKeys.改ページ終点
-                ' The break goes on the row GetRow returns minus one. When that is zero, no break
-                ' is made and the marker text stays on the sheet.
+                ' The break goes on the row GetRow returns minus one. When that is zero, or -1 for
+                ' a key not on the sheet, no break is made and the marker text stays on the sheet.
                 i = exSheet.GetRow(number) - 1
-                If i <> 0 Then
+                If i > 0 Then
                     ' The marker text is cleared so it does not print. Each break adds one
                     ' vertical page to the count.
                     exSheet.SetValue(number, "")

@@ -120,4 +120,19 @@ Public Class ChangeDialogsTests
         End Sub)
     End Sub
 
+    ' 変更の概要の表紙に書いて保管した概要は、ページを開き直してから別紙に切り替えて保管しても残る
+    <Fact>
+    Public Sub CoverOutlineStaysWhenSeparateSheetIsChosenLater()
+        InChange(False, Sub(root)
+            Dim form As Form = root.ActiveWorkPage.WorkPageForm
+            CType(form.Controls.Find("_outline", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)(0, 0).Text = "外壁の仕上げを変更"
+            ' 別のページへ移ると保管され、戻ると表紙のまま開き直す
+            root.Commands.Application_Summary.Click()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.申請書_変更概要).Click()
+            CType(form.Controls.Find("_separateSheet", True)(0), RadioButton).Checked = True
+            root.Commands.Application_Summary.Click()
+            Assert.Equal("外壁の仕上げを変更", root.ActiveDocument.ApplicationChangeOutline.GetValue(DocumentApplicationChangeOutlineKeys.変更の概要１))
+        End Sub)
+    End Sub
+
 End Class

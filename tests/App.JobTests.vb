@@ -97,6 +97,49 @@ Public Class JobTests
         End Using
     End Sub
 
+    ' 申請者を「登録」し、「参照」で編集して会社名と氏名を消したまま登録を押すと、警告が出て、登録した申請者は残る
+    <Fact>
+    Public Sub J6ApplicantRecordStaysWhenAnEditHasNoName()
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), Root.Constants.ProductShortName)
+        Dim master As String = Path.Combine(New AppConfig(folder).CommonFilePath, Belsara.CommonDataObjects.CommonData.CommonFileName & Belsara.CommonDataObjects.CommonData.DefaultFileExtension)
+        Dim saved As Byte() = If(File.Exists(master), File.ReadAllBytes(master), Nothing)
+        Try
+            ' 空のユーザーマスターから始める（起動で作られる）
+            File.Delete(master)
+            Dim root As New Root()
+            Using window As MainWindow = NewProject(root)
+                root.Commands.Application_Summary.Click()
+                Dim form As Form = root.ActiveWorkPage.WorkPageForm
+                Dim applicant As GrapeCity.Win.ElTabelleSheet.Sheet = Find(Of GrapeCity.Win.ElTabelleSheet.Sheet)(form, "_applicant")
+                applicant(2, 1).Text = "山田建設"
+                applicant(2, 3).Text = "山田太郎"
+                ' 窓マネージャーの無いテストの画面では、ダイアログが活性になった知らせ（一覧を作る）をここで送る
+                Dim activate As Action(Of Form) = Sub(f) GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {EventArgs.Empty})
+                Answering(Sub(f)
+                              activate(f)
+                              Find(Of Button)(f, "_submit").PerformClick()
+                          End Sub, AddressOf Find(Of Button)(form, "_registApplicant").PerformClick)
+                Answering(Sub(f)
+                              If TypeOf f Is ApplicationApplicantReference Then
+                                  activate(f)
+                                  Find(Of Button)(f, "_EditUpdate").PerformClick()
+                                  Dim detail As GrapeCity.Win.ElTabelleSheet.Sheet = Find(Of GrapeCity.Win.ElTabelleSheet.Sheet)(f, "_applicant")
+                                  detail(2, 1).Text = ""
+                                  detail(2, 3).Text = ""
+                                  Find(Of Button)(f, "_submit").PerformClick()
+                                  Find(Of Button)(f, "_cancel").PerformClick()
+                              Else
+                                  ' 「氏名又は会社名が未入力です。」
+                                  f.DialogResult = DialogResult.OK
+                              End If
+                          End Sub, AddressOf Find(Of Button)(form, "_referApplicant").PerformClick)
+                Assert.Equal({"山田建設"}, root.CommonData.Applicants.Cast(Of Belsara.CommonDataObjects.Applicant)().Select(Function(a) a.Text))
+            End Using
+        Finally
+            If saved Is Nothing Then File.Delete(master) Else File.WriteAllBytes(master, saved)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J7LiquefactionEntriesComeBackAfterSaveAndReopen()
         Dim root As New Root()

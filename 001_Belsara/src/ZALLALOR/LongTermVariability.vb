@@ -2763,6 +2763,7 @@ Public Class LongTermVariability
                     ' Empty groups are removed before regrouping and storing, so no group number
                     ' is saved without units.
                     Me.RemoveEmptyRows()
+                    Me.RefreshPlanContentsItems()
                     Me.RefreshGrouping()
 
                     Me.StorePage()

@@ -1916,7 +1916,7 @@ Public Class LongTermVariability
             e.Graphics.DrawString(s(0), Me._groupComboBox.Font, (If(ZALLALORConstants.IsDark(col), System.Drawing.SystemBrushes.HighlightText, System.Drawing.SystemBrushes.ControlText)), e.Bounds.Left + (lengthOfGroup - CType(sz.Width, Long)) \ 2, e.Bounds.Top + (e.Bounds.Height - CType(sz.Height, Long)) \ 2 + 1)
             ' The edit portion of the combo box shows only the swatch; the summary is drawn only
             ' in the drop-down list.
-            If e.State <> DrawItemState.ComboBoxEdit Then
+            If (e.State And DrawItemState.ComboBoxEdit) <> DrawItemState.ComboBoxEdit Then
                 e.Graphics.DrawString(s(1), Me._groupComboBox.Font, CType(IIf((e.State And DrawItemState.Selected) > 0, System.Drawing.SystemBrushes.HighlightText, SystemBrushes.ControlText), Brush), e.Bounds.X + lengthOfGroup + 2, e.Bounds.Top + (e.Bounds.Height - CType(sz.Height, Long)) \ 2 + 1)
             End If
 

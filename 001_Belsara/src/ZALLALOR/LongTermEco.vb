@@ -289,6 +289,10 @@ Public Class LongTermEco
         ' Tabs are rebuilt on every refresh, in a fixed order: index 0 is the thermal page and
         ' index 1 the primary energy page, which the Item(0) and Item(1) lookups depend on.
         Dim tabPageCollection As TabControl.TabPageCollection = _mainTab.TabPages
+        Dim oldTabPages As New List(Of TabPage)
+        For Each oldTabPage As TabPage In tabPageCollection
+            oldTabPages.Add(oldTabPage)
+        Next
 
         '2)タブコレクションをクリア
         tabPageCollection.Clear()
@@ -325,6 +329,10 @@ Public Class LongTermEco
         tabPageCollection.Item(1).Tag = _subFormPrimaryEnergy
         RemoveHandler _subFormPrimaryEnergy.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
         AddHandler _subFormPrimaryEnergy.WorkArea.MouseEnter, AddressOf OnTabPageMouseEnter
+        ' The sub form work areas now sit on the new pages, so the old pages can be released.
+        For Each oldTabPage As TabPage In oldTabPages
+            oldTabPage.Dispose()
+        Next
     End Sub
 
 #End Region

@@ -317,6 +317,10 @@ Public Class LongTermDeterioration
         ' Only the tab pages are removed. The sub-forms stay in the fields below and are
         ' reparented, so their state survives a rebuild.
         With _mainTab.TabPages
+            Dim oldTabPages As New List(Of TabPage)
+            For Each oldTabPage As TabPage In _mainTab.TabPages
+                oldTabPages.Add(oldTabPage)
+            Next
 
             '一度タブページを全て削除する
             .Clear()
@@ -381,6 +385,11 @@ Public Class LongTermDeterioration
                 'メッセージラベルを非表示にする
                 _nonConstructionTypeMessageLinkLabel.Visible = False
             End If
+            ' Old pages left empty are released. A page that still holds the link label or the
+            ' work area of a sub-form whose structure was not chosen again is kept.
+            For Each oldTabPage As TabPage In oldTabPages
+                If oldTabPage.Controls.Count = 0 Then oldTabPage.Dispose()
+            Next
         End With
     End Sub
 

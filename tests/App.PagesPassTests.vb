@@ -54,4 +54,48 @@ Public Class PagesPassTests
         End Using
         File.Delete(path)
     End Sub
+
+    ' 長期・省エネの断熱性能等級のタブ（新規の物件は最新の時期なのでタブ表示）の、名前で探したコントロール
+    Private Shared Function EcoThermal(Of T As Control)(ByVal root As Root, ByVal name As String) As T
+        Dim tab As TabControl = CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_mainTab", True)(0), TabControl)
+        Return CType(tab.TabPages(0).Controls.Find(name, True)(0), T)
+    End Function
+
+    <Fact>
+    Public Sub J11EcoThermalSpecificationStandardAndAreaComeBackAfterSaveAndReopen()
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & Document.DefaultFileExtension)
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            window.Show()
+            root.Commands.NewCom.Click()
+            root.ActiveDocument.FilePath = path
+            ' 仕様基準と地域区分3を選んで、ページを離れて保存し、開き直す
+            root.Commands.LongTerm_Eco.Click()
+            EcoThermal(Of CheckBox)(root, "_areaCheckBox3").Checked = True
+            EcoThermal(Of CheckBox)(root, "_newStandardCheckBox3").Checked = True
+            root.Commands.LongTerm_Earthquake.Click()
+            root.Commands.Save.Click()
+            root.ActiveDocument.TempFilePath = ""
+            root.Commands.Close.Click()
+            Assert.True(window.OpenDocument(path, False))
+            root.Commands.LongTerm_Eco.Click()
+            Assert.True(EcoThermal(Of CheckBox)(root, "_newStandardCheckBox3").Checked)
+            Assert.True(EcoThermal(Of CheckBox)(root, "_areaCheckBox3").Checked)
+            ' 認定書等（型式認定、結露対策を含む）を使っても、地域区分は開き直したときに戻る
+            EcoThermal(Of CheckBox)(root, "_credentialCheckBox").Checked = True
+            EcoThermal(Of CheckBox)(root, "_credentialMethodCheckBox2").Checked = True
+            EcoThermal(Of CheckBox)(root, "_licenseCheckBox").Checked = True
+            EcoThermal(Of TextBox)(root, "_credentialNumberTextBox").Text = "A-123"
+            root.Commands.LongTerm_Earthquake.Click()
+            root.Commands.Save.Click()
+            root.ActiveDocument.TempFilePath = ""
+            root.Commands.Close.Click()
+            Assert.True(window.OpenDocument(path, False))
+            root.Commands.LongTerm_Eco.Click()
+            Assert.True(EcoThermal(Of CheckBox)(root, "_licenseCheckBox").Checked)
+            Assert.True(EcoThermal(Of CheckBox)(root, "_areaCheckBox3").Checked)
+            root.Commands.Close.Click()
+        End Using
+        File.Delete(path)
+    End Sub
 End Class

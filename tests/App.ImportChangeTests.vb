@@ -131,4 +131,50 @@ Public Class ImportChangeTests
         Directory.Delete(folder, True)
     End Sub
 
+    <Fact>
+    Public Sub ReadOnlyChangeFileIsClosedWithoutStartingTheChange()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim file As String = Path.Combine(folder, "物件" & Document.DefaultFileExtension)
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            window.Show()
+            window.OpenDocument("", True)
+            root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更
+            root.ActiveDocument.FilePath = file
+            root.Commands.Save.Click()
+            root.ActiveDocument.TempFilePath = ""
+            root.Commands.Close.Click()
+            ' 別のプログラムが書き込みを拒んで開いているので、このファイルは読取り専用で開く
+            Dim otherLock As New FileStream(file, FileMode.Open, FileAccess.ReadWrite, FileShare.Read)
+            ' 読取り専用で開いた変更申請は、開始できない旨を一度だけ伝えて閉じる（保存も開き直しもしない）
+            Dim messages As Integer = 0
+            Dim startups As Integer = 0
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                               If f.Modal Then
+                                                   If TypeOf f Is ModifyStartupDialog Then
+                                                       startups += 1
+                                                       f.DialogResult = DialogResult.Cancel
+                                                   Else
+                                                       messages += 1
+                                                       ' 開き直しが繰り返されるときは、別のプログラムを閉じて止める
+                                                       If messages = 4 Then otherLock.Close()
+                                                       f.DialogResult = DialogResult.OK
+                                                   End If
+                                               End If
+                                           Next
+                                       End Sub
+                timer.Start()
+                window.OpenDocument(file, False)
+            End Using
+            Assert.Equal(1, messages)
+            Assert.Equal(0, startups)
+            Assert.Null(root.ActiveDocument)
+            otherLock.Close()
+        End Using
+        Directory.Delete(folder, True)
+    End Sub
+
 End Class

@@ -78,4 +78,81 @@ Public Class DiagramPassTests
             Assert.Contains("101", numbers)
         End Using
     End Sub
+
+    ' 長期 要の物件で、長期使用構造等を評価しない住戸に入っている長期使用構造等面積は、一覧表の入力を OK しても消えない
+    <Fact>
+    Public Sub UnitTableOkKeepsLongTermAreaOfUnitWithoutLongTerm()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
+            NewTwoStoreyProject(window, root)
+            root.ActiveDocument.Properties.TimingOfApplication = TimingOfApplicationKeys.After221001
+            root.ActiveDocument.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否, "True")
+            Dim clicked As Boolean = False
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If TypeOf f Is DiagramUnitTableDialog Then
+                                               If clicked Then Continue For
+                                               clicked = True
+                                               ' 押した後の確認には次の回で答えるので、クリックはタイマーの外で起こす
+                                               Dim ok As Button = CType(f.Controls.Find("_okButton", True)(0), Button)
+                                               f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
+                                           ElseIf f.Modal Then
+                                               f.DialogResult = DialogResult.OK
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            Dim room As DiagramRoom = root.ActiveDocument.DiagramRoot.Rooms.Cast(Of DiagramRoom)().First(Function(r) r.IsValidUnit)
+            room.LongTermArea = "55.5"
+            room.EvaluationItemSelectedStates(Belsara.FixedDataObjects.EvaluationItemTypeKeys.長期要否).Selected = False
+            Dim page As Form = root.ActiveWorkPage.WorkPageForm
+            CType(GetType(DiagramCreater).GetProperty("_unitTableShowMenuItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(page), ToolStripItem).PerformClick()
+            Assert.Equal("55.5", room.LongTermArea)
+        End Using
+    End Sub
+
+    ' 変更の物件で、変更の対象でない（使えない）住戸と一緒に選んだ住戸の住戸情報を OK しても、
+    ' 選んだ住戸の避難階・出入口階と住戸の床面積は消えない
+    <Fact>
+    Public Sub CellPropertyOkKeepsUnitDataWhenADisabledUnitIsSelectedToo()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
+            NewTwoStoreyProject(window, root)
+            Dim clicked As Boolean = False
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If TypeOf f Is DiagramCellPropertyDialog Then
+                                               If clicked Then Continue For
+                                               clicked = True
+                                               Dim ok As Button = CType(f.Controls.Find("_okButton", True)(0), Button)
+                                               f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
+                                           ElseIf f.Modal Then
+                                               f.DialogResult = DialogResult.OK
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            Dim page As Form = root.ActiveWorkPage.WorkPageForm
+            Dim member = Function(name As String) GetType(DiagramCreater).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(page)
+            Dim editer As DiagramDrawingEditer = CType(member("_drawingEditer"), DiagramDrawingEditer)
+            editer.SelectActiveColAllCell()
+            Dim rooms As DiagramRoom() = root.ActiveDocument.DiagramRoot.Rooms.ToItems(editer.SelectedItems)
+            Assert.Equal(2, rooms.Length)
+            Dim lower As DiagramRoom.MaisonetteUnitDoorPositions = DiagramRoom.MaisonetteUnitDoorPositions.下階玄関
+            rooms(0).IsExitFloorList(lower) = True
+            rooms(0).IsGatewayFloorList(lower) = True
+            rooms(0).UnitFloorArea = "70"
+            rooms(1).UnitFloorArea = "60"
+            ' 変更設計では、変更の対象にしなかった住戸が使えなくなる
+            root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更
+            rooms(1).Enabled = False
+            CType(CType(member("_cellPropertyToolButton"), ToolStripItem).Tag, Belsara.CommandObjects.Command).Click()
+            Assert.True(clicked)
+            Assert.True(rooms(0).IsExitFloorList(lower))
+            Assert.True(rooms(0).IsGatewayFloorList(lower))
+            Assert.Equal("70", rooms(0).UnitFloorArea)
+        End Using
+    End Sub
 End Class

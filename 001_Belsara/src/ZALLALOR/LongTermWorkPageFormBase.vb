@@ -614,7 +614,7 @@ Public Class LongTermWorkPageFormBase
                     Dim w As Integer = _baseWorkAreaPanel.ClientSize.Width - CInt(c.Left * 2)
                     ' 13 pixels are taken off for the vertical scroll bar, so the label does not
                     ' reach under it.
-                    If Me._baseWorkAreaPanel.VerticalScroll.Visible Then w = w - 13
+                    If Me._documentWorkAreaPanel.VerticalScroll.Visible Then w = w - 13
                     l.Size = New System.Drawing.Size(w, c.Height)
                     l = Nothing
                 End If

@@ -102,7 +102,7 @@ Namespace Belsara.PrintDocumentObjects
                 _excelVersion = xls.Version
                 ' Excel 2007 reports version 12. Any earlier version aborts the run and removes
                 ' the copied file.
-                If CDec(_excelVersion) < 12 Then
+                If Decimal.Parse(_excelVersion, System.Globalization.CultureInfo.InvariantCulture) < 12 Then
                     Dim msg As String = "Microsoft Excel2007以降をお使い下さい。" & vbCrLf & _
                                         "処理を中止します。"
                     MessageBox.Show(msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -187,7 +187,7 @@ Partial Public Class PrintDocumentOfConstructionReport_LowLayer
 
             ' Excel 2007 reports version 12. Older versions stop the run, and the copied file is
             ' removed.
-            If CDec(_excelVersion) < 12D Then
+            If Decimal.Parse(_excelVersion, System.Globalization.CultureInfo.InvariantCulture) < 12D Then
                 Dim message As String
                 message = "Microsoft Excel2007以降をお使い下さい。" + vbCrLf + "処理を中止します。"
                 MessageBox.Show(message, _

@@ -228,7 +228,7 @@ Namespace Belsara.PrintDocumentObjects
             Dim mapContainer As Control = New Control
             mapContainer.Size = CAPS.DiagramDrawingEditer.GetPrintPixcelSize(intAreaWidth, intAreaHeight)
 
-            Dim printEditer As New CAPS.DiagramDrawingEditer(_document.Root.ActiveDocument.DiagramRoot.DrawingPage, mapContainer, True, CAPS.DiagramDrawingEditer.ZoomModes.全体表示)
+            Dim printEditer As New CAPS.DiagramDrawingEditer(If(_document.Root.ActiveDocument IsNot Nothing, _document.Root.ActiveDocument.DiagramRoot.DrawingPage, _document.DiagramRoot.DrawingPage), mapContainer, True, CAPS.DiagramDrawingEditer.ZoomModes.全体表示)
 
             ' Current symbol settings are saved so the overrides below can be restored at the end
             ' of the method.

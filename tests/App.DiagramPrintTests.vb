@@ -34,13 +34,13 @@ Public Class DiagramPrintTests
         Return CType(form.Controls.Find(name, True)(0), T)
     End Function
 
-    ' 新規作成し、申請書の建物（木造 2 階）を入れて住戸構成図のコマンドで開く（階の作成ダイアログは OK）
-    Private Shared Function NewDiagram(ByVal window As MainWindow, ByVal root As Root) As WorkPageFormBase
+    ' 新規作成し、申請書の建物（木造 2 階、または floors 階）を入れて住戸構成図のコマンドで開く（階の作成ダイアログは OK）
+    Private Shared Function NewDiagram(ByVal window As MainWindow, ByVal root As Root, Optional ByVal floors As String = "2") As WorkPageFormBase
         window.Show()
         window.OpenDocument("", True)
         Dim doc As Document = root.ActiveDocument
         doc.Properties.SubjectName = "テスト邸"
-        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, floors)
         doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.評価対象戸数, "8")
         doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
         For Each k As Belsara.FixedDataObjects.EvaluationItemTypeKeys In [Enum].GetValues(GetType(Belsara.FixedDataObjects.EvaluationItemTypeKeys))
@@ -109,6 +109,53 @@ Public Class DiagramPrintTests
             answer.Dispose()
             Assert.Contains("第二面（別紙５）_22年10月以降", sheets)
             Assert.Contains("タイプ分類図", sheets)
+        End Using
+    End Sub
+
+    ' シートを一枚選んだ書類をブックに書き（メッセージは OK で閉じる）、出来たそのシートを返す
+    Private Shared Function WriteSheet(ByVal book As PrintDocumentBase, ByVal sheet As PrintSheetBase) As NPOI.SS.UserModel.ISheet
+        PutTemplates()
+        book.SelectedSheets.Add(sheet)
+        Dim outPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
+        Using AnswerDialogs()
+            Assert.True(book.CreateFile(outPath))
+        End Using
+        Using fs As FileStream = File.OpenRead(outPath)
+            Return New HSSFWorkbook(fs).GetSheet(sheet.SheetName)
+        End Using
+    End Function
+
+    ' 木造の住棟の設計内容説明書は、3 劣化と 4 維持管理の見出しの行の上で改ページされる
+    <Fact>
+    Public Sub BuildingDescriptionBreaksAboveDeteriorationAndMaintenance()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            NewDiagram(window, root)
+            Dim book As New PrintDocumentOfBuilding(New PrintDocumentCollection(root.ActiveDocument))
+            Dim sheet As NPOI.SS.UserModel.ISheet = WriteSheet(book, New PrintSheetOfBuildingDescription(book, New PrintSheetBase.PageNumber))
+            Dim titleRows As New List(Of Integer)
+            For Each row As NPOI.SS.UserModel.IRow In sheet
+                Dim text As String = If(row.GetCell(0) Is Nothing, "", row.GetCell(0).ToString())
+                If text = "3 劣化の軽減に関すること" OrElse text = "4 維持管理・更新への配慮に関すること" Then titleRows.Add(row.RowNum - 1)
+            Next
+            Assert.Equal(2, titleRows.Count)
+            Assert.Equal(titleRows, sheet.RowBreaks)
+        End Using
+    End Sub
+
+    ' 60 戸（12 階）の申請書第二面（別紙５）は、住戸の最後の頁が下の欄と注釈まで一頁の長さに収まる
+    <Fact>
+    Public Sub EvaluationItemListKeepsTheFooterOnTheLastPage()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            NewDiagram(window, root, "12")
+            Assert.Equal(60, root.ActiveDocument.DiagramRoot.Rooms.ToValidUnitsEx.Count)
+            Dim book As New PrintDocumentOfApplication(New PrintDocumentCollection(root.ActiveDocument))
+            Dim sheet As NPOI.SS.UserModel.ISheet = WriteSheet(book, New PrintSheetOfApplication2EvaluationItem(book, New PrintSheetBase.PageNumber))
+            Dim breaks As Integer() = sheet.RowBreaks
+            Assert.NotEmpty(breaks)
+            ' 一頁目は先頭の行から最初の改ページまで
+            Assert.InRange(sheet.LastRowNum - breaks.Last(), 1, breaks.First() + 1)
         End Using
     End Sub
 

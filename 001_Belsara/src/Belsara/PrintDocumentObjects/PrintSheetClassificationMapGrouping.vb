@@ -163,8 +163,7 @@ Namespace Belsara.PrintDocumentObjects
 
 
                 Next
-                ' Counts legend lines, not groups. The count later bounds which
-                ' ArrangedGroupNumber values are coloured in the sheet.
+                ' Counts legend lines, not groups.
                 _groupCount = _details.Count
                 'MAPのグルーピング
                 GroupingMapForPrint(exSheet, _prnDocument.Groups, 998, 999, False, False, _workPageKey)
@@ -424,8 +423,6 @@ Namespace Belsara.PrintDocumentObjects
             myPicture.Height = GraphicsInfo.emfSize.Height
             picts.Dispose()
 
-            ' _groupCount is the number of legend lines and serves here as the upper bound for
-            ' ArrangedGroupNumber.
             SetGroupColorsOfAutoGroupingMap(workSheet, _prnDocument, _groupCount, _workPageKey)
 
 
@@ -433,10 +430,9 @@ Namespace Belsara.PrintDocumentObjects
         End Sub
         ' MAPの評価の色を設定
         Public Sub SetGroupColorsOfAutoGroupingMap(ByVal workSheet As Belsara.ExcelLateBinding.WorkSheet, ByVal docs As GroupDocumentBase, ByVal maxGroup As Integer, ByVal workPageKey As CAPS.WorkPageKeys)
-            ' Colours column-1 cells whose text equals a group's ArrangedGroupNumber. row is not
-            ' reset between groups, so the sheet must list groups in the same ascending order as
-            ' docs.Groups. A search stops at a larger number or 80 rows past the last non-empty
-            ' cell.
+            ' Colours column-1 cells whose text equals the legend number that _details gives the
+            ' group's ArrangedGroupNumber. Each group searches from row 1, and a search stops 80
+            ' rows past the last non-empty cell.
             Dim row As Integer = 1
             Dim rowEnd As Integer = 0
 
@@ -445,11 +441,12 @@ Namespace Belsara.PrintDocumentObjects
             Try
                 For Each currentGroup As Group In docs.Groups
                     currentGroup.Activate()
-                    ' Every group after the first one numbered above maxGroup is skipped, so this
-                    ' relies on ascending order.
-                    If currentGroup.ArrangedGroupNumber > maxGroup Then Exit For
                     If currentGroup.UnitList.Count > 0 Then
-                        Dim gNumber As String = currentGroup.ArrangedGroupNumber.ToString
+                        Dim gNumber As String = ""
+                        For Each details As groupMapDetails In _details
+                            If details.AutoGroupingNumber = currentGroup.ArrangedGroupNumber Then gNumber = details.グループ : Exit For
+                        Next
+                        row = 1
                         Dim obj As Object
 
                         Do
@@ -461,8 +458,8 @@ Namespace Belsara.PrintDocumentObjects
                                 If obj.ToString = gNumber Then
 
                                     Dim fillRange As Belsara.ExcelLateBinding.Range = workSheet.Cells(row, 1)
-                                    ' Here the colour entry is looked up by ArrangedGroupNumber.
-                                    Dim ColorInfo As CAPS.GroupColorInformation = _document.Root.AppConfig.GroupColorInformations(currentGroup.ArrangedGroupNumber)
+                                    ' The colour entry is looked up by the legend number, as for the legend and the map.
+                                    Dim ColorInfo As CAPS.GroupColorInformation = _document.Root.AppConfig.GroupColorInformations(CInt(gNumber))
                                     Dim targetRange As Belsara.ExcelLateBinding.Range = workSheet.Range(row, 1, row, 1)
 
                                     If _document.Properties.ProjectFileMode <> ProjectFileModeKeys.新規 Then
@@ -498,8 +495,6 @@ Namespace Belsara.PrintDocumentObjects
                                     End If
 
 
-                                ElseIf IsNumeric(obj) AndAlso CInt(obj) > CInt(gNumber) Then
-                                    Exit Do
                                 End If
                             End If
                             row += 1

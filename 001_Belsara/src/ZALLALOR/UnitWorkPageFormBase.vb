@@ -592,7 +592,7 @@ Partial Public Class UnitWorkPageFormBase
             ' dark fills it uses HighlightText so it stays readable.
             e.Graphics.DrawString(strArray(0), _groupComboBox.Font, If(ZALLALORConstants.IsDark(col), SystemBrushes.HighlightText, SystemBrushes.ControlText), _
                                  CSng(e.Bounds.Left + (_groupBoxWidth - CLng(sz.Width)) \ 2), e.Bounds.Top + (e.Bounds.Height - CLng(sz.Height)) \ 2 + 1)
-            If e.State <> DrawItemState.ComboBoxEdit Then
+            If (e.State And DrawItemState.ComboBoxEdit) <> DrawItemState.ComboBoxEdit Then
                 e.Graphics.DrawString(strArray(1), _groupComboBox.Font, If(CBool(e.State And DrawItemState.Selected), SystemBrushes.HighlightText, SystemBrushes.ControlText), _
                                      CSng(e.Bounds.X + _groupBoxWidth + 2), e.Bounds.Top + (e.Bounds.Height - CLng(sz.Height)) \ 2 + 1)
             End If

@@ -2182,7 +2182,7 @@ Public Class UnitLightEnvironment
 
             ' The edit field shows only the number box. The gate text and summary are drawn only
             ' in the list.
-            If e.State <> DrawItemState.ComboBoxEdit Then
+            If (e.State And DrawItemState.ComboBoxEdit) <> DrawItemState.ComboBoxEdit Then
                 If group.DataDictionary.ContainsKey(CInt(DocumentUnitLightEnvironmentKeys.タイプ名)) Then
                     Dim gateStr As String = group.DataDictionary.Item(DocumentUnitLightEnvironmentKeys.タイプ名)
                     e.Graphics.DrawString(gateStr, _

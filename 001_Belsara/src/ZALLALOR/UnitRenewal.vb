@@ -1717,7 +1717,7 @@ Public Class UnitRenewal
                 If(ZALLALORConstants.IsDark(groupColor), SystemBrushes.HighlightText, SystemBrushes.ControlText), _
                 e.Bounds.Left + (colorWidth - CLng(textSize.Width)) \ 2, _
                 e.Bounds.Top + (e.Bounds.Height - CLng(textSize.Height)) \ 2 + 1)
-            If e.State <> DrawItemState.ComboBoxEdit Then
+            If (e.State And DrawItemState.ComboBoxEdit) <> DrawItemState.ComboBoxEdit Then
                 e.Graphics.DrawString(texts(1), _groupComboBox.Font, _
                     If((e.State And DrawItemState.Selected) > 0, SystemBrushes.HighlightText, SystemBrushes.ControlText), _
                     e.Bounds.X + colorWidth + 2, _

@@ -103,7 +103,7 @@ Public Class UnitSoundLightFloor
 
             ' The closed edit area shows only the colour box and number; summary text is drawn for
             ' list items only.
-            If (e.State <> DrawItemState.ComboBoxEdit) Then
+            If ((e.State And DrawItemState.ComboBoxEdit) <> DrawItemState.ComboBoxEdit) Then
                 ' Summary text is drawn only when the group's DataDictionary holds key 1.
                 If dGroup.DataDictionary.ContainsKey(1) Then
 

@@ -644,7 +644,7 @@ Partial Public Class UnitThermalPrimaryEnergy
     ''' 作業用の仮構造体を取得する
     ''' </summary>
     Protected Overrides Function GetTemporaryGroup() As Group
-        Dim doc As New DocumentUnitThermalInsulation(_document)
+        Dim doc As New DocumentUnitThermalPrimaryEnergy(_document)
         Return doc.Groups.Add
     End Function
 #End Region

@@ -75,6 +75,46 @@ Public Class UnitFormsTests
         End Using
     End Sub
 
+    ' 重量床の「衝撃音対策等級換算スラブ厚」で、ΔLA とスラブ厚が出た後に端部拘束を 0辺 に変えて登録すると、画面から消えた値は文書にも残らない
+    <Fact>
+    Public Sub HeavyFloorRankToSlabStoresNoResultClearedFromThePage()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            window.Show()
+            window.OpenDocument("", True)
+            root.ActiveDocument.DiagramRoot.Rooms.Add().PlanTypeName = "A"
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_音_重量床).Click()
+            Application.DoEvents()
+            Dim form As UnitWorkPageFormBase = CType(root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase)
+            form.ContainerForm.EditMode = EditModeKeys.設計内容の入力
+            Find(Of ComboBox)(form, "_typeComboBox").SelectedIndex = 0
+            Find(Of CheckBox)(form, "_standardCheckBox4").Checked = True
+            ' 上階の最高（最初のタブ）：均質単板スラブ、1辺、受音室 10㎡、h1 200mm で ΔLA 3.04、スラブ厚 167.91 が出る
+            Dim upperMax As Control = Find(Of TabControl)(form, "_tabControl").TabPages(0)
+            Find(Of CheckBox)(upperMax, "_slabStructureCheckBox1").Checked = True
+            Find(Of TextBox)(upperMax, "_roomAreaTextBox").Text = "10"
+            Find(Of TextBox)(upperMax, "_equivalenceWidthTextBox").Text = "200"
+            Find(Of CheckBox)(upperMax, "_terminalBindingConditionCheckBox2").Checked = True
+            Assert.Equal("3.04", Find(Of TextBox)(upperMax, "_coef_DeltaLATextBox").Text)
+            Find(Of CheckBox)(upperMax, "_terminalBindingConditionCheckBox1").Checked = True
+            Assert.Equal("－", Find(Of TextBox)(upperMax, "_resultTextBox").Text)
+            ' 登録の確認ダイアログは開いたら OK で閉じる
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                               If TypeOf f Is GroupConfirmDialog Then f.DialogResult = DialogResult.OK
+                                           Next
+                                       End Sub
+                timer.Start()
+                GetType(UnitWorkPageFormBase).GetMethod("RegistButtonClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+            End Using
+            Dim doc As DocumentUnitSoundHeavyFloor = root.ActiveDocument.UnitSoundHeavyFloor
+            doc.DestGroup = doc.Groups.ItemAt(0)
+            Assert.Equal("", doc.GetValue(doc.GetDataKey(DocumentUnitSoundHeavyFloorBlockKeys.上階_最高, DocumentUnitSoundHeavyFloorKeys.Offset_等級換算_面積拘束効果ΔLA)))
+            Assert.Equal("", doc.GetValue(doc.GetDataKey(DocumentUnitSoundHeavyFloorBlockKeys.上階_最高, DocumentUnitSoundHeavyFloorKeys.Offset_等級換算_スラブ厚)))
+        End Using
+    End Sub
+
     ' 新しい設計内容の入力のまま項目を選ぶと、ページを開いた時に隠れていた欄が作業領域の幅で出る
     <Theory>
     <InlineData(WorkPageKeys.住戸_温熱環境_断熱性能, "等級４", "_blockAreaPanel")>

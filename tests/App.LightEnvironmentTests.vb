@@ -43,4 +43,37 @@ Public Class LightEnvironmentTests
         End Using
     End Sub
 
+    ' 住戸をまだ割り当てていない設計内容が２つある物件で、「設計内容の確認・変更」のグループ１からツールバーの「低減値の設定」で
+    ' 初期値を３％にして全ての設計内容に反映すると、グループ２の低減値も３になる
+    <Fact>
+    Public Sub DecreaseValueReachesEveryOtherDesign()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 100}
+            window.Show()
+            window.OpenDocument("", True)
+            root.ActiveDocument.Properties.UseOpenSectionListMode = UseOpenSectionListKeys.NotUse
+            Dim doc As DocumentUnitLightEnvironment = root.ActiveDocument.UnitLightEnvironment
+            doc.Groups.Add()
+            doc.Groups.Add()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸_光視環境).Click()
+            Application.DoEvents()
+            Dim form As UnitWorkPageFormBase = CType(root.ActiveWorkPage.WorkPageForm, UnitWorkPageFormBase)
+            form.ContainerForm.EditMode = EditModeKeys.設計内容の変更
+            ' 低減値の入力は３で OK、全ての設計内容に反映するかには「はい」で答える
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If TypeOf f Is Belsara.DialogObjects.InputDecreaseValueDialog AndAlso f.Visible Then
+                                               CType(f, Belsara.DialogObjects.InputDecreaseValueDialog).DecreaseValue = 3
+                                               CType(f.Controls.Find("_okButton", True)(0), Button).PerformClick()
+                                           End If
+                                           If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Yes
+                                       Next
+                                   End Sub
+            timer.Start()
+            CType(form.ContainerForm.Controls.Find("_workPagesToolStrip", True)(0), ToolStrip).Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "低減値の設定").PerformClick()
+            doc.DestGroup = doc.Groups.ItemAt(1)
+            Assert.Equal("3", doc.GetValue(DocumentUnitLightEnvironmentKeys.低減値_初期値))
+        End Using
+    End Sub
+
 End Class

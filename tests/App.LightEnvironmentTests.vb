@@ -76,4 +76,30 @@ Public Class LightEnvironmentTests
         End Using
     End Sub
 
+    ' 開口部の登録：1～200 のタブに W1 がある物件で、201～400 のタブの最初の欄に W2 を打って登録すると、W1 は 1 番に残り W2 が 201 番に加わる
+    <Fact>
+    Public Sub OpeningTypedOnTheNextTabLeavesTheFirstTabsOpening()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            window.Show()
+            window.OpenDocument("", True)
+            With root.ActiveDocument.Openings.Add()
+                .Number = 1
+                .SpecSymbol = "W1"
+            End With
+            Using dialog As New Belsara.DialogObjects.RegistOpeningDialog(root)
+                dialog.Show()
+                CType(dialog.Controls.Find("_groupTab", True)(0), TabControl).SelectedIndex = 1
+                Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(dialog.Controls.Find("_openingSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
+                ' 利用者と同じく、仕様符号の欄で打って確定する
+                sheet.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(1, 0)
+                sheet.EditState = True
+                sheet.Controls.OfType(Of TextBox)().Single().Text = "W2"
+                sheet.EditState = False
+                CType(dialog.Controls.Find("_registButton", True)(0), Button).PerformClick()
+            End Using
+            Assert.Equal({"1 W1", "201 W2"}, root.ActiveDocument.Openings.Cast(Of Opening)().Select(Function(o) o.Number & " " & o.SpecSymbol).OrderBy(Function(t) t))
+        End Using
+    End Sub
+
 End Class

@@ -160,6 +160,45 @@ Public Class JobTests
         End Using
     End Sub
 
+    ' 液状化の欄の「...」の入力補助（ユーザーマスター）：追加・更新で 1 行あけて二つ打って確定し、続けてその下の空き行に打って確定すると、三つとも別の No で登録される
+    <Fact>
+    Public Sub J7LiquefactionTextsTypedAroundAGapAreAllRegistered()
+        Dim root As New Root()
+        Dim commonFile As String = Path.Combine(root.AppConfig.CommonFilePath, Belsara.CommonDataObjects.CommonData.CommonFileName & Belsara.CommonDataObjects.CommonData.DefaultFileExtension)
+        Dim saved As Byte() = File.ReadAllBytes(commonFile)
+        Try
+            Using window As MainWindow = NewProject(root)
+                root.Commands.Application_Liquefaction.Click()
+                Dim box As TextBox = Find(Of TextBox)(root.ActiveWorkPage.WorkPageForm, "_mapRemarksTextBox")
+                Dim stored = Function() root.CommonData.AboutLiquefaction.Cast(Of Belsara.CommonDataObjects.AboutLiquefaction)().Where(Function(a) a.Data.DataKey = CInt(box.Tag) AndAlso a.Data.Value <> "")
+                Dim before As Integer = stored().Count()
+                Using dialog As New Belsara.DialogObjects.LiquefactionTextInputDialog(root, box)
+                    dialog.Show()
+                    Find(Of RadioButton)(dialog, "_updateRadioButton").Checked = True
+                    Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = Find(Of GrapeCity.Win.ElTabelleSheet.Sheet)(dialog, "_sheet")
+                    ' 利用者と同じく、文言の欄で打って確定し、「確定」を押して保存の確認に OK と答える
+                    Dim type As Action(Of Integer, String) = Sub(r, text)
+                                                                 sheet.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(3, r)
+                                                                 sheet.EditState = True
+                                                                 sheet.Controls.OfType(Of TextBox)().Single().Text = text
+                                                                 sheet.EditState = False
+                                                             End Sub
+                    Dim commit As Action = Sub() Answering(Sub(f) f.DialogResult = DialogResult.OK, AddressOf Find(Of Button)(dialog, "_btnExec").PerformClick)
+                    type(before, "盛土")
+                    type(before + 2, "埋立地")
+                    commit()
+                    type(before + 2, "旧河道")
+                    commit()
+                End Using
+                Dim added = stored().Skip(before).ToList()
+                Assert.Equal({"埋立地", "旧河道", "盛土"}, added.Select(Function(a) a.Data.Value).OrderBy(Function(v) v))
+                Assert.Equal(3, added.Select(Function(a) a.Data.DataIndex).Distinct().Count())
+            End Using
+        Finally
+            File.WriteAllBytes(commonFile, saved)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J9StructureGradeAndDocumentComeBackAndAnEmptyCertificateNumberIsRefused()
         Dim root As New Root()

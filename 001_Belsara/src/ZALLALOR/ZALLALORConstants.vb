@@ -330,10 +330,6 @@ Public Module ZALLALORConstants
                 Using streamSource As New System.IO.StreamReader(reader)
                     Using streamDest As New System.IO.StreamWriter(destFilePath)
                         streamDest.Write(streamSource.ReadToEnd)
-                        streamSource.Close()
-                        streamSource.Dispose()
-                        streamDest.Close()
-                        streamDest.Dispose()
                     End Using
                 End Using
             Finally

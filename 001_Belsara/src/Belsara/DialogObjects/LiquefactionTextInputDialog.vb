@@ -229,8 +229,8 @@ Public Class LiquefactionTextInputDialog
             cnt = cnt + 1
         Next
         If Me._mode = Mode.追加更新 Then
-            ' Pads the grid with empty numbered rows up to _maxRowCount. With 3 saved entries,
-            ' rows 3 to 19 get No 4 to 20.
+            ' Pads the grid with empty rows up to _maxRowCount, numbered on from the highest saved
+            ' No. With saved Nos 1, 2 and 5, rows 3 to 19 get No 6 to 22.
             Dim nextNo As Integer = If(sort.Count > 0, sort.Keys(sort.Count - 1), 0) + 1
             For ix As Integer = sort.Count To Me._maxRowCount - 1
                 Me._sheet(ColKeys.GroupKey, cnt).Value = Me._groupKey
@@ -354,7 +354,8 @@ Public Class LiquefactionTextInputDialog
         '----------------------------------------------------------
         Select Case Me._mode
             Case Mode.参照
-                ' Copies the active row's text into the caller's field and closes.
+                ' Copies the active row's text into the caller's field and closes. An empty row
+                ' does nothing.
                 If Me._sheet(ColKeys.Value, Me._sheet.ActivePosition.Row).Text.Length > 0 Then
                     Me._targetTBox.Text = Me._sheet(ColKeys.Value, Me._sheet.ActivePosition.Row).Text
                     Me.Close()

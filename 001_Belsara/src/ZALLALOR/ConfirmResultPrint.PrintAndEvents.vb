@@ -394,9 +394,9 @@ Partial Public Class ConfirmResultPrint
         End Select
     End Sub
 
-    '移動
     Private _stampingDate As Boolean
 
+    '移動
     ' 2020/01/18 追加
     Private Sub _applicationDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _applicationDate.ValueChanged
         ' Apart from the stamp set by index 0, a visible picker whose value differs from the

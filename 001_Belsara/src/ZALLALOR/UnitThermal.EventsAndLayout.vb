@@ -312,25 +312,11 @@ Namespace ZALLALOR
                 '断熱材が繊維系の場合
                 If _fiberHeatInsulatorCheckBox.Checked Then
                     vCtrlList.Add(_blockVapourBarrierPanel)
-                Else
-                    ' Clearing the hidden vapour barrier inputs keeps the summary from reporting a
-                    ' barrier choice for a section that is not shown.
-                    _vapourBarrierCheckBox1.Checked = False
-                    _vapourBarrierCheckBox2.Checked = False
-                    _vapourBarrierCheckBox3.Checked = False
-                    _vapourBarrierTextBox.Text = ""
                 End If
 
                 'ランクチェックＯＮ(ランク4-7)
                 If selectedRank = 4 OrElse selectedRank = 5 OrElse selectedRank = 6 OrElse selectedRank = 7 Then
                     vCtrlList.Add(_blockAeratedZonePanel)
-                Else
-                    ' Cleared for the same reason: the summary reads aerated zone checkboxes 1 to
-                    ' 3 even when the block is hidden.
-                    _aeratedZoneCheckBox1.Checked = False
-                    _aeratedZoneCheckBox2.Checked = False
-                    _aeratedZoneCheckBox3.Checked = False
-                    _aeratedZoneTextBox.Text = ""
                 End If
 
                 '構造チェック
@@ -343,16 +329,12 @@ Namespace ZALLALOR
                 '構造チェック
                 If _selected_RC And (selectedRank = 7 Or selectedRank = 6 Or selectedRank = 5 Or selectedRank = 4 Or selectedRank = 3 Or selectedRank = 2) Then
                     vCtrlList.Add(_blockHeatBridgePanel)
-                Else
-                    ' Cleared so the summary's reinforcement entry only comes from a shown block.
-                    _heatBridgeCheckBox1.Checked = False
-                    _heatBridgeCheckBox2.Checked = False
-                    _heatBridgeCheckBox3.Checked = False
-                    _heatBridgeTextBox.Text = ""
                 End If
 
             End If
 ExitOfRefleshState:
+            ' The inputs of a hidden vapour barrier, aerated zone or reinforcement block are
+            ' cleared on every path, so the summary reports only choices of blocks that are shown.
             If vCtrlList.Contains(_blockVapourBarrierPanel) = False Then
                 _vapourBarrierCheckBox1.Checked = False
                 _vapourBarrierCheckBox2.Checked = False

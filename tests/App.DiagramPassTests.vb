@@ -15,6 +15,25 @@ Public Class DiagramPassTests
         root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
     End Sub
 
+    ' タイマーの度に、T のダイアログの OK を一度だけ押し、ほかのモーダルには OK で答える。押したかどうかを返す
+    Private Shared Function OkOnce(Of T As Form)(ByVal timer As Timer) As Func(Of Boolean)
+        Dim clicked As Boolean = False
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If TypeOf f Is T Then
+                                           If clicked Then Continue For
+                                           clicked = True
+                                           ' 押した後の確認には次の回で答えるので、クリックはタイマーの外で起こす
+                                           Dim ok As Button = CType(f.Controls.Find("_okButton", True)(0), Button)
+                                           f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
+                                       ElseIf f.Modal Then
+                                           f.DialogResult = DialogResult.OK
+                                       End If
+                                   Next
+                               End Sub
+        Return Function() clicked
+    End Function
+
     ' 新規の 2 階建てで左端の列をメゾネットに結合し、住戸情報で上階の玄関階をチェックすると、その避難階が入力できるようになる
     <Fact>
     Public Sub MaisonetteDoorFloorEnablesItsExitFloor()
@@ -87,20 +106,7 @@ Public Class DiagramPassTests
             NewTwoStoreyProject(window, root)
             root.ActiveDocument.Properties.TimingOfApplication = TimingOfApplicationKeys.After221001
             root.ActiveDocument.ApplicationSummary.SetValue(DocumentApplicationSummaryKeys.長期使用構造等であることの確認の要否, "True")
-            Dim clicked As Boolean = False
-            AddHandler timer.Tick, Sub()
-                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                           If TypeOf f Is DiagramUnitTableDialog Then
-                                               If clicked Then Continue For
-                                               clicked = True
-                                               ' 押した後の確認には次の回で答えるので、クリックはタイマーの外で起こす
-                                               Dim ok As Button = CType(f.Controls.Find("_okButton", True)(0), Button)
-                                               f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
-                                           ElseIf f.Modal Then
-                                               f.DialogResult = DialogResult.OK
-                                           End If
-                                       Next
-                                   End Sub
+            Dim clicked As Func(Of Boolean) = OkOnce(Of DiagramUnitTableDialog)(timer)
             timer.Start()
             root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
             Dim room As DiagramRoom = root.ActiveDocument.DiagramRoot.Rooms.Cast(Of DiagramRoom)().First(Function(r) r.IsValidUnit)
@@ -119,19 +125,7 @@ Public Class DiagramPassTests
         Dim root As New Root()
         Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
             NewTwoStoreyProject(window, root)
-            Dim clicked As Boolean = False
-            AddHandler timer.Tick, Sub()
-                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                           If TypeOf f Is DiagramCellPropertyDialog Then
-                                               If clicked Then Continue For
-                                               clicked = True
-                                               Dim ok As Button = CType(f.Controls.Find("_okButton", True)(0), Button)
-                                               f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
-                                           ElseIf f.Modal Then
-                                               f.DialogResult = DialogResult.OK
-                                           End If
-                                       Next
-                                   End Sub
+            Dim clicked As Func(Of Boolean) = OkOnce(Of DiagramCellPropertyDialog)(timer)
             timer.Start()
             root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
             Dim page As Form = root.ActiveWorkPage.WorkPageForm
@@ -149,7 +143,7 @@ Public Class DiagramPassTests
             root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.変更
             rooms(1).Enabled = False
             CType(CType(member("_cellPropertyToolButton"), ToolStripItem).Tag, Belsara.CommandObjects.Command).Click()
-            Assert.True(clicked)
+            Assert.True(clicked())
             Assert.True(rooms(0).IsExitFloorList(lower))
             Assert.True(rooms(0).IsGatewayFloorList(lower))
             Assert.Equal("70", rooms(0).UnitFloorArea)

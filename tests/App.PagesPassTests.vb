@@ -69,16 +69,20 @@ Public Class PagesPassTests
             window.Show()
             root.Commands.NewCom.Click()
             root.ActiveDocument.FilePath = path
+            ' ページを離れて保存し、開き直して省エネのページに戻る
+            Dim leaveSaveAndReopen = Sub()
+                                         root.Commands.LongTerm_Earthquake.Click()
+                                         root.Commands.Save.Click()
+                                         root.ActiveDocument.TempFilePath = ""
+                                         root.Commands.Close.Click()
+                                         Assert.True(window.OpenDocument(path, False))
+                                         root.Commands.LongTerm_Eco.Click()
+                                     End Sub
             ' 仕様基準と地域区分3を選んで、ページを離れて保存し、開き直す
             root.Commands.LongTerm_Eco.Click()
             EcoThermal(Of CheckBox)(root, "_areaCheckBox3").Checked = True
             EcoThermal(Of CheckBox)(root, "_newStandardCheckBox3").Checked = True
-            root.Commands.LongTerm_Earthquake.Click()
-            root.Commands.Save.Click()
-            root.ActiveDocument.TempFilePath = ""
-            root.Commands.Close.Click()
-            Assert.True(window.OpenDocument(path, False))
-            root.Commands.LongTerm_Eco.Click()
+            leaveSaveAndReopen()
             Assert.True(EcoThermal(Of CheckBox)(root, "_newStandardCheckBox3").Checked)
             Assert.True(EcoThermal(Of CheckBox)(root, "_areaCheckBox3").Checked)
             ' 認定書等（型式認定、結露対策を含む）を使っても、地域区分は開き直したときに戻る
@@ -86,12 +90,7 @@ Public Class PagesPassTests
             EcoThermal(Of CheckBox)(root, "_credentialMethodCheckBox2").Checked = True
             EcoThermal(Of CheckBox)(root, "_licenseCheckBox").Checked = True
             EcoThermal(Of TextBox)(root, "_credentialNumberTextBox").Text = "A-123"
-            root.Commands.LongTerm_Earthquake.Click()
-            root.Commands.Save.Click()
-            root.ActiveDocument.TempFilePath = ""
-            root.Commands.Close.Click()
-            Assert.True(window.OpenDocument(path, False))
-            root.Commands.LongTerm_Eco.Click()
+            leaveSaveAndReopen()
             Assert.True(EcoThermal(Of CheckBox)(root, "_licenseCheckBox").Checked)
             Assert.True(EcoThermal(Of CheckBox)(root, "_areaCheckBox3").Checked)
             root.Commands.Close.Click()

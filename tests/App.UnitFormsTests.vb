@@ -18,6 +18,19 @@ Public Class UnitFormsTests
         Return CType(form.Controls.Find(name, True)(0), T)
     End Function
 
+    ' 登録を押し、登録の確認ダイアログは開いたら OK で閉じる
+    Private Shared Sub Register(ByVal form As UnitWorkPageFormBase)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If TypeOf f Is GroupConfirmDialog Then f.DialogResult = DialogResult.OK
+                                       Next
+                                   End Sub
+            timer.Start()
+            GetType(UnitWorkPageFormBase).GetMethod("RegistButtonClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ApplicantBoxSelectsItsTextOnEnter()
         Dim root As New Root()
@@ -61,16 +74,7 @@ Public Class UnitFormsTests
         Using window As New MainWindow(root)
             Dim form As UnitWorkPageFormBase = CType(OpenPage(window, root, WorkPageKeys.住戸_空気_ホルムアルデヒド), UnitWorkPageFormBase)
             form.ContainerForm.EditMode = EditModeKeys.設計内容の入力
-            ' 登録の確認ダイアログは開いたら OK で閉じる
-            Using timer As New Timer With {.Interval = 100}
-                AddHandler timer.Tick, Sub()
-                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                               If TypeOf f Is GroupConfirmDialog Then f.DialogResult = DialogResult.OK
-                                           Next
-                                       End Sub
-                timer.Start()
-                GetType(UnitWorkPageFormBase).GetMethod("RegistButtonClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
-            End Using
+            Register(form)
             Assert.Equal(1, root.ActiveDocument.UnitAirFormaldehyde.Groups.Count)
         End Using
     End Sub
@@ -98,16 +102,7 @@ Public Class UnitFormsTests
             Assert.Equal("3.04", Find(Of TextBox)(upperMax, "_coef_DeltaLATextBox").Text)
             Find(Of CheckBox)(upperMax, "_terminalBindingConditionCheckBox1").Checked = True
             Assert.Equal("－", Find(Of TextBox)(upperMax, "_resultTextBox").Text)
-            ' 登録の確認ダイアログは開いたら OK で閉じる
-            Using timer As New Timer With {.Interval = 100}
-                AddHandler timer.Tick, Sub()
-                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                               If TypeOf f Is GroupConfirmDialog Then f.DialogResult = DialogResult.OK
-                                           Next
-                                       End Sub
-                timer.Start()
-                GetType(UnitWorkPageFormBase).GetMethod("RegistButtonClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
-            End Using
+            Register(form)
             Dim doc As DocumentUnitSoundHeavyFloor = root.ActiveDocument.UnitSoundHeavyFloor
             doc.DestGroup = doc.Groups.ItemAt(0)
             Assert.Equal("", doc.GetValue(doc.GetDataKey(DocumentUnitSoundHeavyFloorBlockKeys.上階_最高, DocumentUnitSoundHeavyFloorKeys.Offset_等級換算_面積拘束効果ΔLA)))

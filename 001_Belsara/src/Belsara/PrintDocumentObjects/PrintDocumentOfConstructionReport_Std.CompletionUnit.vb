@@ -1153,7 +1153,7 @@ Namespace Belsara.PrintDocumentObjects
                     tc = tempWorkSheets.Item(localSheetIndex)
 
                     copyRows = If(Loop1 = SheetID.竣工_住戸7_1, Jcount, jcount1)
-                    tempRange = tc.Rows(1, If(Loop1 = SheetID.竣工_住戸7_1, Jcount, jcount1))
+                    tempRange = tc.Rows(1, copyRows)
                     DestRange = temp_ts.Rows(startRow, startRow + copyRows)
                     tempRange.Copy(DestRange) '物理コピー
                     DestRange.Dispose()
@@ -1178,6 +1178,9 @@ Namespace Belsara.PrintDocumentObjects
             End If
 
             '竣工_住戸表示事項８の場合---------------------------------------------------------------------------------------------
+            ' one_height_1 keeps the 表示事項８ title height for 8_1, and for 8_2, 8_3 and 8_4, which
+            ' charge it only when they open the 8 group themselves. It is measured before the 8 group
+            ' begins, whichever items are selected.
             Dim one_height_1 As Single = 0
             If sheetIDTable.ContainsKey(SheetID.竣工_住戸表示事項８) Then
                 tc = tempWorkSheets.Item(sheetIDTable.Item(SheetID.竣工_住戸表示事項８))
@@ -1197,15 +1200,7 @@ Namespace Belsara.PrintDocumentObjects
                     'シートがない場合
                     Return False
                 End If
-                tc = tempWorkSheets.Item(localSheetIndex)
-                heightRange = tc.Rows(cnt)
-                judgement_height += heightRange.Height
-                ' one_height_1 keeps the 表示事項８ title height for 8_2, 8_3 and 8_4, which charge it
-                ' only when they open the 8 group themselves. It is measured before the 8 group
-                ' begins, whichever items are selected.
-                one_height_1 = heightRange.Height
-                heightRange.Dispose()
-                tc.Dispose()
+                judgement_height += one_height_1
 
                 Dim Jcount, jcount1 As Integer
                 Jcount = 0

@@ -1802,6 +1802,8 @@ Public Class UnitRenewal
                 Else
                     _mainSheet.Rows(_currentRow).Tag = Nothing
                     _inputGroups.Remove(newGroup)
+                    RefreshPlanContentsItems()
+                    RefreshGrouping()
                     _mainSheet(ColumnKeys.グループ, _currentRow).Text = "入力中"
                     _mainSheet(ColumnKeys.グループ, _currentRow).SetBorder(New BorderLine(_mainSheet.GridLine.Color, BorderLineStyle.Thick), Borders.All)
                     _mainSheet(ColumnKeys.グループ, _currentRow).BackColor = SystemColors.ControlDarkDark

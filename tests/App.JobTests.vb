@@ -319,4 +319,31 @@ Public Class JobTests
             If saved Is Nothing Then File.Delete(config) Else File.WriteAllBytes(config, saved)
         End Try
     End Sub
+
+    ' 設計評価データの取り込みで、変更住戸の二層ある設計内容は、取り込んだ設計内容の後ろに二層とも戻る
+    <Fact>
+    Public Sub J15ImportKeepsBothLayersOfAChangedUnitsDesignContent()
+        Dim root As New Root()
+        Using window As MainWindow = NewProject(root)
+            Dim design As Document = root.ActiveDocument
+            design.UnitRenewal.SetValue(DocumentUnitRenewalKeys.設計内容数, "1")
+            design.UnitRenewal.SetValue(design.UnitRenewal.GetDataKey(0, DocumentUnitRenewalKeys.層数), "1")
+            Dim file As String = SaveAndReopen(window, root).FilePath
+            root.Commands.Close.Click()
+            root.Commands.NewCom.Click()
+            Dim doc As DocumentUnitRenewal = root.ActiveDocument.UnitRenewal
+            Dim room As DiagramRoom = root.ActiveDocument.DiagramRoot.Rooms.Add()
+            Dim changed As ModifyRoom = root.ActiveDocument.ModifyRooms.Add
+            changed.CurrentRoom = room
+            changed.ModifyItems.Add(WorkPageKeys.住戸_更新対策)
+            doc.SetValue(DocumentUnitRenewalKeys.設計内容数, "1")
+            doc.SetValue(doc.GetDataKey(0, DocumentUnitRenewalKeys.住戸Key), room.Key.ToString)
+            doc.SetValue(doc.GetDataKey(0, DocumentUnitRenewalKeys.層数), "2")
+            doc.SetValue(doc.GetDataKey(0, DocumentUnitRenewalKeys.設計内容数, 1), "3100")
+            Answering(Sub(f) ChooseFile(f, If(f.Controls.OfType(Of ComboBox)().Any(), file, "")),
+                      Sub() GetType(MainWindow).GetMethod("_importDesignDocumentButton_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window, New Object() {window, EventArgs.Empty}))
+            Assert.Equal("2", doc.GetValue(DocumentUnitRenewalKeys.設計内容数))
+            Assert.Equal("3100", doc.GetValue(doc.GetDataKey(1, DocumentUnitRenewalKeys.設計内容数, 1)))
+        End Using
+    End Sub
 End Class

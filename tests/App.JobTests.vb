@@ -320,7 +320,7 @@ Public Class JobTests
         End Try
     End Sub
 
-    ' 設計評価データの取り込みで、変更住戸の二層ある設計内容は、取り込んだ設計内容の後ろに二層とも戻る
+    ' 設計評価データの取り込みで、変更住戸の二層ある設計内容は、取り込んだ設計内容の後ろに一度だけ、二層とも戻る
     <Fact>
     Public Sub J15ImportKeepsBothLayersOfAChangedUnitsDesignContent()
         Dim root As New Root()
@@ -332,12 +332,14 @@ Public Class JobTests
             root.Commands.Close.Click()
             root.Commands.NewCom.Click()
             Dim doc As DocumentUnitRenewal = root.ActiveDocument.UnitRenewal
-            Dim room As DiagramRoom = root.ActiveDocument.DiagramRoot.Rooms.Add()
-            Dim changed As ModifyRoom = root.ActiveDocument.ModifyRooms.Add
-            changed.CurrentRoom = room
-            changed.ModifyItems.Add(WorkPageKeys.住戸_更新対策)
+            ' 変更住戸二つが同じ設計内容に入っている
+            For Each room As DiagramRoom In {root.ActiveDocument.DiagramRoot.Rooms.Add(), root.ActiveDocument.DiagramRoot.Rooms.Add()}
+                Dim changed As ModifyRoom = root.ActiveDocument.ModifyRooms.Add
+                changed.CurrentRoom = room
+                changed.ModifyItems.Add(WorkPageKeys.住戸_更新対策)
+                doc.SetValue(doc.GetDataKey(0, DocumentUnitRenewalKeys.住戸Key), (doc.GetValue(doc.GetDataKey(0, DocumentUnitRenewalKeys.住戸Key)) & "," & room.Key).TrimStart(","c))
+            Next
             doc.SetValue(DocumentUnitRenewalKeys.設計内容数, "1")
-            doc.SetValue(doc.GetDataKey(0, DocumentUnitRenewalKeys.住戸Key), room.Key.ToString)
             doc.SetValue(doc.GetDataKey(0, DocumentUnitRenewalKeys.層数), "2")
             doc.SetValue(doc.GetDataKey(0, DocumentUnitRenewalKeys.設計内容数, 1), "3100")
             Answering(Sub(f) ChooseFile(f, If(f.Controls.OfType(Of ComboBox)().Any(), file, "")),

@@ -28,9 +28,8 @@ Partial Public Class MainWindow
                             ' Only rooms whose modify record includes 住戸_更新対策 are backed up. Rooms
                             ' without a modify record, or without that item, are skipped.
                             If Not (targetModifyRoom Is Nothing) AndAlso targetModifyRoom.ModifyItems.Contains(WorkPageKeys.住戸_更新対策) Then
-                                ' One dictionary is made per matching room, so a row whose key
-                                ' string names two qualifying rooms adds two entries with the same
-                                ' row data.
+                                ' One dictionary is made per row: the first qualifying room backs
+                                ' the row up, and Exit For below skips the row's other rooms.
                                 Dim renewalData As New Dictionary(Of DocumentUnitRenewalKeys, String)
                                 ' A For loop's upper bound is evaluated once on entry, so raising
                                 ' this count does not add passes to the outer loop over i.
@@ -70,6 +69,7 @@ Partial Public Class MainWindow
                                     renewalData.Add(DocumentUnitRenewalKeys.住戸専用部_柱の有無 + makeLine * DocumentUnitRenewalKeys.LayerOffset, doc.GetValue(doc.GetDataKey(i, DocumentUnitRenewalKeys.住戸専用部_柱の有無, makeLine)))
                                 Next
                                 renewalDatas.Add(renewalData)
+                                Exit For
                             End If
                         End If
                     End If

@@ -142,4 +142,34 @@ Public Class PrintPassTests
         End Using
     End Sub
 
+    ' 最後の書類のファイルが作れなくても、それまでの書類を連結した PDF は書かれる
+    <Fact>
+    Public Sub PdfIsWrittenWhenTheLastDocumentMakesNoFile()
+        Dim root As New Root()
+        Using window As New MainWindow(root)
+            Dim pdf As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".pdf")
+            Dim books As List(Of PrintDocumentBase) = PrintDocuments(window, root)
+            Dim dialog As New Belsara.DialogObjects.OutPutPDFDialog(root) With {.PdfOutputPath = pdf, .PrintDocuments = New List(Of PrintDocumentBase) From {books(0), New NoFileDocument(books(0).OwnerCollection)}}
+            Using Answer(Of Belsara.DialogObjects.OutPutPDFDialog)(Sub(d)
+                                                                       Dim output As Button = CType(d.Controls.Find("_outputButton", True)(0), Button)
+                                                                       CType(d.Controls.Find("_fileOpenCheckBox", True)(0), CheckBox).Checked = False
+                                                                       If d.Tag Is Nothing Then d.Tag = output : d.BeginInvoke(New Action(AddressOf output.PerformClick)) Else If Not output.Enabled Then d.DialogResult = DialogResult.OK
+                                                                   End Sub)
+                dialog.ShowDialog()
+            End Using
+            Assert.Contains("テスト邸", Poppler("pdftotext", """" & pdf & """ -"))
+        End Using
+    End Sub
+
+    ' ファイルを作れない書類（作成が False を返す）
+    Private Class NoFileDocument
+        Inherits PrintDocumentOfEvaluation
+        Public Sub New(ByVal owner As PrintDocumentCollection)
+            MyBase.New(owner)
+        End Sub
+        Public Overrides Function CreateFile(ByVal outputFilePath As String, ByVal progressChangedArgment As Object, Optional ByVal removeFreeSheet As Boolean = True, Optional ByVal removeSheets As List(Of String) = Nothing) As Boolean
+            Return False
+        End Function
+    End Class
+
 End Class

@@ -202,13 +202,6 @@ Public Class OutPutPDFDialog
             readSheet.Dispose()
             copyFromSheet.Dispose()
           Next
-          'すべてコピーされたら
-          If goOutPut = True Then
-            wb.WorkSheets().Item(0).Activate() '先頭のシートを選択状態にする。
-            wb.ExportAsFixedFormat(XlFixedFormatType.xlTypePDF, PdfOutputPath, XlFixedFormatQuality.xlQualityStandard, True, _fileOpenCheckBox.Checked)
-            wb.Close()
-            wb = Nothing
-          End If
         Catch ex As Exception
           MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -223,6 +216,18 @@ Public Class OutPutPDFDialog
 
       books.Dispose()
       books = Nothing
+    End If
+
+    'すべてコピーされたら
+    If goOutPut = True AndAlso wb IsNot Nothing Then
+      Try
+        wb.WorkSheets().Item(0).Activate() '先頭のシートを選択状態にする。
+        wb.ExportAsFixedFormat(XlFixedFormatType.xlTypePDF, PdfOutputPath, XlFixedFormatQuality.xlQualityStandard, True, _fileOpenCheckBox.Checked)
+        wb.Close()
+        wb = Nothing
+      Catch ex As Exception
+        MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+      End Try
     End If
 
     ' 中間ファイル削除

@@ -201,4 +201,25 @@ Public Class DiagramPrintTests
         End Using
     End Sub
 
+    ' 低層用の住戸の施工状況報告書は、1 頁に収まる項目（5-2 を外す、さらに 7-1 も外す）では頁の印を置かない
+    <Fact>
+    Public Sub LowLayerUnitSheetMarksNoPageWhenItFits()
+        For Each off As Belsara.FixedDataObjects.EvaluationItemTypeKeys() In {({Belsara.FixedDataObjects.EvaluationItemTypeKeys.温熱5_2, Belsara.FixedDataObjects.EvaluationItemTypeKeys.光視7_1}), ({Belsara.FixedDataObjects.EvaluationItemTypeKeys.温熱5_2})}
+            Dim root As New Root()
+            Using window As New MainWindow(root)
+                NewDiagram(window, root)
+                For Each room As DiagramRoom In root.ActiveDocument.DiagramRoot.Rooms
+                    For Each k As Belsara.FixedDataObjects.EvaluationItemTypeKeys In off
+                        room.EvaluationItemSelectedStates(k).Selected = False
+                    Next
+                Next
+                Dim book As New PrintDocumentOfConstructionReport_LowLayer(New PrintDocumentCollection(root.ActiveDocument), Belsara.FixedDataObjects.ConstructionTypeKeys.木造)
+                Dim sheet As NPOI.SS.UserModel.ISheet = WriteSheet(book, New PrintSheetOfConstructionReportLowLayerUnits(book, New PrintSheetBase.PageNumber))
+                For Each row As NPOI.SS.UserModel.IRow In sheet
+                    Assert.DoesNotContain(row.Cells, Function(c) c.ToString().StartsWith("#9999"))
+                Next
+            End Using
+        Next
+    End Sub
+
 End Class

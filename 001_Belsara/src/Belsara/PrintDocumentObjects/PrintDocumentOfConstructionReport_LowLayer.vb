@@ -1541,22 +1541,20 @@ Partial Public Class PrintDocumentOfConstructionReport_LowLayer
                 selectedTempFollowSheet.Dispose()
                 Return False
             End If
-        End If
-        ' This check runs whether or not section 7 was added. It measures from the last
-        ' pageStartPosition set above.
-        pageEndPosition = connectSheetRowStart - 1
-        unitWork = selectedTempFollowSheet.Rows(pageStartPosition, pageEndPosition)
-        totalHeight += unitWork.Height
-        'ページ情報がある場合
+            pageEndPosition = connectSheetRowStart - 1
+            unitWork = selectedTempFollowSheet.Rows(pageStartPosition, pageEndPosition)
+            totalHeight += unitWork.Height
+            'ページ情報がある場合
 
-        If totalHeight > pageMaxHeight Then
-            unionTempRange = selectedTempFollowSheet.Cells(pageStartPosition, connectSheetColumnEnd)
-            unionTempRange.Value = "#" + pageNumber.ToString
-            pageNumber += 1
-            unionTempRange.Dispose()
-            totalHeight = unitHeight + unitWork.Height
+            If totalHeight > pageMaxHeight Then
+                unionTempRange = selectedTempFollowSheet.Cells(pageStartPosition, connectSheetColumnEnd)
+                unionTempRange.Value = "#" + pageNumber.ToString
+                pageNumber += 1
+                unionTempRange.Dispose()
+                totalHeight = unitHeight + unitWork.Height
+            End If
+            unitWork.Dispose()
         End If
-        unitWork.Dispose()
 
 
         '住戸表示事項 8 #450
@@ -1726,9 +1724,9 @@ Partial Public Class PrintDocumentOfConstructionReport_LowLayer
                     pageNumber += 1
                     unionTempRange.Dispose()
                     totalHeight = unitHeight + unitWork.Height
-                    ' After a break, 高齢9_2 is measured from its own first row.
-                    pageStartPosition = connectSheetRowStart
                 End If
+                ' 高齢9_2 is measured from its own first row.
+                pageStartPosition = connectSheetRowStart
                 unitWork.Dispose()
             End If
             If _document.CheckEvaluationItemSelected(FixedDataObjects.EvaluationItemTypeKeys.高齢9_2) Then
@@ -1827,10 +1825,10 @@ Partial Public Class PrintDocumentOfConstructionReport_LowLayer
                 pageNumber += 1
                 unionTempRange.Dispose()
                 totalHeight = unitHeight + unitWork.Height
-                ' After a break, measuring restarts at the other-floor part, which is measured
-                ' together with the footer.
-                pageStartPosition = connectSheetRowStart
             End If
+            ' Measuring restarts at the other-floor part, which is measured together with the
+            ' footer.
+            pageStartPosition = connectSheetRowStart
             unitWork.Dispose()
 
             ' The other-floor part has no check of its own; its height is counted with the footer
@@ -1852,6 +1850,8 @@ Partial Public Class PrintDocumentOfConstructionReport_LowLayer
                 selectedTempFollowSheet.Dispose()
                 Return False
             End If
+        Else
+            pageStartPosition = connectSheetRowStart
         End If
 
         '住戸脚注部 #480

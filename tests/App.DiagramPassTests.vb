@@ -149,4 +149,19 @@ Public Class DiagramPassTests
             Assert.Equal("70", rooms(0).UnitFloorArea)
         End Using
     End Sub
+
+    ' 新規の 2 階建てで住戸構成図を開き、階のない行の列数に 3 と打っても落ちず、階も増えない
+    <Fact>
+    Public Sub ColumnCountTypedIntoRowWithoutFloorIsIgnored()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
+            NewTwoStoreyProject(window, root)
+            OkOnce(Of DiagramBuildFloorsDialog)(timer)
+            timer.Start()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            Dim sheet As Sheet = CType(root.ActiveWorkPage.WorkPageForm.Controls.Find("_floorSheet", True)(0), Sheet)
+            sheet(2, 5).Text = "3"
+            Assert.Equal(2, root.ActiveDocument.DiagramRoot.Floors.Count)
+        End Using
+    End Sub
 End Class

@@ -745,6 +745,8 @@ Public Class DiagramCreater
         End If
 
         Dim floor As DiagramFloor = TryCast(sheet.Rows(row).Tag, DiagramFloor)
+        ' 階のない行では、階の列だけを受け付ける（ほかの列は階がないので何もしない）
+        If floor Is Nothing AndAlso col <> FloorSheetCols.階 Then Return
 
         Dim changed As Boolean = False
         Select Case col

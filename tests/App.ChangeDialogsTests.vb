@@ -135,4 +135,24 @@ Public Class ChangeDialogsTests
         End Sub)
     End Sub
 
+    ' 建設の物件でも、住戸の評価一覧を修正履歴で作り直せる（建設には変更前の住戸がない）
+    <Fact>
+    Public Sub RevisionHistoryOfUnitsBuildsInConstructionMode()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
+            window.Show()
+            window.OpenDocument("", True)
+            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.OK)
+            timer.Start()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.建設
+            Using page As New ConfirmResultSelfEvaluationUnit(root, WorkPageContainerKeys.結果確認)
+                page.OnDisplayChanged(True)
+                ' 変更前のない住戸は、新しい住戸として印が付く
+                Assert.NotNull(CType(page.Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)(1, 0).Tag)
+            End Using
+        End Using
+    End Sub
 End Class

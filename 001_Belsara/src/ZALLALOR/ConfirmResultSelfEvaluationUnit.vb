@@ -633,9 +633,9 @@ Public Class ConfirmResultSelfEvaluationUnit
                     Else
                         oldSelfEvaluationTable = Me._document.SubLastSelfEvaluationTables.Find(currentUnitRoom)
                     End If
-                Else
+                ElseIf undoUnitRoom IsNot Nothing Then
                     ' Outside 新規, the backup table is found through undoUnitRoom, which is
-                    ' assigned only in 変更 and 変更建設 modes.
+                    ' assigned only in 変更 and 変更建設 modes; 建設 has no baseline.
                     oldSelfEvaluationTable = Me._document.BackupSelfEvaluationTables.Find(undoUnitRoom.GetOriginalPreviousRoom(undoUnitRoom))
                 End If
                 If currentSelfEvaluationTable IsNot Nothing Then

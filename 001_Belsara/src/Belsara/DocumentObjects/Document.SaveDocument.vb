@@ -377,6 +377,21 @@ Namespace Belsara.DocumentObjects
                     Ex01 = ex
                 End Try
 
+                If (tmpFile IsNot Nothing) Then
+                    ' The temporary file is taken out of the TemporaryFiles collection before it
+                    ' is deleted. A failed delete is ignored so that it cannot turn a successful
+                    ' save into an error.
+                    CType(tmpFile.OwnerCollection, Belsara.BaseCollections.TemporaryFiles).Remove(tmpFile)
+                    If System.IO.File.Exists(tmpFile.FullPath) Then
+                        Try
+                            System.IO.File.Delete(tmpFile.FullPath)
+                        Catch ex As Exception
+
+                        End Try
+                    End If
+                    tmpFile = Nothing
+                End If
+
                 ' This runs even after an exception. An .zallalor result that is missing or under
                 ' 1024 bytes is treated as a failed save, and the method returns False before the
                 ' path or history is updated.
@@ -394,14 +409,6 @@ Namespace Belsara.DocumentObjects
                     Dim msg As String = "データが正しく保存されなかった可能性があります。" & vbCrLf & _
                                         "念のため再度保存を行ってください。"
                     MessageBox.Show(msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    CType(tmpFile.OwnerCollection, Belsara.BaseCollections.TemporaryFiles).Remove(tmpFile)
-                    If System.IO.File.Exists(tmpFile.FullPath) Then
-                        Try
-                            System.IO.File.Delete(tmpFile.FullPath)
-                        Catch ex As Exception
-
-                        End Try
-                    End If
                     Return False
 L_FILE_VALIDATE_SUCCESS:
                 End If
@@ -420,21 +427,6 @@ L_FILE_VALIDATE_SUCCESS:
                         _ownerCollection.AddFileAccessHistry(filePath)
                     End If
 
-                End If
-
-                If (tmpFile IsNot Nothing) Then
-                    ' The temporary file is taken out of the TemporaryFiles collection before it
-                    ' is deleted. A failed delete is ignored so that it cannot turn a successful
-                    ' save into an error.
-                    CType(tmpFile.OwnerCollection, Belsara.BaseCollections.TemporaryFiles).Remove(tmpFile)
-                    If System.IO.File.Exists(tmpFile.FullPath) Then
-                        Try
-                            System.IO.File.Delete(tmpFile.FullPath)
-                        Catch ex As Exception
-
-                        End Try
-                    End If
-                    tmpFile = Nothing
                 End If
             Else
                 ' With no temporary file nothing is written, and the same error message path below

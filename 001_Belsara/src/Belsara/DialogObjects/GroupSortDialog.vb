@@ -219,11 +219,11 @@ Public Class GroupSortDialog
     ''' types and reorders Groups otherwise.
     ''' </summary>
     Private Sub SortGroup()
+        ' With no rows loaded there is no order to apply, so the data is left as it is.
+        If _groupListView.Items.Count = 0 Then Return
+
         If TypeOf _activeDocument Is DocumentUnitRenewal Then
             Dim renewalFile As DocumentUnitRenewal = DirectCast(_activeDocument, DocumentUnitRenewal)
-
-            ' With no rows loaded there is no order to apply, so the data is left as it is.
-            If _groupListView.Items.Count = 0 Then Return
 
             ' Copy every entry before clearing, because a group's new keys can equal another
             ' group's old keys. Rewriting in place would then overwrite data, or Add would throw
@@ -263,9 +263,6 @@ Public Class GroupSortDialog
 
         ElseIf TypeOf _activeDocument Is DocumentLongTermVariability Then
             Dim renewalFile As DocumentLongTermVariability = DirectCast(_activeDocument, DocumentLongTermVariability)
-
-            ' With no rows loaded there is no order to apply, so the data is left as it is.
-            If _groupListView.Items.Count = 0 Then Return
 
             Dim workDictionary As Dictionary(Of Integer, String) = New Dictionary(Of Integer, String)
             For Each item As KeyValuePair(Of Integer, String) In renewalFile.DataDictionary

@@ -118,4 +118,23 @@ Public Class PrintTests
         Dim sheet As ISheet = CreateFile(book, New PrintSheetOfLongTermFourthSide(book, New PrintSheetBase.PageNumber))
         Assert.Equal("■", ValueAt(book, sheet, 8202))
     End Sub
+
+    ' タイプ分類図：アクティブな文書が無くても、印刷する文書の住戸構成図（階の作成ダイアログは OK）で絵を描いてシートを作る
+    <Fact>
+    Public Sub TypeMapIsDrawnWithoutAnActiveDocument()
+        Dim root As New ZALLALOR.Root()
+        Using window As New ZALLALOR.MainWindow(root), closer As New Timer With {.Interval = 300, .Enabled = True}
+            AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.OK)
+            window.Show()
+            window.OpenDocument("", True)
+            Dim doc As Document = root.ActiveDocument
+            doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+            root.Commands.GetCommandFromWorkPageKey(ZALLALOR.WorkPageKeys.住戸構成図).Click()
+            root.Documents.ActiveItem = Nothing
+            Dim book As New PrintDocumentOfTypeMap(New PrintDocumentCollection(doc))
+            Dim sheet As ISheet = CreateFile(book, New PrintSheetOfTypeMap(book, New PrintSheetBase.PageNumber))
+            Assert.NotNull(sheet)
+            Assert.NotEmpty(sheet.Workbook.GetAllPictures())
+        End Using
+    End Sub
 End Class

@@ -123,7 +123,7 @@ Namespace Belsara.PrintDocumentObjects
             Dim control As New Windows.Forms.Control()
             control.Size = DiagramDrawingEditer.GetPrintPixcelSize(defaultWidth, defaultHeight)
 
-            Dim editer As New DiagramDrawingEditer(_document.Root.ActiveDocument.DiagramRoot.DrawingPage, _
+            Dim editer As New DiagramDrawingEditer(If(_document.Root.ActiveDocument IsNot Nothing, _document.Root.ActiveDocument.DiagramRoot.DrawingPage, _document.DiagramRoot.DrawingPage), _
                                                    control, True, DiagramDrawingEditer.ZoomModes.全体表示)
 
             If _document.Root.ActiveDocument IsNot Nothing Then

@@ -119,22 +119,41 @@ Public Class PrintTests
         Assert.Equal("■", ValueAt(book, sheet, 8202))
     End Sub
 
-    ' タイプ分類図：アクティブな文書が無くても、印刷する文書の住戸構成図（階の作成ダイアログは OK）で絵を描いてシートを作る
+    ' 新規作成して住戸構成図を開き（階の作成ダイアログは OK）、アクティブな文書を無くしてその文書を返す
+    Private Shared Function DiagramDocumentNotActive(ByVal root As ZALLALOR.Root, ByVal window As ZALLALOR.MainWindow) As Document
+        window.Show()
+        window.OpenDocument("", True)
+        Dim doc As Document = root.ActiveDocument
+        doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+        root.Commands.GetCommandFromWorkPageKey(ZALLALOR.WorkPageKeys.住戸構成図).Click()
+        root.Documents.ActiveItem = Nothing
+        Return doc
+    End Function
+
+    ' タイプ分類図（印刷）：アクティブな文書が無くても、その文書の住戸構成図で絵を描いてシートを作る
     <Fact>
     Public Sub TypeMapIsDrawnWithoutAnActiveDocument()
         Dim root As New ZALLALOR.Root()
         Using window As New ZALLALOR.MainWindow(root), closer As New Timer With {.Interval = 300, .Enabled = True}
             AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.OK)
-            window.Show()
-            window.OpenDocument("", True)
-            Dim doc As Document = root.ActiveDocument
-            doc.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
-            root.Commands.GetCommandFromWorkPageKey(ZALLALOR.WorkPageKeys.住戸構成図).Click()
-            root.Documents.ActiveItem = Nothing
+            Dim doc As Document = DiagramDocumentNotActive(root, window)
             Dim book As New PrintDocumentOfTypeMap(New PrintDocumentCollection(doc))
             Dim sheet As ISheet = CreateFile(book, New PrintSheetOfTypeMap(book, New PrintSheetBase.PageNumber))
             Assert.NotNull(sheet)
             Assert.NotEmpty(sheet.Workbook.GetAllPictures())
+        End Using
+    End Sub
+
+    ' タイプ分類図（建設申請書類の Excel 出力）：同じく、アクティブな文書が無くてもシートを作る
+    <Fact>
+    Public Sub ConstructionTypeMapIsDrawnWithoutAnActiveDocument()
+        Dim root As New ZALLALOR.Root()
+        Using window As New ZALLALOR.MainWindow(root), closer As New Timer With {.Interval = 300, .Enabled = True}
+            AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.OK)
+            Dim doc As Document = DiagramDocumentNotActive(root, window)
+            Dim book As New PrintDocumentOfConstructionClassificationMap(New PrintDocumentCollection(doc))
+            Dim sheet As ISheet = CreateFile(book, New PrintSheetOfConstructionClassificationMap(book, New PrintSheetBase.PageNumber))
+            Assert.NotNull(sheet)
         End Using
     End Sub
 End Class

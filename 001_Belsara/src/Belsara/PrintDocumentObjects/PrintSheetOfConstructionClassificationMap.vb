@@ -407,7 +407,7 @@ Namespace Belsara.PrintDocumentObjects
             Dim tempc As New System.Windows.Forms.Control
             tempc.Size = DiagramDrawingEditer.GetPrintPixcelSize(width, height)
             'エディター生成
-            Dim tempEditor As New DiagramDrawingEditer(_document.Root.ActiveDocument.DiagramRoot.DrawingPage, tempc, True, DiagramDrawingEditer.ZoomModes.全体表示)
+            Dim tempEditor As New DiagramDrawingEditer(If(_document.Root.ActiveDocument IsNot Nothing, _document.Root.ActiveDocument.DiagramRoot.DrawingPage, _document.DiagramRoot.DrawingPage), tempc, True, DiagramDrawingEditer.ZoomModes.全体表示)
             'ドキュメントの描画
             If _document.Root.ActiveDocument IsNot Nothing Then
 

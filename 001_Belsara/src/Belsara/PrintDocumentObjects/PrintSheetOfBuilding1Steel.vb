@@ -368,7 +368,7 @@ Namespace Belsara.PrintDocumentObjects
                 BoolValue = bsk.GetBoolValue(DocumentBuildingStructureKeys.杭状改良地盤_直接基礎_構造方法_鉄筋コンクリート造)
                 exSheet.SetValue(CellKeys.構造基礎_基礎の構造方法_鉄筋コンクリート造, IIf(BoolValue, "■", "□")) '鉄筋コンクリート
 
-                BoolValue = bsk.GetBoolValue(DocumentBuildingStructureKeys.杭状改良地盤_直接基礎_形式_その他)
+                BoolValue = bsk.GetBoolValue(DocumentBuildingStructureKeys.杭状改良地盤_直接基礎_構造方法_その他)
                 exSheet.SetValue(CellKeys.構造基礎_基礎の構造方法_その他, IIf(BoolValue, "■", "□"))
                 exSheet.SetValue(CellKeys.構造基礎_基礎の構造方法_その他内容, bsk.GetValue(DocumentBuildingStructureKeys.杭状改良地盤_直接基礎_構造方法_その他_内容)) 'その他
                 BoolValue = bsk.GetBoolValue(DocumentBuildingStructureKeys.杭状改良地盤_直接基礎_形式_布基礎)

@@ -155,4 +155,40 @@ Public Class ChangeDialogsTests
             End Using
         End Using
     End Sub
+
+    ' 修正履歴の住戸の一覧で並び順をタイプ順に変えると、最後の行はメゾネットの下の階になり、前の並びで最後にいた住戸の値を残さない
+    <Fact>
+    Public Sub RevisionHistoryOrderChangeClearsTheLastRow()
+        Dim root As New Root()
+        Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
+            window.Show()
+            window.OpenDocument("", True)
+            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+            AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.OK)
+            timer.Start()
+            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            ' 左端の列をメゾネット（タイプ B、101）に結合し、ほかの住戸はタイプ A で 102 から
+            Dim diagram As Form = root.ActiveWorkPage.WorkPageForm
+            Dim member = Function(name As String) GetType(DiagramCreater).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(diagram)
+            CType(member("_drawingEditer"), DiagramDrawingEditer).SelectActiveColAllCell()
+            CType(CType(member("_mergeCellMenuItem"), ToolStripItem).Tag, Belsara.CommandObjects.Command).Click()
+            Dim n As Integer = 102
+            For Each room As DiagramRoom In root.ActiveDocument.DiagramRoot.Rooms.ToValidUnits()
+                Dim maisonette As Boolean = room.Floors.Count = 2
+                room.UnitNumber = If(maisonette, "101", n.ToString())
+                room.PlanTypeName = If(maisonette, "B", "A")
+                If Not maisonette Then n += 1
+            Next
+            root.ActiveDocument.Properties.RoomOrderType = RoomOrderTypeKeys.住戸番号
+            Using dialog As New ConfirmSelfEvaluationDialog(root)
+                dialog.Show()
+                Dim sheet As GrapeCity.Win.ElTabelleSheet.Sheet = CType(dialog.Controls.Find("_unitTabPage", True)(0).Controls.Find("_mainSheet", True)(0), GrapeCity.Win.ElTabelleSheet.Sheet)
+                Assert.Equal("101", sheet(1, 0).Text)
+                CType(dialog.Controls.Find("_orderRadioButton2", True)(0), RadioButton).Checked = True
+                Assert.Equal("101", sheet(1, sheet.MaxRows - 2).Text)
+                Assert.Equal("", sheet(1, sheet.MaxRows - 1).Text)
+            End Using
+        End Using
+    End Sub
 End Class

@@ -572,9 +572,7 @@ Public Class ConfirmResultSelfEvaluationUnit
         Next
 
         If targetSheet.Rows.Count > 0 Then
-            ' Unlike normal mode, this clears values only up to the second-to-last row. The merge
-            ' reset still covers every row.
-            targetSheet.Clear(New Range(0, 0, targetSheet.Columns.Count - 1, targetSheet.Rows.Count - 2), DataTransferMode.ValuesOnly)
+            targetSheet.Clear(New Range(0, 0, targetSheet.Columns.Count - 1, targetSheet.Rows.Count - 1), DataTransferMode.ValuesOnly)
             targetSheet.UnMerge(New Range(0, 0, targetSheet.MaxColumns - 1, targetSheet.MaxRows - 1))
         End If
 

@@ -199,6 +199,21 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' ユーザーマスター（起動で開く）に名前を加えて、保存せずに閉じると、ファイルは元のまま
+    <Fact>
+    Public Sub MasterClosedWithoutSavingLeavesItsFileAsItWas()
+        Dim root As New Root()
+        Dim commonFile As String = root.CommonData.FilePath
+        Dim saved As Byte() = File.ReadAllBytes(commonFile)
+        Try
+            root.CommonData.NonUnitRoomNames.Add("機械室")
+            Assert.True(root.CommonData.Close(False))
+            Assert.Equal(saved, File.ReadAllBytes(commonFile))
+        Finally
+            File.WriteAllBytes(commonFile, saved)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J9StructureGradeAndDocumentComeBackAndAnEmptyCertificateNumberIsRefused()
         Dim root As New Root()

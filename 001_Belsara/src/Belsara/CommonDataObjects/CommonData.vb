@@ -72,14 +72,11 @@ Namespace Belsara.CommonDataObjects
         End Sub
 
         ''' <summary>
-        ''' Disposing writes the document to _filePath. If ActiveItem points here it is cleared,
-        ''' which raises ActiveItemChanged with no document.
+        ''' Disposing writes nothing; Close saves first when asked to. If ActiveItem points here
+        ''' it is cleared, which raises ActiveItemChanged with no document.
         ''' </summary>
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             If Not _disposed Then
-                If disposing Then
-                    SaveDocument(_filePath)
-                End If
                 If OwnerCollection.ActiveItem Is Me Then
                     OwnerCollection.ActiveItem = Nothing
                 End If
@@ -675,12 +672,12 @@ Namespace Belsara.CommonDataObjects
         End Function
 
         ''' <summary>
-        ''' Disposes only when saving succeeded or was not asked for. Dispose itself still writes
-        ''' the document to its path.
+        ''' Disposes only when saving succeeded or was not asked for. Saving goes through Save (Saved
+        ''' always reads True), so a read-only file is refused and an unnamed document asks for a name.
         ''' </summary>
         Public Function Close(ByVal saveChanges As Boolean) As Boolean
             Dim OK As Boolean = True
-            If saveChanges AndAlso Not Saved Then
+            If saveChanges Then
                 OK = Save()
             End If
             If OK Then

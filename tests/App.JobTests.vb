@@ -214,6 +214,25 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' ユーザーマスターにあるシートの設定（ControlConfigs）は、起動で開いたマスターを保存しても残る
+    <Fact>
+    Public Sub MasterKeepsItsSheetSettingsWhenSaved()
+        Dim commonFile As String = New Root().CommonData.FilePath
+        Dim saved As Byte() = File.ReadAllBytes(commonFile)
+        Try
+            Dim xml As New Xml.XmlDocument()
+            xml.Load(commonFile)
+            xml.DocumentElement.AppendChild(xml.CreateElement("ControlConfigs")).InnerXml = "<OldForm><_sheet><ColumnInfo><Columns><Column Index=""0"" Width=""123"" /></Columns></ColumnInfo></_sheet></OldForm>"
+            xml.Save(commonFile)
+            Dim root As New Root()
+            Assert.True(root.CommonData.Save())
+            xml.Load(commonFile)
+            Assert.NotNull(xml.SelectSingleNode("/UserMasterDocument/ControlConfigs/OldForm/_sheet/ColumnInfo/Columns/Column[@Width='123']"))
+        Finally
+            File.WriteAllBytes(commonFile, saved)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J9StructureGradeAndDocumentComeBackAndAnEmptyCertificateNumberIsRefused()
         Dim root As New Root()

@@ -555,8 +555,8 @@ Namespace Belsara.CommonDataObjects
 #Region " ユーザーマスター 保存"
 
         ''' <summary>
-        ''' Every collection is written under Datas. The XML is saved to a temporary file, which is
-        ''' then copied over filePath.
+        ''' Every collection is written under Datas, and the ControlConfig under ControlConfigs. The XML
+        ''' is saved to a temporary file, which is then copied over filePath.
         ''' </summary>
         Protected Function SaveDocument(ByVal filePath As String) As Boolean
             Dim ex As Exception = Nothing
@@ -600,6 +600,11 @@ Namespace Belsara.CommonDataObjects
 
             'ルート要素にデータ要素を追加
             AppendElementIsChild(xmlNodeRoot, xmlNodeDatas)
+
+            'ControlConfigs要素
+            Dim xmlNodeControlConfigs As XmlElement = xmlDoc.CreateElement(XmlNodeName.ControlConfigs)
+            _controlConfig.AppendXml(xmlNodeControlConfigs)
+            AppendElementIsChild(xmlNodeRoot, xmlNodeControlConfigs)
 
             'テンポラリファイルに保存し、コピーする
             Dim temporaryFile As Belsara.BaseCollections.TemporaryFile = Root.TemporaryFiles.AddFile()

@@ -52,3 +52,11 @@ Public Class GroupCheckBoxTests
         Assert.Same(item, group.FindItemByTag(New String("k"c, 1), True))
     End Sub
 End Class
+
+Public Class ElTabelleToolsTests
+    ' 写せないシート（無いシート）を複製すると、空のシートを返さずに失敗を知らせる
+    <Fact>
+    Public Sub CloneSheetOfAMissingSheetFails()
+        Assert.Throws(Of NullReferenceException)(Function() Belsara.ElTabelle.ElTabelleTools.CloneSheet(Nothing))
+    End Sub
+End Class

@@ -922,9 +922,12 @@ namespace Belsara.ElTabelle
         public static Sheet CloneSheet(Sheet sourceSheet)
         {
             Sheet destSheet = new Sheet();
-            // The exception returned by CopySheet is discarded here, so a failed copy still
-            // returns a new sheet.
-            ElTabelleTools.CopySheet(sourceSheet, destSheet);
+            // A failed copy is thrown, so no blank sheet comes back as a clone.
+            Exception exception = ElTabelleTools.CopySheet(sourceSheet, destSheet);
+            if (exception != null)
+            {
+                throw exception;
+            }
 
             return destSheet;
         }

@@ -135,18 +135,23 @@ Public Class ChangeDialogsTests
         End Sub)
     End Sub
 
+    ' 新規の物件（地上 2 階、RC 造）を開いて住戸構成図を作る（開くダイアログには timer が OK で答える）
+    Private Shared Sub NewDiagram(ByVal window As MainWindow, ByVal root As Root, ByVal timer As Timer)
+        window.Show()
+        window.OpenDocument("", True)
+        root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
+        root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
+        AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.OK)
+        timer.Start()
+        root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+    End Sub
+
     ' 建設の物件でも、住戸の評価一覧を修正履歴で作り直せる（建設には変更前の住戸がない）
     <Fact>
     Public Sub RevisionHistoryOfUnitsBuildsInConstructionMode()
         Dim root As New Root()
         Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
-            window.Show()
-            window.OpenDocument("", True)
-            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
-            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
-            AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.OK)
-            timer.Start()
-            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            NewDiagram(window, root, timer)
             root.ActiveDocument.Properties.ProjectFileMode = ProjectFileModeKeys.建設
             Using page As New ConfirmResultSelfEvaluationUnit(root, WorkPageContainerKeys.結果確認)
                 page.OnDisplayChanged(True)
@@ -161,13 +166,7 @@ Public Class ChangeDialogsTests
     Public Sub RevisionHistoryOrderChangeClearsTheLastRow()
         Dim root As New Root()
         Using window As New MainWindow(root), timer As New Timer With {.Interval = 200}
-            window.Show()
-            window.OpenDocument("", True)
-            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.地上, "2")
-            root.ActiveDocument.ApplicationBuilding.SetValue(DocumentApplicationBuildingKeys.構造, "1")
-            AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.OK)
-            timer.Start()
-            root.Commands.GetCommandFromWorkPageKey(WorkPageKeys.住戸構成図).Click()
+            NewDiagram(window, root, timer)
             ' 左端の列をメゾネット（タイプ B、101）に結合し、ほかの住戸はタイプ A で 102 から
             Dim diagram As Form = root.ActiveWorkPage.WorkPageForm
             Dim member = Function(name As String) GetType(DiagramCreater).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(diagram)

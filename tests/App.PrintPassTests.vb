@@ -81,6 +81,17 @@ Public Class PrintPassTests
         Return {pages, If(map.Length = 0, "", (CDbl(map(3)) / CDbl(map(12))).ToString("0.00") & "x" & (CDbl(map(4)) / CDbl(map(13))).ToString("0.00"))}
     End Function
 
+    ' PDF出力ダイアログを開き、出したファイルは開かずに出力し、出力を終えると閉じる
+    Private Shared Sub OutputPdf(ByVal dialog As Belsara.DialogObjects.OutPutPDFDialog)
+        Using Answer(Of Belsara.DialogObjects.OutPutPDFDialog)(Sub(d)
+                                                                   Dim output As Button = CType(d.Controls.Find("_outputButton", True)(0), Button)
+                                                                   CType(d.Controls.Find("_fileOpenCheckBox", True)(0), CheckBox).Checked = False
+                                                                   If d.Tag Is Nothing Then d.Tag = output : d.BeginInvoke(New Action(AddressOf output.PerformClick)) Else If Not output.Enabled Then d.DialogResult = DialogResult.OK
+                                                               End Sub)
+            dialog.ShowDialog()
+        End Using
+    End Sub
+
     ' 先頭の書類に自己評価一覧表とタイプ分類図を添えて PDF に出すと、テンプレートのキーだけの頁は付かず、
     ' 書類はそれぞれのプレビュー（作ったブックだけの PDF）と同じ頁数で一度ずつ入り、タイプ分類図の絵はプレビューの大きさで載る
     <Fact>
@@ -91,13 +102,7 @@ Public Class PrintPassTests
             Dim dialog As New Belsara.DialogObjects.OutPutPDFDialog(root) With {.PdfOutputPath = pdf, .MapPaperSize = "A4", .MapOrientation = "Landscape"}
             Dim books As List(Of PrintDocumentBase) = PrintDocuments(window, root)
             dialog.PrintDocuments = books.Take(1).Concat(books.Where(Function(b) TypeOf b Is PrintDocumentOfEvaluation OrElse TypeOf b Is PrintDocumentOfTypeMap)).ToList()
-            Using Answer(Of Belsara.DialogObjects.OutPutPDFDialog)(Sub(d)
-                                                                       Dim output As Button = CType(d.Controls.Find("_outputButton", True)(0), Button)
-                                                                       CType(d.Controls.Find("_fileOpenCheckBox", True)(0), CheckBox).Checked = False
-                                                                       If d.Tag Is Nothing Then d.Tag = output : d.BeginInvoke(New Action(AddressOf output.PerformClick)) Else If Not output.Enabled Then d.DialogResult = DialogResult.OK
-                                                                   End Sub)
-                dialog.ShowDialog()
-            End Using
+            OutputPdf(dialog)
             Dim text As String = Poppler("pdftotext", """" & pdf & """ -")
             Assert.Contains("テスト邸", text)
             Assert.DoesNotContain("#100", text)
@@ -150,13 +155,7 @@ Public Class PrintPassTests
             Dim pdf As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".pdf")
             Dim books As List(Of PrintDocumentBase) = PrintDocuments(window, root)
             Dim dialog As New Belsara.DialogObjects.OutPutPDFDialog(root) With {.PdfOutputPath = pdf, .PrintDocuments = New List(Of PrintDocumentBase) From {books(0), New NoFileDocument(books(0).OwnerCollection)}}
-            Using Answer(Of Belsara.DialogObjects.OutPutPDFDialog)(Sub(d)
-                                                                       Dim output As Button = CType(d.Controls.Find("_outputButton", True)(0), Button)
-                                                                       CType(d.Controls.Find("_fileOpenCheckBox", True)(0), CheckBox).Checked = False
-                                                                       If d.Tag Is Nothing Then d.Tag = output : d.BeginInvoke(New Action(AddressOf output.PerformClick)) Else If Not output.Enabled Then d.DialogResult = DialogResult.OK
-                                                                   End Sub)
-                dialog.ShowDialog()
-            End Using
+            OutputPdf(dialog)
             Assert.Contains("テスト邸", Poppler("pdftotext", """" & pdf & """ -"))
         End Using
     End Sub
